@@ -183,7 +183,7 @@ Public Class FormProjectEditor
             Dim Success As Boolean = Modules.StandardDialogs.GetSingleFilePathFromDialog("Select Log File Name", Me, FileAccessType.ForRead, DefaultDirectory, "*.wla", "Log Files (*.log)|*.log|Zip Archives (*.zip)|*.zip|All Files (*.*)|*.*", NewFileName)
             If Success Then
                 Me.ListBoxSelectedLogFiles.Items.Item(i) = NewFileName
-                Me._lastselectedlogfilepath = UI.Events.FormControlEvents.SelectFile(NewFileName, FileType.Log)
+                Me._lastselectedlogfilepath = Types.Events.FormControlEvents.SelectFile(NewFileName, FileType.Log)
             End If
         Next i
 
@@ -227,7 +227,7 @@ Public Class FormProjectEditor
             For Each LogFilePath In SelectedLogFiles
                 Me.ListBoxSelectedLogFiles.Items.Add(LogFilePath)
                 If FirstLogFile Then
-                    Me._lastselectedlogfilepath = UI.Events.FormControlEvents.SelectFile(LogFilePath, FileType.Log)
+                    Me._lastselectedlogfilepath = Types.Events.FormControlEvents.SelectFile(LogFilePath, FileType.Log)
                     FirstLogFile = False
                 End If
             Next

@@ -165,7 +165,7 @@ Public Class ExternalLogFile
             Dim handled As Boolean = False
 
             ' inform users of this error
-            Call LogFileEvents.RaiseLogFileAccessErrorEvent(ex.Message, LogFileEvents.ErrorSource.ParserProvider, availableActions, handled)
+            Call LogFileEvents.RaiseLogFileAccessErrorEvent(ex.Message, LogFileEvents.AvailableActions.Retry Or LogFileEvents.AvailableActions.Cancel, availableActions, handled)
 
             ' A handled error with Retry, or with any action other than Cancel, makes Open
             ' return False, so IsValid stays False.
@@ -376,6 +376,6 @@ Public Class ExternalLogFile
         End If
 
         ' This is also returned when the URI is Nothing.
-        Return WebLogAnalyzer.Types.Enumerations.FileTypeEnum.Unknown
+        Return WebLogAnalyzer.Types.Enumerations.FileTypeEnum.Other
     End Function
 End Class

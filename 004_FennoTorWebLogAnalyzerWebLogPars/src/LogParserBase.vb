@@ -15,7 +15,7 @@ Imports System.Collections
 ''' </summary>
 Public MustInherit Class LogParserBase
     Protected _currentDate As DateTime = DateTime.MinValue
-    Protected _timeZone As TimeZoneInfo
+    Protected _timeZone As Foundation.Types.TimeZoneInfo
     Private _fr As StreamReader
     Private _path As String = String.Empty
     Private _allLogFiles As String()
@@ -25,12 +25,12 @@ Public MustInherit Class LogParserBase
 
     End Sub
 
-    Public Sub New(ByVal LogFilePath As String, ByVal TimeZone As TimeZoneInfo)
+    Public Sub New(ByVal LogFilePath As String, ByVal TimeZone As Foundation.Types.TimeZoneInfo)
         _path = LogFilePath
         _timeZone = TimeZone
     End Sub
 
-    Public Sub New(ByVal LogFilePaths As String(), ByVal TimeZone As TimeZoneInfo)
+    Public Sub New(ByVal LogFilePaths As String(), ByVal TimeZone As Foundation.Types.TimeZoneInfo)
         _allLogFiles = LogFilePaths
         _timeZone = TimeZone
     End Sub
@@ -80,7 +80,7 @@ Public MustInherit Class LogParserBase
         _allLogFiles = Path
     End Sub
 
-    Public Sub SetLocalTimeZone(ByVal TimeZone As TimeZoneInfo)
+    Public Sub SetLocalTimeZone(ByVal TimeZone As Foundation.Types.TimeZoneInfo)
         Me._timeZone = TimeZone
     End Sub
 

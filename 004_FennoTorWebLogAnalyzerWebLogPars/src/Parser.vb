@@ -9,7 +9,7 @@ Public Class Parser
 
     Private _logFiles As New ArrayList
     Private _timeZone As Foundation.Types.TimeZoneInfo
-    Private _fileTypeDefinitions() As Types.FileTypeDefinition
+    Private _fileTypeDefinitions() As WebLogAnalyzer.Types.FileTypeDefinition
 
 
     ''' <summary>
@@ -29,7 +29,7 @@ Public Class Parser
     ''' Files whose IsValid is False are dropped without error. A Nothing array yields a parser
     ''' with no files.
     ''' </summary>
-    Public Sub New(ByVal LogFileNames() As String, ByVal TimeZone As Foundation.Types.TimeZoneInfo, ByVal FileTypeDefinitions() As Types.FileTypeDefinition)
+    Public Sub New(ByVal LogFileNames() As String, ByVal TimeZone As Foundation.Types.TimeZoneInfo, ByVal FileTypeDefinitions() As WebLogAnalyzer.Types.FileTypeDefinition)
         If LogFileNames Is Nothing = False Then
             For Each FilePath As String In LogFileNames
                 Dim thisFile As New ExternalLogFile(FilePath, TimeZone, FileTypeDefinitions)
@@ -56,8 +56,8 @@ Public Class Parser
     ''' among the open files. The strict "&gt;" keeps the earlier file in list order on ties.
     ''' Returns Nothing with BytesReadIn 0 once every file is closed.
     ''' </summary>
-    Public Function GetNextRecord(ByRef BytesReadIn As Integer) As Types.WebLogEntry
-        Dim nextEntry As Types.WebLogEntry = Nothing
+    Public Function GetNextRecord(ByRef BytesReadIn As Integer) As WebLogAnalyzer.Types.WebLogEntry
+        Dim nextEntry As WebLogAnalyzer.Types.WebLogEntry = Nothing
 
         BytesReadIn = 0
 

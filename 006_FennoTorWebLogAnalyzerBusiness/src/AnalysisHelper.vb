@@ -314,11 +314,11 @@ Public Class AnalysisHelper
     End Function
 
     Public Shared Function IsWebPage(ByVal rec As WebLogEntry, ByVal FileTypeDefinitions As FileTypeDefinition()) As Boolean
-        Return GetObjectType(rec.UriStem, FileTypeDefinitions) = Enumerations.FileTypeEnum.WebPage
+        Return GetObjectType(rec.UriStem, FileTypeDefinitions) = Enumerations.FileTypeEnum.Web_Page
     End Function
 
     Public Shared Function IsWebPage(ByVal UriStem As String, ByVal FileTypeDefinitions As FileTypeDefinition()) As Boolean
-        Return GetObjectType(UriStem, FileTypeDefinitions) = Enumerations.FileTypeEnum.WebPage
+        Return GetObjectType(UriStem, FileTypeDefinitions) = Enumerations.FileTypeEnum.Web_Page
     End Function
 
     Public Shared Function IsImage(ByVal rec As WebLogEntry, ByVal FileTypeDefinitions As FileTypeDefinition()) As Boolean
@@ -385,7 +385,7 @@ Public Class AnalysisHelper
 
 
         If IsWebPage(rec, Prj.FileTypeDefinitions) Then
-            urlRow.ResourceType = Enumerations.FileTypeEnum.WebPage.ToString
+            urlRow.ResourceType = Enumerations.FileTypeEnum.Web_Page.ToString
         ElseIf IsImage(rec, Prj.FileTypeDefinitions) Then
             ' Image classification uses the FileType already on the entry, not the pattern
             ' definitions. ResourceType is set again on every hit for this URL.
@@ -835,7 +835,7 @@ Public Class AnalysisHelper
         Dim rd As ReportDefinition = Nothing
 
         Select Case ResourceType
-            Case Enumerations.FileTypeEnum.WebPage.ToString
+            Case Enumerations.FileTypeEnum.Web_Page.ToString
                 rd = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportTopWebPages")
             Case Enumerations.FileTypeEnum.Image.ToString
                 rd = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportMostRequestedImages")
@@ -889,17 +889,17 @@ Public Class AnalysisHelper
             ' ranked at the threshold. Example for Number at 75 with hits of 50, 30 and 20:
             ' the running shares are 50% and 80%, so two rows are added.
             Select Case rd.SelectedOptions.TypeOfThreshold
-                Case ThresholdType.Percentage
+                Case ThresholdType.Minimum_Percent_Of_Total
                     ' totalHits is above zero whenever this runs, because every URL row holds
                     ' at least one hit.
                     If hitCount / totalHits * 100 >= rd.SelectedOptions.ThresholdValue Then
                         Table.Rows.Add(GetArray(topWebPage.UriStem, hitCount, visitorCount, avgBytes, rank, avgServeSpeed))
                     End If
-                Case ThresholdType.Number
+                Case ThresholdType.Top_N_Percent
                     Table.Rows.Add(GetArray(topWebPage.UriStem, hitCount, visitorCount, avgBytes, rank, avgServeSpeed))
                     If Math.Round(totalPageViews / totalHits * 100, 0) >= rd.SelectedOptions.ThresholdValue Then Exit For
 
-                Case ThresholdType.TopN
+                Case ThresholdType.Top_N_Values
                     Table.Rows.Add(GetArray(topWebPage.UriStem, hitCount, visitorCount, avgBytes, rank, avgServeSpeed))
                     If rank >= rd.SelectedOptions.ThresholdValue Then Exit For
                 Case Else
@@ -917,7 +917,7 @@ Public Class AnalysisHelper
         PopulateTopResourceTypes(AnalysisDataSet, _
                                  s.Tables("TopPageViews"), _
                                  Prj, _
-                                 Enumerations.FileTypeEnum.WebPage.ToString(), _
+                                 Enumerations.FileTypeEnum.Web_Page.ToString(), _
                                  Prj.ReportOptions.ShowTopNWebPages)
     End Sub
 
@@ -954,15 +954,15 @@ Public Class AnalysisHelper
                 totalHits += transactionItem.NumberOfTransactions
 
                 Select Case rd.SelectedOptions.TypeOfThreshold
-                    Case ThresholdType.Percentage
+                    Case ThresholdType.Minimum_Percent_Of_Total
                         If transactionItem.NumberOfTransactions / totalTransactionCount * 100 >= rd.SelectedOptions.ThresholdValue Then
                             includeRecord = True
                         End If
-                    Case ThresholdType.Number
+                    Case ThresholdType.Top_N_Percent
                         includeRecord = True
                         If Math.Round(totalHits / totalTransactionCount * 100, 0) >= rd.SelectedOptions.ThresholdValue Then finish = True
 
-                    Case ThresholdType.TopN
+                    Case ThresholdType.Top_N_Values
                         includeRecord = True
                         If rank >= rd.SelectedOptions.ThresholdValue Then finish = True
                     Case Else
@@ -1050,15 +1050,15 @@ Public Class AnalysisHelper
 
 
                 Select Case rd.SelectedOptions.TypeOfThreshold
-                    Case ThresholdType.Percentage
+                    Case ThresholdType.Minimum_Percent_Of_Total
                         If referralItem.NumberOfHits / totalReferralUrls * 100 >= rd.SelectedOptions.ThresholdValue Then
                             includeRecord = True
                         End If
-                    Case ThresholdType.Number
+                    Case ThresholdType.Top_N_Percent
                         includeRecord = True
                         If Math.Round(totalHits / totalReferralUrls * 100, 0) >= rd.SelectedOptions.ThresholdValue Then finish = True
 
-                    Case ThresholdType.TopN
+                    Case ThresholdType.Top_N_Values
                         includeRecord = True
                         If rank >= rd.SelectedOptions.ThresholdValue Then finish = True
                     Case Else
@@ -1157,15 +1157,15 @@ Public Class AnalysisHelper
                 cumulativeHits += domainEntity.NumberOfHits
 
                 Select Case rd.SelectedOptions.TypeOfThreshold
-                    Case ThresholdType.Percentage
+                    Case ThresholdType.Minimum_Percent_Of_Total
                         If domainEntity.NumberOfHits / totalReferralUrls * 100 >= rd.SelectedOptions.ThresholdValue Then
                             includeRecord = True
                         End If
-                    Case ThresholdType.Number
+                    Case ThresholdType.Top_N_Percent
                         includeRecord = True
                         If Math.Round(cumulativeHits / totalReferralUrls * 100, 0) >= rd.SelectedOptions.ThresholdValue Then finish = True
 
-                    Case ThresholdType.TopN
+                    Case ThresholdType.Top_N_Values
                         includeRecord = True
                         If rank >= rd.SelectedOptions.ThresholdValue Then finish = True
                     Case Else
@@ -1263,19 +1263,19 @@ Public Class AnalysisHelper
                     includeRecord = False
                 Else
                     Select Case rd.SelectedOptions.TypeOfThreshold
-                        Case ThresholdType.Percentage
+                        Case ThresholdType.Minimum_Percent_Of_Total
                             If totalVisitors > 0 Then
                                 If visitorCount / totalVisitors * 100 >= rd.ThresholdValue Then
                                     includeRecord = True
                                 End If
                             End If
-                        Case ThresholdType.Number
+                        Case ThresholdType.Top_N_Percent
                             If totalHits > 0 Then
                                 If runningHits / totalHits * 100 <= rd.ThresholdValue Then
                                     includeRecord = True
                                 End If
                             End If
-                        Case ThresholdType.TopN
+                        Case ThresholdType.Top_N_Values
                             ' Rank advances only for included rows. Once rank passes the
                             ' threshold, every remaining system goes to Others, and the Others
                             ' row takes the next rank.
@@ -1364,11 +1364,11 @@ Public Class AnalysisHelper
                     includeRecord = False
                 Else
                     Select Case rd.SelectedOptions.TypeOfThreshold
-                        Case ThresholdType.Percentage
+                        Case ThresholdType.Minimum_Percent_Of_Total
                             includeRecord = (totalVisitors > 0 AndAlso visitorCount / totalVisitors * 100 >= rd.ThresholdValue)
-                        Case ThresholdType.Number
+                        Case ThresholdType.Top_N_Percent
                             includeRecord = (totalHits > 0 AndAlso runningHits / totalHits * 100 <= rd.ThresholdValue)
-                        Case ThresholdType.TopN
+                        Case ThresholdType.Top_N_Values
                             includeRecord = (rank <= rd.ThresholdValue)
                     End Select
                 End If
@@ -1664,17 +1664,17 @@ Public Class AnalysisHelper
 
 
                 Select Case rd.SelectedOptions.TypeOfThreshold
-                    Case ThresholdType.Percentage
+                    Case ThresholdType.Minimum_Percent_Of_Total
                         If unsuccessfulHits.NumberOfHits / currentTotalHits * 100 >= rd.SelectedOptions.ThresholdValue Then
                             includeRecord = True
                         End If
-                    Case ThresholdType.Number
+                    Case ThresholdType.Top_N_Percent
                         includeRecord = True
                         ' Number mode stops once the rounded running share is strictly above
                         ' the threshold. The row that passes it is still added.
                         If Math.Round(totalHits / currentTotalHits * 100, 0) > rd.SelectedOptions.ThresholdValue Then finish = True
 
-                    Case ThresholdType.TopN
+                    Case ThresholdType.Top_N_Values
                         includeRecord = True
                         If rank >= rd.SelectedOptions.ThresholdValue Then finish = True
                     Case Else

@@ -356,9 +356,9 @@ Public Module GeneralHelper
         ' shown as spaces), so the value must come from GetDisplayItemFromEnum or match its
         ' output.
         If Not SelectedValue Is Nothing AndAlso _
-            (SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.UserQueryString.ToString())) OrElse _
-             SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.QueryString.ToString())) OrElse _
-             SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.Header.ToString()))) Then
+            (SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.URL_Parameter.ToString())) OrElse _
+             SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.URL_Parameter.ToString())) OrElse _
+             SelectedValue.Equals(GetDisplayItemFromEnum(Types.Enumerations.SearchDataItem.Cookie.ToString()))) Then
             Return True
         End If
         Return False

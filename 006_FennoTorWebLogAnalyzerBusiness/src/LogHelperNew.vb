@@ -135,11 +135,11 @@ Public Class LogHelperNew
     ''' patterns.
     ''' </summary>
     Public Shared Function IsWebPage(ByVal rec As WebLogEntry, ByVal FileTypeDefinitions() As FileTypeDefinition) As Boolean
-        Return (rec.FileType = FileTypeEnum.WebPage)
+        Return (rec.FileType = FileTypeEnum.Web_Page)
     End Function
 
     Public Shared Function IsWebPage(ByVal UriStem As String, ByVal FileTypeDefinitions() As FileTypeDefinition) As Boolean
-        Return (GetObjectType(UriStem, FileTypeDefinitions) = FileTypeEnum.WebPage)
+        Return (GetObjectType(UriStem, FileTypeDefinitions) = FileTypeEnum.Web_Page)
     End Function
 
     Public Shared Function IsImage(ByVal rec As WebLogEntry, ByVal FileTypeDefinitions() As FileTypeDefinition) As Boolean
@@ -181,7 +181,7 @@ Public Class LogHelperNew
         ' ResourceType is overwritten on every hit for this URL, so the last entry's file type
         ' wins. PopulateTopResourceTypes filters on these exact enum name strings.
         If LogHelperNew.IsWebPage(rec, Prj.FileTypeDefinitions) Then
-            drUrl.ResourceType = FileTypeEnum.WebPage.ToString
+            drUrl.ResourceType = FileTypeEnum.Web_Page.ToString
 
         ElseIf LogHelperNew.IsImage(rec, Prj.FileTypeDefinitions) Then
             drUrl.ResourceType = FileTypeEnum.Image.ToString
@@ -621,9 +621,9 @@ Public Class LogHelperNew
         Dim strVisitorID As String = "Unknown Visitor"
 
         If (Prj.VisitorId IsNot Nothing) Then
-            If (Prj.VisitorId.ValueField = WebLogFields.ClientIPAddress) Then
+            If (Prj.VisitorId.ValueField = ComparisonDataItem.Client_IP_Address) Then
                 strVisitorID = rec.ClientIPAddress.Address
-            ElseIf (Prj.VisitorId.ValueField = WebLogFields.None) Then
+            ElseIf (Prj.VisitorId.ValueField = ComparisonDataItem.[Default]) Then
                 ' The key is the IP, a dash, then the user agent, so clients behind one address
                 ' are told apart by browser string.
                 strVisitorID = rec.ClientIPAddress.Address & "-" & rec.UserAgent
@@ -770,7 +770,7 @@ Public Class LogHelperNew
 
             Select Case ResourceType
 
-                Case FileTypeEnum.WebPage.ToString
+                Case FileTypeEnum.Web_Page.ToString
                     srcDefinition = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportTopWebPages")
                 Case FileTypeEnum.Image.ToString
                     srcDefinition = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportMostRequestedImages")
@@ -819,7 +819,7 @@ Public Class LogHelperNew
 
                 Select Case srcDefinition.SelectedOptions.TypeOfThreshold
 
-                    Case ThresholdType.Percent
+                    Case ThresholdType.Minimum_Percent_Of_Total
 
                         ' Rows below the share are skipped, but rank still advances for them, so
                         ' the listed ranks can have gaps. For example, 8 hits out of 200 is 4%,
@@ -828,7 +828,7 @@ Public Class LogHelperNew
 
                             Table.Rows.Add(GetArray(drURLRow.UriStem, numOfHits, totalVisitors, averageBytes, rank, averageTimeTaken))
                         End If
-                    Case ThresholdType.NumberOfRecords
+                    Case ThresholdType.Top_N_Values
 
                         ' The row is added before the rank check, so a threshold of 10 lists ranks
                         ' 1 through 10.
@@ -838,7 +838,7 @@ Public Class LogHelperNew
                             Exit For
                         End If
 
-                    Case ThresholdType.PercentCumulativeTotal
+                    Case ThresholdType.Top_N_Percent
                         Table.Rows.Add(GetArray(drURLRow.UriStem, numOfHits, totalVisitors, averageBytes, rank, averageTimeTaken))
 
                         ' The row that reaches the cumulative share is added before the loop
@@ -864,7 +864,7 @@ Public Class LogHelperNew
     End Sub
 
     Private Shared Sub PopulateTopWebPages(ByVal AnalysisDataSet As DataSetLogFileAnalysis, ByRef s As GeneralStatisticsDataSet, ByVal Prj As Project)
-        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("TopPageViews"), Prj, FileTypeEnum.WebPage.ToString, Prj.ReportOptions.ShowTopNWebPages)
+        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("TopPageViews"), Prj, FileTypeEnum.Web_Page.ToString, Prj.ReportOptions.ShowTopNWebPages)
     End Sub
 
     Private Shared Sub PopulateTopReferralUrls(ByVal AnalysisDataSet As DataSetLogFileAnalysis, ByRef s As GeneralStatisticsDataSet, ByVal Prj As Project)
@@ -958,7 +958,7 @@ Public Class LogHelperNew
                 Else
                     Select Case srcDefinition.SelectedOptions.TypeOfThreshold
 
-                        Case ThresholdType.Percent
+                        Case ThresholdType.Minimum_Percent_Of_Total
 
                             ' This threshold comes from srcDefinition.ThresholdValue, while
                             ' PopulateTopResourceTypes reads SelectedOptions.ThresholdValue. The
@@ -969,7 +969,7 @@ Public Class LogHelperNew
                             Else
                                 removed = False
                             End If
-                        Case ThresholdType.PercentCumulativeTotal
+                        Case ThresholdType.Top_N_Percent
 
                             ' runningPercentTotal holds a running visitor count, not a percent.
                             ' visitorsByRank sums the per-browser counts, so a visitor seen with
@@ -982,7 +982,7 @@ Public Class LogHelperNew
                                 removed = False
                             End If
 
-                        Case ThresholdType.NumberOfRecords
+                        Case ThresholdType.Top_N_Values
 
                             ' currentRank advances only for listed rows, so N lists the first N
                             ' browsers with a non-blank name.
@@ -1159,14 +1159,14 @@ Public Class LogHelperNew
                 Else
                     Select Case srcDefinition.SelectedOptions.TypeOfThreshold
 
-                        Case ThresholdType.Percent
+                        Case ThresholdType.Minimum_Percent_Of_Total
 
                             If (totalVisitors > 0) AndAlso ((CType(visitors / totalVisitors, Double) * 100) >= srcDefinition.ThresholdValue) Then
                                 removed = True
                             Else
                                 removed = False
                             End If
-                        Case ThresholdType.PercentCumulativeTotal
+                        Case ThresholdType.Top_N_Percent
 
                             If (visitorsByRank > 0) AndAlso (CType(runningPercentTotal / visitorsByRank, Double) * 100 <= srcDefinition.ThresholdValue) Then
                                 removed = True
@@ -1174,7 +1174,7 @@ Public Class LogHelperNew
                                 removed = False
                             End If
 
-                        Case ThresholdType.NumberOfRecords
+                        Case ThresholdType.Top_N_Values
 
                             If currentRank <= srcDefinition.ThresholdValue Then
                                 removed = True
@@ -1471,9 +1471,9 @@ Public Class LogHelperNew
         ' These are the same rules GetVisitorID uses, but driven by
         ' SessionIdentification.SessionFieldId.
         If (Proj.SessionIdentification IsNot Nothing) AndAlso (Proj.SessionIdentification.SessionFieldId IsNot Nothing) Then
-            If (Proj.SessionIdentification.SessionFieldId.ValueField = WebLogFields.ClientIPAddress) Then
+            If (Proj.SessionIdentification.SessionFieldId.ValueField = ComparisonDataItem.Client_IP_Address) Then
                 strSessionId = Entry.ClientIPAddress.Address
-            ElseIf (Proj.SessionIdentification.SessionFieldId.ValueField = WebLogFields.None) Then
+            ElseIf (Proj.SessionIdentification.SessionFieldId.ValueField = ComparisonDataItem.[Default]) Then
                 strSessionId = Entry.ClientIPAddress.Address & "-" & Entry.UserAgent
             Else
                 strSessionId = Entry.GetFieldValue(Proj.SessionIdentification.SessionFieldId, True)

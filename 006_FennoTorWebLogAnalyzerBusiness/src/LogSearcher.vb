@@ -362,14 +362,14 @@ Public Class LogSearcher
             If Not TransactionDefinitions Is Nothing AndAlso Not TransactionDefinitions.Definitions Is Nothing Then
                 For Each Transaction As TransactionDefinition In TransactionDefinitions.Definitions
                     If SingleHitMatchesConditionSet(CurrentEntry, Transaction.EntryPageCriteriaDefinition) Then
-                        Dim scDestinationStatus As HttpRequestStatus = GetPreviousPageStatus(SessionCollection, CurrentIndex, FileTypeDefinitions)
+                        Dim scDestinationStatus As Enumerations.HttpRequestStatus = GetPreviousPageStatus(SessionCollection, CurrentIndex, FileTypeDefinitions)
                         ' A definition with no AdditionalCriteriaDefinition never starts a
                         ' transaction. Any status other than MovedPermanently or Found lets it
                         ' start, including the fallback value GetPreviousPageStatus returns
                         ' when no earlier web page exists.
                         If Not Transaction.AdditionalCriteriaDefinition Is Nothing AndAlso HitCollectionMatchesCriteria(SessionCollection, Transaction.AdditionalCriteriaDefinition, CurrentIndex) _
-                            AndAlso scDestinationStatus <> HttpRequestStatus.MovedPermanently _
-                            AndAlso scDestinationStatus <> HttpRequestStatus.Found Then
+                            AndAlso scDestinationStatus <> Enumerations.HttpRequestStatus.Redirect_Moved _
+                            AndAlso scDestinationStatus <> Enumerations.HttpRequestStatus.Redirect_Found Then
                             successfulTransAssignment = True
                             CurrentHit = MoveRemainingHitsToNewTransaction(SessionCollection, CurrentIndex, Transaction.TransactionName)
                             ReturnValue.Add(CurrentHit)
@@ -393,10 +393,10 @@ Public Class LogSearcher
     ''' status. When the index is out of range or no earlier web page exists, it returns the
     ''' fallback value 999.
     ''' </summary>
-    Private Shared Function GetPreviousPageStatus(ByVal SessionCollection As HitCollection, ByVal CurrentIndex As Integer, ByVal FileTypeDefinitions As FileTypeDefinition()) As HttpRequestStatus
+    Private Shared Function GetPreviousPageStatus(ByVal SessionCollection As HitCollection, ByVal CurrentIndex As Integer, ByVal FileTypeDefinitions As FileTypeDefinition()) As Enumerations.HttpRequestStatus
         Dim CurrentEntry As WebLogEntry
 
-        If SessionCollection Is Nothing OrElse SessionCollection.Hits Is Nothing OrElse SessionCollection.Hits.Count <= CurrentIndex Then Return CType(999, HttpRequestStatus)
+        If SessionCollection Is Nothing OrElse SessionCollection.Hits Is Nothing OrElse SessionCollection.Hits.Count <= CurrentIndex Then Return CType(999, Enumerations.HttpRequestStatus)
         CurrentIndex = CurrentIndex - 1 ' Want the page previous to the Transaction Ending Page
         While CurrentIndex >= 0
             CurrentEntry = DirectCast(SessionCollection.Hits(CurrentIndex), WebLogEntry)
@@ -405,7 +405,7 @@ Public Class LogSearcher
             End If
             CurrentIndex = CurrentIndex - 1
         End While
-        Return CType(999, HttpRequestStatus)
+        Return CType(999, Enumerations.HttpRequestStatus)
 
     End Function
 
@@ -441,11 +441,11 @@ Public Class LogSearcher
         ' - at end of session loop, all remaining hits in collection must be assigned to a new unknown transaction (identified by the term 'unknown')
         Dim lastIndex As Integer
         Dim CurrentHit As HitCollection = Nothing
-        Dim PreviousStatus As HttpRequestStatus
+        Dim PreviousStatus As Enumerations.HttpRequestStatus
 
         Dim ReturnValue As New ArrayList
         lastIndex = 0
-        PreviousStatus = CType(999, HttpRequestStatus)
+        PreviousStatus = CType(999, Enumerations.HttpRequestStatus)
 
         For CurrentIndex As Integer = 0 To SessionCollection.Hits.Count - 1
             Dim CurrentEntry As WebLogEntry = DirectCast(SessionCollection.Hits(CurrentIndex), WebLogEntry)
@@ -735,30 +735,30 @@ Public Class LogSearcher
         'Match hasn't been established yet, initialize to true for AND operations
         ReturnValue = True
         Select Case ComparisonType
-            Case ComparisonCondition.IsBetween
+            Case ComparisonCondition.Between
                 ReturnValue = CompareBetween(HitValues, ComparisonValue)
-            Case ComparisonCondition.Is
+            Case ComparisonCondition.[Equals]
                 ' CompareObjects returns the hit compared with the configured value. Example:
                 ' IsAfter with a configured date of 1 March and a hit on 2 March gives a
                 ' positive result, so it is True.
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) = 0)
-            Case ComparisonCondition.IsNot
+            Case ComparisonCondition.Does_Not_Equal
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) <> 0)
-            Case ComparisonCondition.IsAfter
+            Case ComparisonCondition.Is_Greater_Than
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) > 0)
-            Case ComparisonCondition.IsBefore
+            Case ComparisonCondition.Is_Less_Than
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) < 0)
-            Case ComparisonCondition.IsInList
+            Case ComparisonCondition.In_List
                 ReturnValue = CompareInList(HitValues, ComparisonValue)
-            Case ComparisonCondition.EndsWith
+            Case ComparisonCondition.Ends_With
                 ReturnValue = CompareEndsWith(HitValues(0), ComparisonValue)
-            Case ComparisonCondition.StartsWith
+            Case ComparisonCondition.Starts_With
                 ReturnValue = CompareStartsWith(HitValues(0), ComparisonValue)
             Case ComparisonCondition.Contains
                 ReturnValue = CompareContains(HitValues(0), ComparisonValue)
-            Case ComparisonCondition.DoesNotContain
+            Case ComparisonCondition.Does_Not_Contain
                 ReturnValue = Not CompareContains(HitValues(0), ComparisonValue)
-            Case ComparisonCondition.HasAnyValue
+            Case ComparisonCondition.Exists
                 ' True whenever the hit value is not Nothing; the configured values are
                 ' ignored.
                 ReturnValue = Not ComparisonValue Is Nothing
@@ -876,9 +876,9 @@ Public Class LogSearcher
         Dim ComparisonDataType As ComparisonItemTypeEnum
 
         Select Case CriteriaItem.FieldValue.ValueField
-            Case ComparisonDataItem.FullDate
+            Case ComparisonDataItem.Hit_Date_And_Time
                 ComparisonDataType = ComparisonItemTypeEnum.DateTimeItem
-            Case ComparisonDataItem.Date
+            Case ComparisonDataItem.Hit_Date
                 ComparisonDataType = ComparisonItemTypeEnum.DateItem
             Case Else
                 ComparisonDataType = ComparisonItemTypeEnum.StringItem
@@ -890,23 +890,23 @@ Public Class LogSearcher
         Select Case CriteriaItem.FieldValue.ValueField
             Case ComparisonDataItem.Cookie
                 ComparisonDataValue = Hit.GetCookieValue(CriteriaItem.FieldValue.KeyValue)
-            Case ComparisonDataItem.QueryString
+            Case ComparisonDataItem.URL_Parameter
                 ComparisonDataValue = Hit.UriQueryValue(CriteriaItem.FieldValue.KeyValue)
-            Case ComparisonDataItem.ClientIPAddress
+            Case ComparisonDataItem.Client_IP_Address
                 ComparisonDataValue = Hit.ClientIPAddress.Address
-            Case ComparisonDataItem.ServerIPAddress
+            Case ComparisonDataItem.Server_IP_Address
                 ComparisonDataValue = Hit.ServerIPAddress.Address
-            Case ComparisonDataItem.ServerName
+            Case ComparisonDataItem.Server_Name
                 ComparisonDataValue = Hit.ObjectName
-            Case ComparisonDataItem.Date
+            Case ComparisonDataItem.Hit_Date
                 ComparisonDataValue = Hit.EntryDate
-            Case ComparisonDataItem.FullDate
+            Case ComparisonDataItem.Hit_Date_And_Time
                 ComparisonDataValue = Hit.EntryDate
-            Case ComparisonDataItem.File
+            Case ComparisonDataItem.Object_Name
                 ComparisonDataValue = Hit.ObjectName
-            Case ComparisonDataItem.StatusCode
+            Case ComparisonDataItem.HTTP_Request_Status
                 ComparisonDataValue = CType(Hit.Status.Code, Integer).ToString
-            Case ComparisonDataItem.Method
+            Case ComparisonDataItem.HTTP_Request_Method
                 ComparisonDataValue = System.Enum.GetName(GetType(RequestMethod), Hit.Method)
         End Select
 

@@ -300,7 +300,7 @@ Public Class PerformanceAnalysisHelper
         ' this is a VERY crude way of doing this (we need a better way of defining resource types)
         If AnalysisHelper.IsWebPage(rec.UriStem, Prj.FileTypeDefinitions) Then
 
-            thisUrlRow.ResourceType = FileTypeEnum.WebPage.ToString()
+            thisUrlRow.ResourceType = FileTypeEnum.Web_Page.ToString()
 
         ElseIf AnalysisHelper.IsImage(rec, Prj.FileTypeDefinitions) Then
 
@@ -308,7 +308,7 @@ Public Class PerformanceAnalysisHelper
 
         Else
 
-            thisUrlRow.ResourceType = FileTypeEnum.ApplicationFile.ToString()
+            thisUrlRow.ResourceType = FileTypeEnum.Other.ToString()
 
         End If
 
@@ -370,7 +370,7 @@ Public Class PerformanceAnalysisHelper
         ' retroactively populate the server name (since this may have not been populated when the record was first created
         serverRow.ServerName = rec.ServerComputerName
         ' retroactively populate the IP (since the dodgy server may not have been populated earlier)
-        serverRow.ServerIpAddress = New IPAddress(rec.ServerIPAddress.Address)
+        serverRow.ServerIpAddress = New Types.IPAddress(rec.ServerIPAddress.Address)
         serverRow.NumberOfHits = serverRow.NumberOfHits + 1
         serverRow.InboundBytes = serverRow.InboundBytes + CType(rec.ClientToServerBytes, UInt64)
         serverRow.OutboundBytes = serverRow.OutboundBytes + CType(rec.SourceClientBytes, UInt64)
@@ -394,13 +394,13 @@ Public Class PerformanceAnalysisHelper
             Select Case Prj.VisitorId.ValueField
                 ' -1 and 999 are treated as special selectors here, not as fields read from
                 ' the record.
-                Case CType(-1, HitValueFieldEnum)
+                Case CType(-1, ComparisonDataItem)
 
                     ' Use IP address for visitor ID
 
                     Returner = rec.ClientIPAddress.Address
 
-                Case CType(999, HitValueFieldEnum)
+                Case CType(999, ComparisonDataItem)
 
                     ' User IP address AND browser 
 
@@ -484,19 +484,19 @@ Public Class PerformanceAnalysisHelper
 
     Private Shared Sub PopulateLongestProcessingPages(ByVal AnalysisDataSet As PerformanceEntitySet, ByRef s As PerformanceAnalysisDataSet, ByVal Prj As Project)
 
-        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("LongestProcessingPages"), Prj, FileTypeEnum.WebPage.ToString(), "AverageTimeTakenMs:DESC")
+        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("LongestProcessingPages"), Prj, FileTypeEnum.Web_Page.ToString(), "AverageTimeTakenMs:DESC")
 
     End Sub
 
     Private Shared Sub PopulateHeaviestRequestPages(ByVal AnalysisDataSet As PerformanceEntitySet, ByRef s As PerformanceAnalysisDataSet, ByVal Prj As Project)
 
-        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("HeaviestRequestPages"), Prj, FileTypeEnum.WebPage.ToString(), "AverageClientToServerBytes:DESC")
+        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("HeaviestRequestPages"), Prj, FileTypeEnum.Web_Page.ToString(), "AverageClientToServerBytes:DESC")
 
     End Sub
 
     Private Shared Sub PopulateHeaviestResponsePages(ByVal AnalysisDataSet As PerformanceEntitySet, ByRef s As PerformanceAnalysisDataSet, ByVal Prj As Project)
 
-        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("HeaviestResponsePages"), Prj, FileTypeEnum.WebPage.ToString(), "AverageServerToClientBytes:DESC")
+        PopulateTopResourceTypes(AnalysisDataSet, s.Tables("HeaviestResponsePages"), Prj, FileTypeEnum.Web_Page.ToString(), "AverageServerToClientBytes:DESC")
 
     End Sub
 
@@ -539,7 +539,7 @@ Public Class PerformanceAnalysisHelper
 
                     Select Case ThresholdDefinition.SelectedOptions.TypeOfThreshold
 
-                        Case ReportOptions.ThresholdType.ItemWiseHits
+                        Case ReportOptions.ThresholdType.Minimum_Percent_Of_Total
 
                             ' The item-wise rule keeps a server whose own share of hits meets
                             ' the threshold. For example, 30 of 200 hits is 15%.
@@ -558,7 +558,7 @@ Public Class PerformanceAnalysisHelper
                         ' threshold is included. With hits of 120, 50 and 30 out of 200 and a
                         ' threshold of 80, the running shares are 60% and then 85%, so two
                         ' rows are kept.
-                        Case ReportOptions.ThresholdType.CumulativePercentage
+                        Case ReportOptions.ThresholdType.Top_N_Percent
 
                             .Rows.Add(rowData)
                             If Math.Round(totalHits / totalNumberOfHits * 100, 0) >= ThresholdDefinition.SelectedOptions.ThresholdValue Then
@@ -567,7 +567,7 @@ Public Class PerformanceAnalysisHelper
 
                             End If
 
-                        Case ReportOptions.ThresholdType.CumulativeRecordCount
+                        Case ReportOptions.ThresholdType.Top_N_Values
 
                             .Rows.Add(rowData)
                             ' Stops once the row with the threshold's rank has been added.
@@ -647,7 +647,7 @@ Public Class PerformanceAnalysisHelper
 
                     Select Case ThresholdDefinition.SelectedOptions.TypeOfThreshold
 
-                        Case ReportOptions.ThresholdType.ItemWiseHits
+                        Case ReportOptions.ThresholdType.Minimum_Percent_Of_Total
 
                             If row.NumberOfHits / totalNumberOfHits * 100 >= ThresholdDefinition.SelectedOptions.ThresholdValue Then
 
@@ -660,7 +660,7 @@ Public Class PerformanceAnalysisHelper
 
                             End If
 
-                        Case ReportOptions.ThresholdType.CumulativePercentage
+                        Case ReportOptions.ThresholdType.Top_N_Percent
 
                             urlIncludedInReport = True
                             If Math.Round(totalHits / totalNumberOfHits * 100, 0) >= ThresholdDefinition.SelectedOptions.ThresholdValue Then
@@ -672,7 +672,7 @@ Public Class PerformanceAnalysisHelper
 
                             End If
 
-                        Case ReportOptions.ThresholdType.CumulativeRecordCount
+                        Case ReportOptions.ThresholdType.Top_N_Values
 
                             urlIncludedInReport = True
                             If rank >= ThresholdDefinition.SelectedOptions.ThresholdValue Then
@@ -777,7 +777,7 @@ Public Class PerformanceAnalysisHelper
         Dim resourceTypeReportDef As ReportDefinition = Nothing
         Select Case ResourceType
 
-            Case FileTypeEnum.WebPage.ToString()
+            Case FileTypeEnum.Web_Page.ToString()
 
                 resourceTypeReportDef = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportTopWebPages")
 
@@ -785,7 +785,7 @@ Public Class PerformanceAnalysisHelper
 
                 resourceTypeReportDef = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportMostRequestedImages")
 
-            Case FileTypeEnum.ApplicationFile.ToString()
+            Case FileTypeEnum.Other.ToString()
 
                 resourceTypeReportDef = Prj.ReportDefinitions.FindReportDefinitionByReportId("ReportMostRequestedFiles")
 
@@ -870,7 +870,7 @@ Public Class PerformanceAnalysisHelper
                 ' determine if we are including this item completely, or only partially (based on threshold)
                 Select Case resourceTypeReportDef.SelectedOptions.TypeOfThreshold
 
-                    Case ReportOptions.ThresholdType.ItemWiseHits
+                    Case ReportOptions.ThresholdType.Minimum_Percent_Of_Total
 
                         ' The share is taken against hits of this resource type only, not all
                         ' hits.
@@ -885,7 +885,7 @@ Public Class PerformanceAnalysisHelper
 
                         End If
 
-                    Case ReportOptions.ThresholdType.CumulativePercentage
+                    Case ReportOptions.ThresholdType.Top_N_Percent
 
                         ' add our row
                         Table.Rows.Add(rowData)
@@ -897,7 +897,7 @@ Public Class PerformanceAnalysisHelper
 
                         End If
 
-                    Case ReportOptions.ThresholdType.CumulativeRecordCount
+                    Case ReportOptions.ThresholdType.Top_N_Values
 
                         Table.Rows.Add(rowData)
                         ' With a threshold of 10, rows are added up to and including rank 10.

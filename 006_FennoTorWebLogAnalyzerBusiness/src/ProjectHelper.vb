@@ -75,12 +75,12 @@ Public Module ProjectHelper
         If LoadedProject.VisitorId Is Nothing AndAlso LoadedProject.VisitorIdentification IsNot Nothing Then
             ' Only a CUSTOMFIELD type with a non-empty key is migrated. Other old visitor
             ' identification types are left as they are.
-            If LoadedProject.VisitorIdentification.FieldType = Enumerations.SearchDataItem.CUSTOMFIELD AndAlso _
+            If LoadedProject.VisitorIdentification.FieldType = Enumerations.SearchDataItem.Cookie AndAlso _
                     LoadedProject.VisitorIdentification.KeyValue IsNot Nothing AndAlso _
                     Not LoadedProject.VisitorIdentification.KeyValue.Equals(String.Empty) Then
 
                 LoadedProject.VisitorId = New ValueSelection
-                LoadedProject.VisitorId.ValueField = Enumerations.ComparisonDataItem.CUSTOMFIELD
+                LoadedProject.VisitorId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 LoadedProject.VisitorId.KeyValue = LoadedProject.VisitorIdentification.KeyValue
                 ' Clearing SessionIdentification here means the V-02 step below finds nothing
                 ' to convert for this project.
@@ -100,7 +100,7 @@ Public Module ProjectHelper
             ' load does not convert it again.
             If LoadedProject.SessionIdentification.SessionIdField = Types.SessionIdentification.SessionIdentificationFieldType.COOKIEIDFIELD Then
                 LoadedProject.SessionIdentification.SessionFieldId = New ValueSelection
-                LoadedProject.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.CUSTOMFIELD
+                LoadedProject.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 LoadedProject.SessionIdentification.SessionFieldId.KeyValue = LoadedProject.SessionIdentification.AdditionalDetail
                 LoadedProject.SessionIdentification.SessionIdField = SessionIdentification.SessionIdentificationFieldType.Invalid
                 LoadedProject.SessionIdentification.AdditionalDetail = Nothing
@@ -186,16 +186,16 @@ Public Module ProjectHelper
 
         'Determine template type
         Select Case Template
-            Case Enumerations.ProjectTemplateType.ASPNET
+            Case Enumerations.ProjectTemplateType.ASP_NET_Web_Appliation
                 'Set project file definitions based on template
-                Prj.AddFileTypeDefinition("*.aspx", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Page)
+                Prj.AddFileTypeDefinition("*.aspx", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Web_Page)
 
                 'Set session identifier
                 Prj.SessionIdentification = New SessionIdentification
                 Prj.SessionIdentification.SessionFieldId = New ValueSelection
-                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.CUSTOMFIELD
+                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 ' The session is tracked by the ASP.NET session cookie name, with a 60 minute
                 ' timeout.
                 Prj.SessionIdentification.SessionFieldId.KeyValue = "ASP.NET_SessionId"
@@ -204,22 +204,22 @@ Public Module ProjectHelper
                 Prj.SessionIdentification.SessionTimeOutMinutes = 60
                 Exit Select
 
-            Case Enumerations.ProjectTemplateType.IIS
+            Case Enumerations.ProjectTemplateType.HTML_Only_Web_Application
                 'Set project file definitions based on template
-                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Page)
+                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Web_Page)
                 Prj.SessionIdentification.SessionFieldId = New ValueSelection
-                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.NONE
+                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.[Default]
                 Exit Select
 
-            Case Enumerations.ProjectTemplateType.ASP
-                Prj.AddFileTypeDefinition("*.asp", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Page)
+            Case Enumerations.ProjectTemplateType.ASP_Web_Application
+                Prj.AddFileTypeDefinition("*.asp", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Web_Page)
 
                 Prj.SessionIdentification = New SessionIdentification
                 Prj.SessionIdentification.SessionFieldId = New ValueSelection
-                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.CUSTOMFIELD
+                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 ' The session is tracked by the classic ASP session cookie name, with a 60
                 ' minute timeout.
                 Prj.SessionIdentification.SessionFieldId.KeyValue = "ASPSESSIONID"
@@ -228,15 +228,15 @@ Public Module ProjectHelper
                 Prj.SessionIdentification.SessionTimeOutMinutes = 60
                 Exit Select
 
-            Case Enumerations.ProjectTemplateType.JSP
-                Prj.AddFileTypeDefinition("*.asp", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.aspx", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Page)
-                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Page)
+            Case Enumerations.ProjectTemplateType.Any_Web_Application
+                Prj.AddFileTypeDefinition("*.asp", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.aspx", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.htm", Enumerations.FileTypeEnum.Web_Page)
+                Prj.AddFileTypeDefinition("*.html", Enumerations.FileTypeEnum.Web_Page)
                 ' The JSP template also treats asp and aspx pages as pages.
-                Prj.AddFileTypeDefinition("*.jsp", Enumerations.FileTypeEnum.Page)
+                Prj.AddFileTypeDefinition("*.jsp", Enumerations.FileTypeEnum.Web_Page)
                 Prj.SessionIdentification.SessionFieldId = New ValueSelection
-                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.NONE
+                Prj.SessionIdentification.SessionFieldId.ValueField = Enumerations.ComparisonDataItem.[Default]
                 Exit Select
         End Select
 

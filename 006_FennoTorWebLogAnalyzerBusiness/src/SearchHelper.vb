@@ -24,11 +24,11 @@ Public Class SearchHelper
         SearchCriteriaText.Append(" " & GeneralHelper.GetDisplayItemFromEnum(Criteria.ConditionType.ToString))
 
         Select Case Criteria.ConditionType
-            Case ComparisonCondition.BEGINSWITH
+            Case ComparisonCondition.Starts_With
                 ' Single-value conditions show only the first comparison value. An empty list
                 ' leaves a trailing space.
                 SearchCriteriaText.Append(" " & BuildQuotedStringFromArrayListStringItem(Criteria.ComparisonValues, 0))
-            Case ComparisonCondition.EQUALSANY, ComparisonCondition.NOTEQUALSANY
+            Case ComparisonCondition.In_List, ComparisonCondition.Not_In_List
                 ' Any-of conditions list every value, for example ("a","b").
                 SearchCriteriaText.Append(" " & BuildCommaDelimitedListFromStringArraylist(Criteria.ComparisonValues))
             Case Else
@@ -46,9 +46,9 @@ Public Class SearchHelper
     Public Shared Function GetVisitorID(ByVal rec As WebLogEntry, ByVal Prj As Project) As String
         Dim VisitorId As String = Nothing
         If Not Prj.VisitorId Is Nothing Then
-            If Prj.VisitorId.ValueField = ComparisonDataItem.CLIENTIPADDRESS Then
+            If Prj.VisitorId.ValueField = ComparisonDataItem.Client_IP_Address Then
                 VisitorId = rec.ClientIPAddress.Address
-            ElseIf Prj.VisitorId.ValueField = ComparisonDataItem.NONE Then
+            ElseIf Prj.VisitorId.ValueField = ComparisonDataItem.[Default] Then
                 VisitorId = rec.ClientIPAddress.Address & "-" & rec.UserAgent
             Else
                 VisitorId = rec.GetFieldValue(Prj.VisitorId, True)

@@ -27,6 +27,10 @@ Public Class Enumerations
     Is_Greater_Than = 8
     Is_Less_Than = 9
     Does_Not_Contain = 10
+    Is_Greater_Than_Or_Equal = 11
+    Is_Less_Than_Or_Equal = 12
+    Is_Null = 13
+    Not_In_List = 14
   End Enum
 
   Public Enum ConditionGroupOperator
@@ -34,6 +38,12 @@ Public Class Enumerations
     [OR] = 1
     AND_Any_Request = 2
     OR_Any_Request = 3
+    AndGroup = [AND]
+    OrGroup = [OR]
+    AndGroupAnyRequest = AND_Any_Request
+    OrGroupAnyRequest = OR_Any_Request
+    Some_Pages = AND_Any_Request
+    All_Pages = OR_Any_Request
   End Enum
 
   Public Enum ComparisonItemTypeEnum
@@ -41,6 +51,17 @@ Public Class Enumerations
     Text = 1
     DateOnly = 2
     Date_And_Time = 3
+    IntType = 4
+    NoType = Undefined
+    StringItem = Text
+    StringType = Text
+    OperatingSystem = Text
+    [Date] = DateOnly
+    DateItem = DateOnly
+    DateTime = Date_And_Time
+    DateTimeItem = Date_And_Time
+    DateTimeType = Date_And_Time
+    Time = Date_And_Time
   End Enum
 
   ''' <summary>
@@ -94,6 +115,10 @@ Public Class Enumerations
     W3C_EXTENDED_LOG_FILE_FORMAT = 1
     MICROSOFT_IIS_LOG_FILE_FORMAT
     NCSA_COMMON_LOG_FILE_FORMAT
+    NotDetected = Undefined
+    W3CLogFormat = W3C_EXTENDED_LOG_FILE_FORMAT
+    ExtendedW3CLogFormat = MICROSOFT_IIS_LOG_FILE_FORMAT
+    NcsaLogFormat = NCSA_COMMON_LOG_FILE_FORMAT
   End Enum
 #End Region
 
@@ -112,12 +137,22 @@ Public Class Enumerations
     LogFile
     ExportFile
     ProjectFile
+    Log = LogFile
+    Export = ExportFile
   End Enum
 
   Public Enum FileAccessType
     SAVE_OVERWRITE
     SAVE_DEFAULT
     [READ]
+    Open = [READ]
+    OpenProject = [READ]
+    ForRead = [READ]
+    ForReading = [READ]
+    Save = SAVE_DEFAULT
+    SaveProject = SAVE_DEFAULT
+    fa_Write = SAVE_DEFAULT
+    Create = SAVE_OVERWRITE
   End Enum
 #End Region
 
@@ -128,6 +163,15 @@ Public Class Enumerations
     [SESSION] = 0
     TRANSACTIONS = 1
     [HITS] = 2
+    NotSet = Undefined
+    Sessions = [SESSION]
+    Transaction = TRANSACTIONS
+    SQLSelect = [HITS]
+    AllHits = TRANSACTIONS
+    None = TRANSACTIONS
+    SingleDate = [HITS]
+    AllDates = [SESSION]
+    DateSets = TRANSACTIONS
   End Enum
 
   Public Enum ProjectTemplateType
@@ -149,6 +193,7 @@ Public Class Enumerations
     POST = 2
     HEAD = 3
     UNDEFINED = 999
+    NotImplemented = UNDEFINED
   End Enum
 
   ''' <summary>
@@ -199,6 +244,11 @@ Public Class Enumerations
     TrialLicenseExpired
     PermanentLicenseCurrent
     PermanentLicensePriorVersion
+    Invalid = NoLicenseFound
+    Evaluation = TrialLicenseCurrent
+    EvaluationPeriodExpired = TrialLicenseExpired
+    Expired = TrialLicenseExpired
+    Valid = PermanentLicenseCurrent
   End Enum
 #End Region
 
@@ -208,6 +258,9 @@ Public Class Enumerations
     Undefined
     All_Results
     SelectedResultsOnly
+    AllResults = All_Results
+    SelectedGroupOnly = SelectedResultsOnly
+    SelectedItem = SelectedResultsOnly
   End Enum
 #End Region
 End Class

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports FennoTor.WebLogAnalyzer.Enumerations
+Imports FennoTor.WebLogAnalyzer.Types.Enumerations
 
 ''' <summary>
 ''' Project-level information that would be saved in a project file

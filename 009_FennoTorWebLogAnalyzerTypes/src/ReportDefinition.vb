@@ -246,6 +246,7 @@ Public Class ReportDefinition
     Enum ReportOptionClass
         None
         Threshold_All
+        NoClass = None
     End Enum
 
 #End Region

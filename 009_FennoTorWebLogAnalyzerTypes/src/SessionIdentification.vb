@@ -17,6 +17,8 @@ Public Class SessionIdentification
         ''' </summary>
         Undefined
         Cookie
+        COOKIEIDFIELD = Cookie
+        Invalid = Undefined
     End Enum
 
 #Region " Private Member Variables "

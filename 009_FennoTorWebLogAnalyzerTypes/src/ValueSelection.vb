@@ -2,7 +2,7 @@ Option Explicit
 
 Public Class ValueSelection
     Implements IComparable
-    Public ValueField As WebLogAnalyzer.Enumerations.ComparisonDataItem
+    Public ValueField As Types.Enumerations.ComparisonDataItem
     Public KeyValue As String
 
 

@@ -1,4 +1,4 @@
-Imports FennoTor.WebLogAnalyzer.Enumerations
+Imports FennoTor.WebLogAnalyzer.Types.Enumerations
 
 Public Class WebLogEntry
 	Public EntryDate As Date
@@ -131,14 +131,14 @@ Public Class WebLogEntry
 		Select Case Field.FieldType
 			Case Enumerations.SearchDataItem.Cookie
 				Result = GetCookieValue(Field.KeyValue)
-			Case Enumerations.SearchDataItem.IPAddress
+			Case Enumerations.SearchDataItem.IP_Address
 				Result = Me.ClientIPAddress.Address
-			Case Enumerations.SearchDataItem.UriQuery
+			Case Enumerations.SearchDataItem.URL_Parameter
 				Result = GetUriQueryValue(Field.KeyValue)
-			Case Enumerations.SearchDataItem.EntryDate
+			Case Enumerations.SearchDataItem.Hit_Date
 				' Format follows the current culture's short date pattern.
 				Result = Me.EntryDate.ToShortDateString
-			Case Enumerations.SearchDataItem.Object
+			Case Enumerations.SearchDataItem.Object_Name
 				Result = GetObjectName(UriStem)
 		End Select
 		' Nothing also arises for field types not listed here.
@@ -151,19 +151,19 @@ Public Class WebLogEntry
 		Select Case Field.ValueField
 			Case Enumerations.ComparisonDataItem.Cookie
 				Result = GetCookieValue(Field.KeyValue)
-			Case Enumerations.ComparisonDataItem.IPAddress
+			Case Enumerations.ComparisonDataItem.Client_IP_Address
 				Result = Me.ClientIPAddress.Address
-			Case Enumerations.ComparisonDataItem.UriQuery
+			Case Enumerations.ComparisonDataItem.URL_Parameter
 				Result = GetUriQueryValue(Field.KeyValue)
-			Case Enumerations.ComparisonDataItem.EntryDate
+			Case Enumerations.ComparisonDataItem.Hit_Date
 				Result = Me.EntryDate.ToShortDateString
-			Case Enumerations.ComparisonDataItem.Referrer
+			Case Enumerations.ComparisonDataItem.URI_Stem
 				Result = Me.UriStem
-			Case Enumerations.ComparisonDataItem.UriInvariant
+			Case Enumerations.ComparisonDataItem.Object_Name
 				Result = Me.ObjectName
-			Case Enumerations.ComparisonDataItem.HttpStatusCode
+			Case Enumerations.ComparisonDataItem.HTTP_Request_Status
 				Result = Me.Status.Code.ToString
-			Case Enumerations.ComparisonDataItem.Method
+			Case Enumerations.ComparisonDataItem.HTTP_Request_Method
 				' Gives Nothing for a value not defined in the enumeration.
 				Result = System.Enum.GetName(GetType(Enumerations.RequestMethod), Me.Method)
 		End Select

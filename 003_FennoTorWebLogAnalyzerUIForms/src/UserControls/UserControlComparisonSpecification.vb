@@ -90,56 +90,56 @@ Public Class UserControlComparisonSpecification
 
         ' A field not listed here gets no valid conditions, which leaves the combo empty.
         Select Case SelectedValuefield
-            Case ComparisonDataItem.ValueCountry, ComparisonDataItem.ValueRefCompany
+            Case ComparisonDataItem.Server_Name
                 ValidConditions.Add(ComparisonCondition.Between.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThanOrEqual.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThanOrEqual.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than_Or_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than_Or_Equal.ToString)
                 ValidConditions.Add(ComparisonCondition.Equals.ToString)
-                ValidConditions.Add(ComparisonCondition.ListOfItems.ToString)
+                ValidConditions.Add(ComparisonCondition.In_List.ToString)
                 ValidConditions.Add(ComparisonCondition.Contains.ToString)
-                ValidConditions.Add(ComparisonCondition.NotEquals.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThan.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThan.ToString)
-                ValidConditions.Add(ComparisonCondition.NotContains.ToString)
-            Case ComparisonDataItem.ValueArea, ComparisonDataItem.ValueCity
+                ValidConditions.Add(ComparisonCondition.Does_Not_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Contain.ToString)
+            Case ComparisonDataItem.Cookie, ComparisonDataItem.URL_Parameter
                 ValidConditions.Add(ComparisonCondition.Between.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThanOrEqual.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThanOrEqual.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than_Or_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than_Or_Equal.ToString)
                 ValidConditions.Add(ComparisonCondition.Equals.ToString)
-                ValidConditions.Add(ComparisonCondition.ListOfItems.ToString)
+                ValidConditions.Add(ComparisonCondition.In_List.ToString)
                 ValidConditions.Add(ComparisonCondition.Contains.ToString)
-                ' IsNull is offered only for area and city. It has no values editor, so its
+                ' IsNull is offered only for cookies and URL parameters. It has no values editor, so its
                 ' criteria carry no values.
-                ValidConditions.Add(ComparisonCondition.IsNull.ToString)
-                ValidConditions.Add(ComparisonCondition.NotEquals.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThan.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThan.ToString)
-                ValidConditions.Add(ComparisonCondition.NotContains.ToString)
-            Case ComparisonDataItem.ValueIPAddress
+                ValidConditions.Add(ComparisonCondition.Is_Null.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Contain.ToString)
+            Case ComparisonDataItem.Client_IP_Address, ComparisonDataItem.Server_IP_Address
                 ValidConditions.Add(ComparisonCondition.Between.ToString)
                 ValidConditions.Add(ComparisonCondition.Equals.ToString)
-                ValidConditions.Add(ComparisonCondition.ListOfItems.ToString)
-                ValidConditions.Add(ComparisonCondition.NotEquals.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThan.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThan.ToString)
-            Case ComparisonDataItem.ValueDateTime
+                ValidConditions.Add(ComparisonCondition.In_List.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than.ToString)
+            Case ComparisonDataItem.Hit_Date, ComparisonDataItem.Hit_Date_And_Time
                 ValidConditions.Add(ComparisonCondition.Between.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThan.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThan.ToString)
-            Case ComparisonDataItem.ValueRefType, ComparisonDataItem.ValueRole, ComparisonDataItem.ValueID
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than.ToString)
+            Case ComparisonDataItem.HTTP_Request_Status, ComparisonDataItem.HTTP_Request_Method
                 ValidConditions.Add(ComparisonCondition.Equals.ToString)
-                ValidConditions.Add(ComparisonCondition.ListOfItems.ToString)
-                ValidConditions.Add(ComparisonCondition.NotEquals.ToString)
-            Case ComparisonDataItem.ValueResource, ComparisonDataItem.ValueReferrer
-                ValidConditions.Add(ComparisonCondition.LessThanOrEqual.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThanOrEqual.ToString)
+                ValidConditions.Add(ComparisonCondition.In_List.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Equal.ToString)
+            Case ComparisonDataItem.URI_Stem, ComparisonDataItem.Object_Name
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than_Or_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than_Or_Equal.ToString)
                 ValidConditions.Add(ComparisonCondition.Equals.ToString)
-                ValidConditions.Add(ComparisonCondition.ListOfItems.ToString)
+                ValidConditions.Add(ComparisonCondition.In_List.ToString)
                 ValidConditions.Add(ComparisonCondition.Contains.ToString)
-                ValidConditions.Add(ComparisonCondition.NotContains.ToString)
-                ValidConditions.Add(ComparisonCondition.NotEquals.ToString)
-                ValidConditions.Add(ComparisonCondition.GreaterThan.ToString)
-                ValidConditions.Add(ComparisonCondition.LessThan.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Contain.ToString)
+                ValidConditions.Add(ComparisonCondition.Does_Not_Equal.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Greater_Than.ToString)
+                ValidConditions.Add(ComparisonCondition.Is_Less_Than.ToString)
 
         End Select
 

@@ -20,16 +20,16 @@ Public Class UserControlComparisonValues
             _valuesControl = Nothing
         End If
         Select Case FieldName
-            Case ComparisonDataItem.ValueArea, ComparisonDataItem.ValueCountry, ComparisonDataItem.ValueResource, ComparisonDataItem.ValueCity, ComparisonDataItem.ValueRefCompany, ComparisonDataItem.ValueRefType, ComparisonDataItem.ValueReferrer, ComparisonDataItem.ValueRole, ComparisonDataItem.ValueID
+            Case ComparisonDataItem.Server_Name, ComparisonDataItem.Cookie, ComparisonDataItem.URL_Parameter, ComparisonDataItem.HTTP_Request_Status, ComparisonDataItem.HTTP_Request_Method, ComparisonDataItem.URI_Stem, ComparisonDataItem.Object_Name
 
                 ItemType = ComparisonItemTypeEnum.StringType
 
-            Case ComparisonDataItem.ValueIPAddress
+            Case ComparisonDataItem.Client_IP_Address, ComparisonDataItem.Server_IP_Address
 
                 ' IP addresses are edited as integers, not strings.
                 ItemType = ComparisonItemTypeEnum.IntType
 
-            Case ComparisonDataItem.ValueDateTime
+            Case ComparisonDataItem.Hit_Date, ComparisonDataItem.Hit_Date_And_Time
 
                 ItemType = ComparisonItemTypeEnum.DateTimeType
 
@@ -39,13 +39,13 @@ Public Class UserControlComparisonValues
         ' returns Nothing.
         If ItemType <> ComparisonItemTypeEnum.NoType Then
             Select Case Condition
-                Case ComparisonCondition.Equals, ComparisonCondition.Contains, ComparisonCondition.GreaterThanOrEqual, ComparisonCondition.LessThanOrEqual, ComparisonCondition.NotEquals, ComparisonCondition.GreaterThan, ComparisonCondition.LessThan, ComparisonCondition.NotContains
+                Case ComparisonCondition.Equals, ComparisonCondition.Contains, ComparisonCondition.Is_Greater_Than_Or_Equal, ComparisonCondition.Is_Less_Than_Or_Equal, ComparisonCondition.Does_Not_Equal, ComparisonCondition.Is_Greater_Than, ComparisonCondition.Is_Less_Than, ComparisonCondition.Does_Not_Contain
 
                     _valuesControl = New UserControlSingleItemEntry(ItemType)
                 Case ComparisonCondition.Between
 
                     _valuesControl = New UserControlBetweenItemsEntry(ItemType)
-                Case ComparisonCondition.ListOfItems
+                Case ComparisonCondition.In_List
 
                     _valuesControl = New UserControlListEntry(ItemType)
             End Select

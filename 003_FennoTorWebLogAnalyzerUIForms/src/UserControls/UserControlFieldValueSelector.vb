@@ -107,12 +107,12 @@ Public Class UserControlFieldValueSelector
     End Sub
 
     ''' <summary>
-    ''' Matches on display text, so only the None and Total entries ask for a key value.
+    ''' Matches on display text, so only the Cookie and URL Parameter entries ask for a key value.
     ''' </summary>
     Private Function SelectedFieldNameRequiresKeyValue(ByVal FieldName As String) As Boolean
         Select Case FieldName
-            Case GeneralHelper.GetDisplayItemFromEnum(Enumerations.ComparisonDataItem.None.ToString), _
-                 GeneralHelper.GetDisplayItemFromEnum(Enumerations.ComparisonDataItem.Total.ToString)
+            Case GeneralHelper.GetDisplayItemFromEnum(Enumerations.ComparisonDataItem.Cookie.ToString), _
+                 GeneralHelper.GetDisplayItemFromEnum(Enumerations.ComparisonDataItem.URL_Parameter.ToString)
                 Return True
             Case Else
                 Return False

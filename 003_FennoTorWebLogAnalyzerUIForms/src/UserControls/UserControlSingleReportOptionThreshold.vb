@@ -79,7 +79,7 @@ Public Class UserControlSingleReportOptionThreshold
         Dim rd As ReportDefinition = DirectCast(Value, ReportDefinition)
         ' Reports of NoClass show no threshold, and both inputs are locked with an empty value.
         If rd.OptionClass = ReportDefinition.ReportOptionClass.NoClass Then
-            Call SetSelectedThresholdType(ThresholdType.None)
+            Call SetSelectedThresholdType(ThresholdType.Undefined)
             ComboBoxThresholdType.Enabled = False
             Call SetSelectedThresholdValue(0)
             TextBoxThresholdValue.Enabled = False
@@ -122,7 +122,7 @@ Public Class UserControlSingleReportOptionThreshold
     ''' </summary>
     ''' <returns>ThresholdType of currently selected item on the combo box</returns>
     Private Function GetSelectedThresholdType() As ThresholdType
-        Dim SelectedThresholdTypeString As String = GetDisplayItemFromEnum(ThresholdType.None.ToString)
+        Dim SelectedThresholdTypeString As String = GetDisplayItemFromEnum(ThresholdType.Undefined.ToString)
         If Not ComboBoxThresholdType.SelectedItem Is Nothing Then
             SelectedThresholdTypeString = GetEnumNameFromDisplayItem(ComboBoxThresholdType.SelectedItem.ToString)
         End If
@@ -147,7 +147,7 @@ Public Class UserControlSingleReportOptionThreshold
         ' Keep the current selection so it can be restored after the list is rebuilt.
         Dim CurrentThresholdType As ThresholdType = Me.GetSelectedThresholdType()
         ComboBoxThresholdType.Items.Clear()
-        For Each EnumerationName As String In GetEnumerationNames(GetType(ReportOptions.ThresholdType), ThresholdType.None)
+        For Each EnumerationName As String In GetEnumerationNames(GetType(ReportOptions.ThresholdType), ThresholdType.Undefined)
             ComboBoxThresholdType.Items.Add(GetDisplayItemFromEnum(EnumerationName))
         Next
         Call SetSelectedThresholdType(CurrentThresholdType)
@@ -163,9 +163,9 @@ Public Class UserControlSingleReportOptionThreshold
     ''' <param name="ThresholdType">ThresholdType to check</param>
     Private Function ThresholdTypeRequiresValue(ByVal ThresholdType As ReportOptions.ThresholdType) As Boolean
         Select Case ThresholdType
-            Case ReportOptions.ThresholdType.Number, _
-            ReportOptions.ThresholdType.Percent, _
-            ReportOptions.ThresholdType.DurationMilliseconds
+            Case ReportOptions.ThresholdType.Top_N_Percent, _
+            ReportOptions.ThresholdType.Minimum_Percent_Of_Total, _
+            ReportOptions.ThresholdType.Top_N_Values
                 Return True
             Case Else
                 Return False

@@ -14,6 +14,10 @@ Namespace Events
     Public Enum AvailableActions
       Skip = 1
       Abort = 2
+      Ignore = Skip
+      Retry = Skip
+      Cancel = Abort
+      CancelAction = Abort
     End Enum
 
     Public Sub RaiseLogFileAccessErrorEvent(ByVal ErrorMessage As String, _

@@ -11,7 +11,7 @@ Namespace Analysis.EntityItems
 		''' Created up front because GetServerKeyValue reads its Address. Assigning Nothing to
 		''' ServerIpAddress makes GetKeyValue throw.
 		''' </summary>
-		Private _serverIpAddress As New IPAddress
+		Private _serverIpAddress As New Types.IPAddress
 		Private _numberOfHits As ULong
 		Private _inboundBytes As ULong
 		Private _outboundBytes As ULong
@@ -27,12 +27,12 @@ Namespace Analysis.EntityItems
 			End Set
 		End Property
 
-		Public Property ServerIpAddress() As IPAddress
+		Public Property ServerIpAddress() As Types.IPAddress
 			Get
 				Return Me._serverIpAddress
 			End Get
 
-			Set(ByVal Value As IPAddress)
+			Set(ByVal Value As Types.IPAddress)
 				Me._serverIpAddress = Value
 			End Set
 		End Property
