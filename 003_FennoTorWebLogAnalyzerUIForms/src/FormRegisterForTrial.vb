@@ -32,7 +32,7 @@ Public Class FormRegisterForTrial
     Private Sub ButtonOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonOK.Click
 
         'Verify that there is enough information in the info
-        If Me.UserControlRegistrationInformation1.CheckRegistrationInformation(True) = True Then
+        If Me.UserControlRegistrationInformation1.IsValid(True) = True Then
             ' Stored before the request, so after a failed attempt the property already holds the
             ' edited details.
             _currentUserRegistrationInformation = Me.UserControlRegistrationInformation1.GetRegistrationInformation

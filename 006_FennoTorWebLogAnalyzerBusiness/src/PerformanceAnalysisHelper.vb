@@ -532,7 +532,7 @@ Public Class PerformanceAnalysisHelper
 
                 ' Average processing time is the per-hit value. For example, 3 seconds over 12
                 ' hits gives 0.25.
-                rowData = GeneralHelper.GetArray(row.ServerName, row.ServerIpAddress, row.NumberOfHits, _
+                rowData = GeneralHelper.GetArray(row.ServerName, row.ServerIpAddress.Address, row.NumberOfHits, _
                     row.ProcessingTime / row.NumberOfHits, row.InboundBytes, row.OutboundBytes, rank)
 
                 If Not ThresholdDefinition Is Nothing AndAlso Not ThresholdDefinition.SelectedOptions Is Nothing Then

@@ -45,7 +45,7 @@ Namespace Rules
                     ' parse field into proper entry type
                     Select Case index
                         Case NcsaLogFileFormatFields.BytesSent
-                            Int32.TryParse(currentElement, thisEntry.ClientToServerBytes)
+                            Int32.TryParse(currentElement, thisEntry.SourceClientBytes)
                         Case NcsaLogFileFormatFields.DateTimeGMT ' handled separately by parsing both 
                             thisEntry.EntryDate = ParseDateTime(currentElement)
                         Case NcsaLogFileFormatFields.RemoteHostAddress

@@ -240,6 +240,7 @@ Namespace Rules
                             ' the method writes back into logentry after the call. Outputs left
                             ' unassigned keep their values.
                             ParseUserAgentInfo(sfieldvalue, logentry.BrowserTypeVersion, logentry.OperatingSystem)
+                            logentry.UserAgent = sfieldvalue
 
                         Case LogFileField.ServerPort
                             logentry.ServerPort = sfieldvalue

@@ -57,7 +57,7 @@ Public Class FormAddLicenseKey
 
    Private Sub WizardPageCustomerInfo_CloseFromNext(ByVal sender As Object, ByVal e As FennoTor.Foundation.UI.Forms.UserControls.PageEventArgs) Handles WizardPageCustomerInfo.CloseFromNext
 
-      If UserControlRegistrationInfo1.ValidateFields(True) = False Then
+      If UserControlRegistrationInfo1.IsValid(True) = False Then
          ' Pointing e.Page at the current page keeps the wizard here until the fields validate.
          e.Page = WizardPageCustomerInfo
       End If
