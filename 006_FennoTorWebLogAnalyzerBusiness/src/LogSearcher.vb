@@ -108,21 +108,22 @@ Public Class LogSearcher
             If lastEntryDateTime = DateTime.MinValue Then lastEntryDateTime = entry.EntryDate
 
             If recordMatchesFilter Then
+                ' The timeout sweep runs only when a timeout is configured, and at most once
+                ' per 10 minutes of log time. Example: after a sweep at 09:00, a record at
+                ' 09:09 skips it and one at 09:10 triggers it. Only records that pass the
+                ' filter can trigger it. It runs before the record is placed, so a
+                ' record after the timeout does not join the session that has just ended.
+                If Proj.SessionIdentification.SessionTimeOutMinutes > 0 AndAlso lastEntryDateTime <> DateTime.MinValue _
+                  AndAlso lastEntryDateTime.AddMinutes(10) <= entry.EntryDate Then
+                    CheckForExpiredSessions(OpenHits, entry.EntryDate, aryReturn, SearchCriteria, Proj, CollectionType, False, aryIncompleteHits, entry.EntryDate)
+                    lastEntryDateTime = entry.EntryDate
+                End If
+
                 'If we are returning only web pages (default) check to see if this entry is a web page
                 If (Not IncludeOnlyWebPages) OrElse LogHelperNew.IsWebPage(entry, Proj.FileTypeDefinitions) Then
                     ' The return value is not needed here. FindHitCollection records the hit
                     ' in OpenHits or in aryIncompleteHits.
                     Dim currentProcessingHit As HitCollection = FindHitCollection(Proj, OpenHits, entry, CollectionType, SearchCriteria, aryReturn, aryIncompleteHits)
-                End If
-
-                ' The timeout sweep runs only when a timeout is configured, and at most once
-                ' per 10 minutes of log time. Example: after a sweep at 09:00, a record at
-                ' 09:09 skips it and one at 09:10 triggers it. Only records that pass the
-                ' filter can trigger it.
-                If Proj.SessionIdentification.SessionTimeOutMinutes > 0 AndAlso lastEntryDateTime <> DateTime.MinValue _
-                  AndAlso lastEntryDateTime.AddMinutes(10) <= entry.EntryDate Then
-                    CheckForExpiredSessions(OpenHits, entry.EntryDate, aryReturn, SearchCriteria, Proj, CollectionType, False, aryIncompleteHits, entry.EntryDate)
-                    lastEntryDateTime = entry.EntryDate
                 End If
             End If
 
@@ -537,8 +538,9 @@ Public Class LogSearcher
                 If SessionId Is Nothing Then SessionId = "n/a"
                 currentHitCollection = New HitCollection(CollectionType, SessionId)
                 currentHitCollection.AddHit(Entry)
-                'Add the hit to list of open hits
-                inProgressHitCollections(inProgressHitCollections.Count) = currentHitCollection
+                ' A single hit is complete at once, so it is evaluated here rather than kept
+                ' open: a sweep would find it again and add it a second time.
+                EvaluateMatchCriteria(currentHitCollection, SuccessfulHits, SearchCriteria, Proj, CollectionType)
             Case LogSearchType.Session, LogSearchType.Transaction
                 ' The comparison is case-sensitive. A Nothing SessionId does not equal the
                 ' marker, so it enters this branch and is skipped by the next check.
@@ -748,6 +750,10 @@ Public Class LogSearcher
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) > 0)
             Case ComparisonCondition.Is_Less_Than
                 ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) < 0)
+            Case ComparisonCondition.Is_Greater_Than_Or_Equal
+                ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) >= 0)
+            Case ComparisonCondition.Is_Less_Than_Or_Equal
+                ReturnValue = (CompareObjects(HitValues(0), ComparisonValue, ComparisonDataType) <= 0)
             Case ComparisonCondition.In_List
                 ReturnValue = CompareInList(HitValues, ComparisonValue)
             Case ComparisonCondition.Ends_With
@@ -762,6 +768,8 @@ Public Class LogSearcher
                 ' True whenever the hit value is not Nothing; the configured values are
                 ' ignored.
                 ReturnValue = Not ComparisonValue Is Nothing
+            Case ComparisonCondition.Is_Null
+                ReturnValue = ComparisonValue Is Nothing
         End Select
         Return ReturnValue
     End Function
@@ -897,7 +905,9 @@ Public Class LogSearcher
             Case ComparisonDataItem.Server_IP_Address
                 ComparisonDataValue = Hit.ServerIPAddress.Address
             Case ComparisonDataItem.Server_Name
-                ComparisonDataValue = Hit.ObjectName
+                ComparisonDataValue = Hit.ServerComputerName
+            Case ComparisonDataItem.URI_Stem
+                ComparisonDataValue = Hit.UriStem
             Case ComparisonDataItem.Hit_Date
                 ComparisonDataValue = Hit.EntryDate
             Case ComparisonDataItem.Hit_Date_And_Time

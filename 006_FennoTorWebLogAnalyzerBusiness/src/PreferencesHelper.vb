@@ -226,6 +226,8 @@ Public Class PreferencesHelper
         NewPreferences.LogFilePath = PreviousPreferences.LogFilePath
         NewPreferences.ExportFilePath = PreviousPreferences.ExportFilePath
         NewPreferences.ProjectFilePath = PreviousPreferences.ProjectFilePath
+        NewPreferences.LastSearchIncludeOnlyWebPages = PreviousPreferences.LastSearchIncludeOnlyWebPages
+        NewPreferences.DoNotShowMessageWhenProjectConverted = PreviousPreferences.DoNotShowMessageWhenProjectConverted
         Return NewPreferences
 
     End Function
@@ -248,6 +250,8 @@ Public Class PreferencesHelper
         PreferencesToSave.LogFilePath = CurrentPreferences.LogFilePath
         PreferencesToSave.ProjectFilePath = CurrentPreferences.ProjectFilePath
         PreferencesToSave.ExportFilePath = CurrentPreferences.ExportFilePath
+        PreferencesToSave.LastSearchIncludeOnlyWebPages = CurrentPreferences.LastSearchIncludeOnlyWebPages
+        PreferencesToSave.DoNotShowMessageWhenProjectConverted = CurrentPreferences.DoNotShowMessageWhenProjectConverted
         Return PreferencesToSave
 
     End Function

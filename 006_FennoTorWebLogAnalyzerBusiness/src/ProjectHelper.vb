@@ -82,9 +82,7 @@ Public Module ProjectHelper
                 LoadedProject.VisitorId = New ValueSelection
                 LoadedProject.VisitorId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 LoadedProject.VisitorId.KeyValue = LoadedProject.VisitorIdentification.KeyValue
-                ' Clearing SessionIdentification here means the V-02 step below finds nothing
-                ' to convert for this project.
-                LoadedProject.SessionIdentification = Nothing
+                LoadedProject.VisitorIdentification = Nothing
                 BytesConvested = True
             End If
         End If

@@ -10,6 +10,7 @@ Public Class TreeView
     Private ReadOnly _selectedNodes As NodesCollection
     Private _selectionMode As TreeViewSelectionMode = TreeViewSelectionMode.SingleSelect
     Private _selectionBackColor As Color = SystemColors.Highlight
+    Private _ctrlDown As Boolean
 
     Public Sub New()
         _selectedNodes = New NodesCollection(Me)
@@ -79,8 +80,24 @@ Public Class TreeView
         MyBase.OnAfterSelect(e)
     End Sub
 
+    ' Mono forgets Control.ModifierKeys when a mouse button goes down, so the tree also follows the Ctrl key.
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        _ctrlDown = e.Control
+        MyBase.OnKeyDown(e)
+    End Sub
+
+    Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs)
+        _ctrlDown = e.Control AndAlso e.KeyCode <> Keys.ControlKey
+        MyBase.OnKeyUp(e)
+    End Sub
+
+    Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+        _ctrlDown = False
+        MyBase.OnLostFocus(e)
+    End Sub
+
     Private Function IsMultiSelectClick() As Boolean
-        Return _selectionMode <> TreeViewSelectionMode.SingleSelect AndAlso (Control.ModifierKeys And Keys.Control) = Keys.Control
+        Return _selectionMode <> TreeViewSelectionMode.SingleSelect AndAlso (_ctrlDown OrElse (Control.ModifierKeys And Keys.Control) = Keys.Control)
     End Function
 
     Private Function FitsSelection(ByVal node As TreeNode) As Boolean

@@ -52,6 +52,8 @@ Namespace VersionedClasses
     Public LogFilePath As String
     Public ProjectFilePath As String
     Public ExportFilePath As String
+    Public LastSearchIncludeOnlyWebPages As Boolean = True
+    Public DoNotShowMessageWhenProjectConverted As Boolean
 
 
   End Class

@@ -11,7 +11,7 @@ Namespace Windows.UI.Forms.UserControls
             If String.IsNullOrEmpty(Html) Then Return
 
             Dim text As String = Regex.Replace(Html, "\s+", " ")
-            text = Regex.Replace(text, "<br\s*/?>|</?li\b[^>]*>", vbLf, RegexOptions.IgnoreCase)
+            text = Regex.Replace(text, "<br\s*/?>|<li\b[^>]*>", vbLf, RegexOptions.IgnoreCase)
             text = Regex.Replace(text, "</?(p|div|h[1-6])\b[^>]*>", vbLf & vbLf, RegexOptions.IgnoreCase)
             text = Regex.Replace(text, "<[^>]*>", String.Empty)
             text = System.Net.WebUtility.HtmlDecode(text)
