@@ -20,10 +20,10 @@ End Class
 Public Class AnalysisTests
     Implements IDisposable
 
-    Private Const Fields As String = "#Fields: date time s-ip cs-method cs-uri-stem cs-uri-query c-ip cs(User-Agent) cs(Cookie) cs(Referer) sc-status sc-bytes cs-bytes time-taken s-computername"
-    Private Const IE As String = "192.168.1.5 Mozilla/4.0+(compatible;+MSIE+7.0;+Windows+NT+5.1)"
-    Private Const FF As String = "192.168.1.6 Mozilla/5.0+(Windows;+U;+Windows+NT+6.0;+en-US)+Gecko/20090624+Firefox/3.5"
-    Private Const Site As String = "http://www.example.com/"
+    Friend Const Fields As String = "#Fields: date time s-ip cs-method cs-uri-stem cs-uri-query c-ip cs(User-Agent) cs(Cookie) cs(Referer) sc-status sc-bytes cs-bytes time-taken s-computername"
+    Friend Const IE As String = "192.168.1.5 Mozilla/4.0+(compatible;+MSIE+7.0;+Windows+NT+5.1)"
+    Friend Const FF As String = "192.168.1.6 Mozilla/5.0+(Windows;+U;+Windows+NT+6.0;+en-US)+Gecko/20090624+Firefox/3.5"
+    Friend Const Site As String = "http://www.example.com/"
 
     Private ReadOnly _dir As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
     Private ReadOnly _project As Project = ProjectHelper.GetDefaultProject(ProjectTemplateType.ASP_NET_Web_Appliation, Nothing)
@@ -52,7 +52,7 @@ Public Class AnalysisTests
         IO.Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared Function Hit(ByVal at As String, ByVal uri As String, ByVal client As String, ByVal session As String, ByVal referrer As String,
+    Friend Shared Function Hit(ByVal at As String, ByVal uri As String, ByVal client As String, ByVal session As String, ByVal referrer As String,
                                 ByVal status As Integer, ByVal scBytes As Integer, ByVal csBytes As Integer, ByVal timeTaken As Integer,
                                 Optional ByVal method As String = "GET") As String
         Return String.Format("{0} 10.0.0.1 {1} {2} - {3} ASP.NET_SessionId={4} {5} {6} {7} {8} {9} WEB1", at, method, uri, client, session, referrer, status, scBytes, csBytes, timeTaken)

@@ -47,11 +47,11 @@ Public Class SearchTests
         IO.Directory.Delete(_dir, True)
     End Sub
 
-    Private Shared Function Spec(ByVal field As ComparisonDataItem, ByVal key As String, ByVal condition As ComparisonCondition, ByVal ParamArray values As String()) As ConditionSpecification
+    Friend Shared Function Spec(ByVal field As ComparisonDataItem, ByVal key As String, ByVal condition As ComparisonCondition, ByVal ParamArray values As String()) As ConditionSpecification
         Return New ConditionSpecification With {.FieldValue = New ValueSelection With {.ValueField = field, .KeyValue = key}, .ConditionType = condition, .ComparisonValues = values}
     End Function
 
-    Private Shared Function Group(ByVal op As ConditionGroupOperator, ByVal ParamArray specs As ConditionSpecification()) As ConditionSet
+    Friend Shared Function Group(ByVal op As ConditionGroupOperator, ByVal ParamArray specs As ConditionSpecification()) As ConditionSet
         Return New ConditionSet With {.Operator = op, .Specification = specs}
     End Function
 

@@ -36,12 +36,16 @@ Public Module SharedTestSupport
     ''' <summary>
     ''' Points Environment.SpecialFolder.ApplicationData (under Mono: $XDG_CONFIG_HOME, read at each call) at a
     ''' temporary folder for the rest of the test process, so that no test writes a real user's preferences.
-    ''' Gives back the program's own folder in it.
+    ''' Gives back the program's own folder in it. The desktop folder named there (user-dirs.dirs) is made too: Mono's
+    ''' file dialogs fall back to it (when the last folder they used is gone) and refuse to save from a folder that
+    ''' does not exist.
     ''' </summary>
     Public Function UseTempApplicationData() As String
         If _applicationData Is Nothing Then
             _applicationData = TempFolder()
             Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", _applicationData)
+            Dim desktop As String = IO.Directory.CreateDirectory(IO.Path.Combine(_applicationData, "Desktop")).FullName
+            IO.File.WriteAllText(IO.Path.Combine(_applicationData, "user-dirs.dirs"), "XDG_DESKTOP_DIR=""" & desktop & """" & vbLf)
         End If
         Return IO.Path.Combine(_applicationData, "WebLogAnalyzer")
     End Function

@@ -1,6 +1,9 @@
 Imports System.Linq
 Imports System.Reflection
 
+' Forms, the program-wide events and the preferences folder are shared by the whole test process: one test at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Answers the modal dialogs (message boxes and forms shown with ShowDialog) that the code under test opens,
 ''' in order, and records what each one said. An answer is a button caption ("OK", "Yes", "No", "Cancel", ...)

@@ -89,7 +89,7 @@ Public Class FormAnalysisReportViewer
         Dim extension As String = Nothing
 
 
-        StandardDialogs.GetSingleFilePathFromDialog("Save Adobe Acrobat File (PDF)...", Me, Types.Enumerations.FileAccessType.fa_Write, Nothing, "*.pdf", "Portable Document Format (*.pdf)|*.pdf", SaveFileName)
+        If Not StandardDialogs.GetSingleFilePathFromDialog("Save Adobe Acrobat File (PDF)...", Me, Types.Enumerations.FileAccessType.fa_Write, Nothing, "*.pdf", "Portable Document Format (*.pdf)|*.pdf", SaveFileName) Then Exit Sub
         ' Renders the whole local report, including subreports, as a single PDF byte array.
         bytes = ReportViewer1.LocalReport.Render("PDF", Nothing, mimeType, encoding, extension, streamIds, warnings)
         ' FileMode.Create overwrites an existing file of the same name.

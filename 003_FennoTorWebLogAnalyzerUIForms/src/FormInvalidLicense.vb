@@ -54,6 +54,7 @@ Public Class FormInvalidLicense
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
+        form.Dispose()
     End Sub
 
     Private Sub SetUpControlsBasedOnLicenseStatus()

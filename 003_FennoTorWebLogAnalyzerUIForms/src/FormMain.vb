@@ -767,6 +767,8 @@ Public Class FormMain
                     ' The path is stored only after SaveProject returns, so a failed save
                     ' keeps the old path.
                     _currentProject.ProjectFilePath = strLocalProjectFilePath
+                Else
+                    Return
                 End If
             Else
                 ProjectHelper.SaveProject(_currentProject, strLocalProjectFilePath)
@@ -775,6 +777,7 @@ Public Class FormMain
             'save path in MRU List
             _currentPreferences.MostRecentlyUsedFiles.Add(strLocalProjectFilePath)
             UpdateWindowTitle()
+            InitializeMRUList()
 
         Catch exP As Exception
 

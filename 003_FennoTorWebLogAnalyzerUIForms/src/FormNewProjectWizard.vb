@@ -20,8 +20,7 @@ Public Class FormNewProjectWizard
     End Property
 
     ''' <summary>
-    ''' Must be set before OK for the import and template options, since ReportDefinitions is read
-    ''' from it.
+    ''' Must be set before OK, since every option reads ReportDefinitions from it.
     ''' </summary>
     Public Property Preferences() As UserPreferences
         Get
@@ -96,7 +95,7 @@ Public Class FormNewProjectWizard
         Dim ProjectTemplate As ProjectTemplateType
 
         If RadioButtonBlankProject.Checked Then
-            _newProject = New Project
+            _newProject = New Project With {.ReportDefinitions = Preferences.ReportDefinitions.Duplicate}
             Return True
         ElseIf RadioButtonImportExistingProject.Checked Then
             ' ByRef writes _newProject even on failure, when it may be Nothing.
@@ -128,8 +127,9 @@ Public Class FormNewProjectWizard
     Private Sub SetUpForm()
         PopulateProjectTemplates()
         ' Templates are loaded first, then all options start unchecked so the user must choose
-        ' one.
+        ' one; the first focus goes to OK, as a focused option button would check itself.
         ClearSelections()
+        ActiveControl = ButtonOK
     End Sub
 
     Private Sub ClearSelections()
@@ -153,7 +153,11 @@ Public Class FormNewProjectWizard
 
         ' Returns False when the user cancels, and no message is shown then.
         If StandardDialogs.GetProjectFilePathFromDialog(Me, FileAccessType.ForReading, ProjectPath) Then
-            Prj = ProjectHelper.OpenProject(ProjectPath, Preferences.ReportDefinitions)
+            Try
+                Prj = ProjectHelper.OpenProject(ProjectPath, Preferences.ReportDefinitions)
+            Catch ex As Exception
+                Prj = Nothing
+            End Try
             If Prj Is Nothing Then
                 MsgBox("Unable to open project file. It may be out of date, " & Environment.NewLine & "or you may not have access to view the project file.", MsgBoxStyle.Exclamation, "Access Error")
                 Return False

@@ -285,7 +285,7 @@ Public Class FormProjectEditor
     End Sub
     Private Sub PopulateFilterTab()
         If Not _currentProject.Filter Is Nothing Then
-            Me.UserControlEditSearchCriteriaFilter.SearchCriteria = _currentProject.Filter.FilterConditionset
+            Me.UserControlEditSearchCriteriaFilter.SearchCriteria = _currentProject.Filter.FilterConditionset.Duplicate
             Me.UserControlEditSearchCriteriaFilter.SetUpFormControls()
 
             If _currentProject.Filter.ExcludeItemsThatMatchFilter Then
@@ -399,7 +399,7 @@ Public Class FormProjectEditor
     Private Function ProjectInformationUpdated() As Boolean
 
         ProjectInformationUpdated = False
-        If Not (Me._currentProject.ReportDefinitions.Equals(UserControlSelectReportOptions1.ReportDefinitions) AndAlso ListBoxValuesMatchArraylist(Me.ListBoxSelectedLogFiles.Items, Me._currentProject.LogFileNames)) Then
+        If Not (Object.Equals(Me._currentProject.ReportDefinitions, UserControlSelectReportOptions1.ReportDefinitions) AndAlso ListBoxValuesMatchArraylist(Me.ListBoxSelectedLogFiles.Items, Me._currentProject.LogFileNames)) Then
             ProjectInformationUpdated = True
         End If
 

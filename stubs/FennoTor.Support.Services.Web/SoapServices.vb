@@ -3,7 +3,8 @@
 ' - .../LicenseManager.asmx (licence server): ActivateLicense and GetEvaluationKey always refuse
 '   (Success False, with a message).
 ' - .../SupportManager.asmx (a small working replacement): CheckForUpdates compares the version it is sent
-'   with the newest version kept for the product in the versions file; ReportApplicationException stores
+'   (its numeric part: a build's product version may carry a suffix, e.g. "1.0.0+<commit>") with the newest
+'   version kept for the product in the versions file; ReportApplicationException stores
 '   each report as a file in the report folder and answers success.
 
 Public Class SoapServices
@@ -126,7 +127,7 @@ Public Class SoapServices
             result.Add(New XElement(XName.Get("Success", SupportNs), "false"), _
                        New XElement(XName.Get("ErrorMessage", SupportNs), "No version is kept for the product '" & ProductName & "'."), _
                        New XElement(XName.Get("IsUpdateAvailable", SupportNs), "false"))
-        ElseIf New Version(CurrentVersion) < New Version(kept(1)) Then
+        ElseIf New Version(Text.RegularExpressions.Regex.Match(CurrentVersion, "^\d+(\.\d+)+").Value) < New Version(kept(1)) Then
             result.Add(New XElement(XName.Get("Success", SupportNs), "true"), _
                        New XElement(XName.Get("IsUpdateAvailable", SupportNs), "true"), _
                        New XElement(XName.Get("NewestVersionAvailable", SupportNs), kept(1)), _

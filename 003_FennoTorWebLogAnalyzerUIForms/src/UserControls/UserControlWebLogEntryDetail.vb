@@ -54,12 +54,12 @@ Public Class UserControlWebLogEntryDetail
 
             'Add each URI query parameter:
             For Each UriQuery In Value.UriQueryValues.Keys
-                AddDataItemToRow("URL Parameter: " & UriQuery, Value.UriQueryValues(UriQuery))
+                AddDataItemToRow("URL Parameter: " & UriQuery, CStr(Value.UriQueryValues(UriQuery)))
             Next UriQuery
 
             'Add the cookie values:
             For Each CookieName In Value.Cookies.Keys
-                AddDataItemToRow("Cookie: " & CookieName, Value.Cookies(CookieName))
+                AddDataItemToRow("Cookie: " & CookieName, CStr(Value.Cookies(CookieName)))
             Next CookieName
 
         End If

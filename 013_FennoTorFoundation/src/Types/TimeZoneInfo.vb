@@ -33,6 +33,8 @@ Namespace Types
             For Each zone As Global.System.TimeZoneInfo In Global.System.TimeZoneInfo.GetSystemTimeZones
                 zones.Add(New TimeZoneInfo(zone))
             Next
+            ' Mono leaves the machine's own zone out of the list when it is one such as Etc/UTC.
+            If Not zones.Exists(Function(z) z._zone.Id = Global.System.TimeZoneInfo.Local.Id) Then zones.Add(CurrentTimeZone)
             Return zones.ToArray
         End Function
 

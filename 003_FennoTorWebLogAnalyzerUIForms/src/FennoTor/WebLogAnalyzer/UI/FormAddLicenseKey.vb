@@ -26,7 +26,7 @@ Public Class FormAddLicenseKey
       InitializeComponent()
 
       _currentUserRegistrationInformation = UserRegInfo
-      UserControlRegistrationInfo1.SetRegistrationInformation(UserRegInfo)
+      If UserRegInfo IsNot Nothing Then UserControlRegistrationInfo1.SetRegistrationInformation(UserRegInfo)
       ' Add any initialization after the InitializeComponent() call.
 
    End Sub
