@@ -468,11 +468,16 @@ Public Class ProjectWindowTests
         d.Dispose()
         Assert.False(alert.Checked OrElse alert.Enabled)
 
-        CallMethod(_main, "FormMain_Closing", Nothing, New ComponentModel.CancelEventArgs())
-        Dim saved As UserPreferences = PreferencesHelper.LoadUserPreferences()
-        Assert.True(saved.AutomatiallyOpenLastUsedFile AndAlso saved.DoNotCheckForUpdates AndAlso saved.DoNotShowMessageWhenProjectConverted)
-        Assert.False(saved.DoNotNotifyUntilNewVersionAvailable)
-        Assert.Equal(25, saved.ReportDefinitions.ReportDefinitions(1).ThresholdValue)
+        Dim folder As String = UseTempApplicationData()
+        Try
+            CallMethod(_main, "FormMain_Closing", Nothing, New ComponentModel.CancelEventArgs())
+            Dim saved As UserPreferences = PreferencesHelper.LoadUserPreferences()
+            Assert.True(saved.AutomatiallyOpenLastUsedFile AndAlso saved.DoNotCheckForUpdates AndAlso saved.DoNotShowMessageWhenProjectConverted)
+            Assert.False(saved.DoNotNotifyUntilNewVersionAvailable)
+            Assert.Equal(25, saved.ReportDefinitions.ReportDefinitions(1).ThresholdValue)
+        Finally
+            IO.Directory.Delete(folder, True)
+        End Try
     End Sub
 
     ' J12: a transaction is renamed only to a name that is given and not taken; it keeps its place in the list.

@@ -54,7 +54,6 @@ Public Class FormInvalidLicense
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
-        form.Dispose()
     End Sub
 
     Private Sub SetUpControlsBasedOnLicenseStatus()

@@ -20,9 +20,11 @@ Public Class UnhandledExceptionManager
     ''' <summary>
     ''' Hooks the unhandled exceptions of the application domain and, unless ConsoleApp is True,
     ''' those of the Windows Forms threads (Application.ThreadException). Call it before the first
-    ''' form is created.
+    ''' form is created. Hooking again replaces the earlier hooks, so each exception is shown once.
     ''' </summary>
     Public Shared Sub [AddHandler](ByVal ConsoleApp As Boolean)
+        RemoveHandler Application.ThreadException, AddressOf OnThreadException
+        RemoveHandler AppDomain.CurrentDomain.UnhandledException, AddressOf OnUnhandledException
         If Not ConsoleApp Then
             AddHandler Application.ThreadException, AddressOf OnThreadException
         End If
