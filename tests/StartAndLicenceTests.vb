@@ -126,7 +126,7 @@ Public Class StartAndLicenceTests
         Using program As Process = Process.Start(start)
             Try
                 Dim deadline As Date = Date.Now.AddSeconds(60)
-                Do Until WindowNames().Contains("Validating License...") OrElse program.HasExited OrElse Date.Now > deadline
+                Do Until (WindowNames().Contains("Validating License...") AndAlso WindowNames().Contains("FennoTor Log Detective - Untitled")) OrElse program.HasExited OrElse Date.Now > deadline
                     Threading.Thread.Sleep(500)
                 Loop
                 Dim names As List(Of String) = WindowNames()
