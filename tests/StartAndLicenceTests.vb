@@ -173,6 +173,7 @@ Public Class StartAndLicenceTests
         Dim services As SoapServices = Nothing
         Dim baseUrl As String = StartServices(TempFolder(), services)
         Dim folder As String = UseTempApplicationData()
+        If IO.File.Exists(IO.Path.Combine(folder, "RegInfo.xml")) Then IO.File.Delete(IO.Path.Combine(folder, "RegInfo.xml"))
         Try
             PointAgent(GetType(LicenseManagerServiceAgent), New Global.LicenseManager.LicenseManager With {.Url = baseUrl & "LicenseManager.asmx"})
             Using d As New ModalDialogs(
