@@ -28,14 +28,13 @@ Public Class HelpMenuTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _main.Dispose()
-        ThrowLaterFailure()
     End Sub
 
     <Fact>
     Public Sub AboutShowsVersionLicenceAndSystemInformation()
         Dim product As String = Nothing, system As String = Nothing, throwShown As Boolean = True
         Using d As New ModalDialogs(
-            Later(Sub(f)
+            New Action(Of Form)(Sub(f)
                       product = DirectCast(GetField(f, "RichTextBoxProductInformation"), RichTextBox).Text
                       throwShown = DirectCast(GetField(f, "ButtonGenerateException"), Button).Visible
                       ModalDialogs.Click(f, "System Information")
@@ -120,7 +119,7 @@ Public Class HelpMenuTests
             PointAgent(GetType(SupportManagerServiceAgent), New Global.SupportManager.SupportManager With {.Url = baseUrl & "SupportManager.asmx"})
             configuredEnvironment = SetAppSetting("Environment", "Local")
             Using d As New ModalDialogs(
-                Later(Sub(f)
+                New Action(Of Form)(Sub(f)
                           Try
                               ModalDialogs.Click(f, "Throw Exception")
                           Catch ex As OverflowException

@@ -116,13 +116,13 @@ Public Class ProjectWindowTests
     Public Sub NewProjectFromATemplateOpensTheEditorFilledIn()
         Project(_main).DirtyFlag = True
         Dim shown As String() = Nothing
-        Using d As New ModalDialogs(Later(Sub(f)
+        Using d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                               Press(f, "ButtonOK")
                                               Ctl(Of RadioButton)(f, "RadioButtonUseTemplate").Checked = True
                                               Pick(f, "ComboBoxProjectTemplate", "ASP NET Web Appliation")
                                               Press(f, "ButtonOK")
                                           End Sub), "OK",
-                                    Later(Sub(f)
+                                    New Action(Of Form)(Sub(f)
                                               shown = {Ctl(Of TextBox)(f, "TextBoxSessionTimeOutMins").Text, Ctl(Of TextBox)(Ctl(Of Object)(f, "UserControlFieldValueSelectorSessionId"), "TextBoxKeyValue").Text,
                                                        CStr(Ctl(Of DataGridView)(Ctl(Of Object)(f, "UserControlFileExtensions1"), "DataGridView1").Rows(0).Cells(0).Value)}
                                               Pick(Ctl(Of Object)(f, "UserControlFieldIdentificationVisitorIdentification"), "ComboBoxFieldName", "Client IP Address")
@@ -148,12 +148,12 @@ Public Class ProjectWindowTests
         IO.File.WriteAllText(bad, "not a project")
         ProjectHelper.SaveProject(EditedProject(), good)
         Dim logs As String() = Nothing
-        Using d As New ModalDialogs(Later(Sub(f)
+        Using d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                               Ctl(Of RadioButton)(f, "RadioButtonImportExistingProject").Checked = True
                                               Press(f, "ButtonOK")
                                               Press(f, "ButtonOK")
                                           End Sub), OpenFile(bad), "OK", OpenFile(good),
-                                    Later(Sub(f)
+                                    New Action(Of Form)(Sub(f)
                                               logs = Ctl(Of ListBox)(f, "ListBoxSelectedLogFiles").Items.Cast(Of String).ToArray()
                                               Finish(f)
                                           End Sub))
@@ -167,11 +167,11 @@ Public Class ProjectWindowTests
 
         ' A blank project (the editor cancelled) still takes the preferences' report options.
         Dim reports As Integer
-        Using d As New ModalDialogs(Later(Sub(f)
+        Using d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                               Ctl(Of RadioButton)(f, "RadioButtonBlankProject").Checked = True
                                               Press(f, "ButtonOK")
                                           End Sub),
-                                    Later(Sub(f)
+                                    New Action(Of Form)(Sub(f)
                                               reports = Ctl(Of Object)(Ctl(Of Object)(f, "UserControlSelectReportOptions1"), "RepeaterReportOptions").ControlItems.Count
                                               Press(f, "ButtonCancel")
                                           End Sub), "No")
@@ -189,7 +189,7 @@ Public Class ProjectWindowTests
         IO.File.WriteAllText(second, "")
         IO.File.WriteAllText(third, "")
         Dim seen As New List(Of String)
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             seen.Add(Ctl(Of ComboBox)(f, "ComboBoxServerTimeZone").Text)
                                             Dim logs As ListBox = Ctl(Of ListBox)(f, "ListBoxSelectedLogFiles")
                                             Press(f, "ButtonAddLogFile")
@@ -243,7 +243,7 @@ Public Class ProjectWindowTests
     <Fact>
     Public Sub FileTypesRefuseBlankTypelessAndRepeatedPatterns()
         Dim tab As String = Nothing
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Dim types As Object = Ctl(Of Object)(f, "UserControlFileExtensions1")
                                             Dim grid As DataGridView = Ctl(Of DataGridView)(types, "DataGridView1")
                                             For Each row As String() In {New String() {Nothing, "Image"}, New String() {"*.htm", "Web Page"}, New String() {"*.php", Nothing}}
@@ -268,7 +268,7 @@ Public Class ProjectWindowTests
     <Fact>
     Public Sub SessionAndVisitorFieldsAreRequired()
         SetField(_main, "_currentProject", New Project)
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Dim session As Object = Ctl(Of Object)(f, "UserControlFieldValueSelectorSessionId")
                                             Press(f, "ButtonOK")
                                             Pick(session, "ComboBoxFieldName", "Cookie")
@@ -291,7 +291,7 @@ Public Class ProjectWindowTests
     <Fact>
     Public Sub CriteriaBuilderAddsEditsGroupsUngroupsAndRemovesConditions()
         Dim steps As New List(Of String)
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Pick(Ctl(Of Object)(f, "UserControlFieldIdentificationVisitorIdentification"), "ComboBoxFieldName", "Client IP Address")
                                             Dim transactions As Object = Ctl(Of Object)(f, "UserControlTransactionIdentification2")
                                             Press(transactions, "ButtonAddTransaction")
@@ -341,7 +341,7 @@ Public Class ProjectWindowTests
         Dim p As Project = EditedProject()
         p.EnableFilter = True
         Dim menu As String = Nothing
-        Dim inList As Action(Of Form) = Later(Sub(f)
+        Dim inList As Action(Of Form) = New Action(Of Form)(Sub(f)
                                                   Dim spec As Object = Ctl(Of Object)(f, "UserControlComparisonSpecification1")
                                                   Pick(Ctl(Of Object)(spec, "UserControlFieldValueSelector1"), "ComboBoxFieldName", "Object Name")
                                                   Pick(spec, "ComboBoxCondition", "In List")
@@ -352,7 +352,7 @@ Public Class ProjectWindowTests
                                                   Next
                                                   Press(f, "ButtonOK")
                                               End Sub)
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Press(Ctl(Of Object)(f, "UserControlEditSearchCriteriaFilter"), "ButtonAddSearchCriteria")
                                             Press(f, "ButtonCancel")
                                         End Sub), Condition("Object Name", "Contains", ".gif"))
@@ -360,7 +360,7 @@ Public Class ProjectWindowTests
         Assert.Null(p.Filter.FilterConditionset.Specification)
         Assert.False(p.DirtyFlag)
 
-        d = New ModalDialogs(Later(Sub(f)
+        d = New ModalDialogs(New Action(Of Form)(Sub(f)
                                        Dim criteria As Object = Ctl(Of Object)(f, "UserControlEditSearchCriteriaFilter")
                                        Press(criteria, "ButtonAddSearchCriteria")
                                        Dim view As Object = Ctl(Of Object)(criteria, "UserControlViewSearchCriteria1")
@@ -447,12 +447,12 @@ Public Class ProjectWindowTests
     <Fact>
     Public Sub PreferencesAreKeptAndSavedOnExit()
         Dim alert As CheckBox = Nothing
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Ctl(Of CheckBox)(f, "CheckBoxOpenLastProjectOnStartup").Checked = True
                                             Ctl(Of CheckBox)(f, "CheckBoxDoNotShowConvertMessage").Checked = True
                                             Press(f, "ButtonCancel")
                                         End Sub),
-                                  Later(Sub(f)
+                                  New Action(Of Form)(Sub(f)
                                             alert = Ctl(Of CheckBox)(f, "CheckBoxAlertOnlyIfNewerUpdateFound")
                                             alert.Checked = True
                                             Ctl(Of CheckBox)(f, "CheckBoxOpenLastProjectOnStartup").Checked = True
@@ -484,13 +484,13 @@ Public Class ProjectWindowTests
     <Fact>
     Public Sub TransactionsAreRenamedToFreeNamesOnly()
         Dim names As String() = Nothing
-        Dim rename As Func(Of String(), Action(Of Form)) = Function(typed) Later(Sub(f)
+        Dim rename As Func(Of String(), Action(Of Form)) = Function(typed) New Action(Of Form)(Sub(f)
                                                                                     For Each name As String In typed
                                                                                         Ctl(Of TextBox)(f, "TextBoxTextItem").Text = name
                                                                                         Press(f, "ButtonOK")
                                                                                     Next
                                                                                 End Sub)
-        Dim d As New ModalDialogs(Later(Sub(f)
+        Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
                                             Dim transactions As Object = Ctl(Of Object)(f, "UserControlTransactionIdentification2")
                                             Press(transactions, "ButtonAddTransaction")
                                             Press(transactions, "ButtonAddTransaction")

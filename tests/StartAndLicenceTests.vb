@@ -25,33 +25,6 @@ Public Module StartAndHelpSupport
         readOnlyFlag.SetValue(settings, True, Nothing)
     End Function
 
-    ''' <summary>
-    ''' An answer that works its dialog once the answering tick has ended, so that the next ticks can answer the
-    ''' dialogs it opens.
-    ''' </summary>
-    Public Function Later(ByVal work As Action(Of Form)) As Action(Of Form)
-        Return Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
-                                                          Try
-                                                              work(f)
-                                                          Catch ex As Exception
-                                                              If LaterFailure Is Nothing Then LaterFailure = ex
-                                                              f.Close()
-                                                          End Try
-                                                      End Sub))
-    End Function
-
-    ''' <summary>
-    ''' The first exception of a Later answer (which closes its dialog rather than leave the test waiting); the test
-    ''' classes raise it when the test ends.
-    ''' </summary>
-    Public LaterFailure As Exception
-
-    Public Sub ThrowLaterFailure()
-        Dim failure As Exception = LaterFailure
-        LaterFailure = Nothing
-        If failure IsNot Nothing Then Throw New InvalidOperationException("A dialog's answer failed: " & failure.Message, failure)
-    End Sub
-
     ''' <summary>Clicks a link label as the user does.</summary>
     Public Sub ClickLink(ByVal form As Form, ByVal name As String)
         Dim link As LinkLabel = DirectCast(GetField(form, name), LinkLabel)
@@ -108,11 +81,6 @@ End Module
 ' wizard, Buy Now and Exit, as FormMain.ValidateLicense shows FormInvalidLicense (no key: LicenseStatus.Invalid).
 <Collection("StartAndHelp")>
 Public Class StartAndLicenceTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        ThrowLaterFailure()
-    End Sub
 
     ' The built program, started as the README starts it (with its own application data folder): ModuleMain runs
     ' FormMain, the preferences load (and are written on first use), and the licence check shows the licence dialog
@@ -149,12 +117,12 @@ Public Class StartAndLicenceTests
     Public Sub TrialKeyIsRefusedAndExitAborts()
         Dim shownText As String = Nothing
         Using d As New ModalDialogs(
-            Later(Sub(f)
+            New Action(Of Form)(Sub(f)
                       shownText = DirectCast(GetField(f, "RichTextBox1"), RichTextBox).Text
                       ModalDialogs.Click(f, "Activate Trial License Key")
                       ModalDialogs.Click(f, "Exit")
                   End Sub),
-            Later(Sub(f)
+            New Action(Of Form)(Sub(f)
                       DirectCast(GetField(f, "MaskedTextBoxLicenseKey"), Control).Text = "ABCDE-FGHIJ-KLMNO-PQRST-UVWXY-ZABCD-EFGHI-JKLMN-OPQRST"
                       ModalDialogs.Click(f, "OK")
                       ModalDialogs.Click(f, "Cancel")
@@ -177,11 +145,11 @@ Public Class StartAndLicenceTests
         Try
             PointAgent(GetType(LicenseManagerServiceAgent), New Global.LicenseManager.LicenseManager With {.Url = baseUrl & "LicenseManager.asmx"})
             Using d As New ModalDialogs(
-                Later(Sub(f)
+                New Action(Of Form)(Sub(f)
                           ClickLink(f, "LinkLabelRequestTrial")
                           ModalDialogs.Click(f, "Exit")
                       End Sub),
-                Later(Sub(f)
+                New Action(Of Form)(Sub(f)
                           Dim info As Object = GetField(f, "UserControlRegistrationInformation1")
                           ModalDialogs.Click(f, "OK")
                           DirectCast(GetField(info, "TextBoxCompanyName"), TextBox).Text = "Shop Ltd"
@@ -216,11 +184,11 @@ Public Class StartAndLicenceTests
         Try
             PointAgent(GetType(LicenseManagerServiceAgent), New Global.LicenseManager.LicenseManager With {.Url = baseUrl & "LicenseManager.asmx"})
             Using d As New ModalDialogs(
-                Later(Sub(f)
+                New Action(Of Form)(Sub(f)
                           ModalDialogs.Click(f, "Activate Permanent License Key")
                           ModalDialogs.Click(f, "Exit")
                       End Sub),
-                Later(Sub(f)
+                New Action(Of Form)(Sub(f)
                           Dim wizard As FennoTor.Foundation.UI.Forms.UserControls.Wizard = DirectCast(GetField(f, "Wizard1"), FennoTor.Foundation.UI.Forms.UserControls.Wizard)
                           Dim info As Object = GetField(f, "UserControlRegistrationInfo1")
                           ModalDialogs.Click(f, "Next >")

@@ -7,7 +7,9 @@ Imports System.Reflection
 ''' <summary>
 ''' Answers the modal dialogs (message boxes and forms shown with ShowDialog) that the code under test opens,
 ''' in order, and records what each one said. An answer is a button caption ("OK", "Yes", "No", "Cancel", ...)
-''' or an Action(Of Form) that works the dialog itself (and closes it).
+''' or an Action(Of Form) that works the dialog itself (and closes it). Each answer runs once the answering tick has
+''' ended, so that the next ticks can answer the dialogs it opens; one that fails closes its dialog, and Dispose raises
+''' the first such failure.
 ''' </summary>
 Public NotInheritable Class ModalDialogs
     Implements IDisposable
@@ -16,6 +18,7 @@ Public NotInheritable Class ModalDialogs
     Private ReadOnly _answers As New Queue(Of Object)
     Private ReadOnly _handled As New HashSet(Of Form)
     Private ReadOnly _timer As New Timer With {.Interval = 150}
+    Private _failure As Exception
 
     Public Sub New(ParamArray answers() As Object)
         For Each answer As Object In answers
@@ -35,13 +38,22 @@ Public NotInheritable Class ModalDialogs
             Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Shown.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
             Dim answer As Object = If(_answers.Count > 0, _answers.Dequeue(), "OK")
+            f.BeginInvoke(New MethodInvoker(Sub() Work(f, answer)))
+            Return
+        Next
+    End Sub
+
+    Private Sub Work(ByVal f As Form, ByVal answer As Object)
+        Try
             If TypeOf answer Is Action(Of Form) Then
                 DirectCast(answer, Action(Of Form))(f)
             Else
                 Click(f, CStr(answer))
             End If
-            Return
-        Next
+        Catch ex As Exception
+            If _failure Is Nothing Then _failure = ex
+            f.Close()
+        End Try
     End Sub
 
     ''' <summary>Clicks the button of the form (or of its children) whose caption is the one given.</summary>
@@ -63,6 +75,7 @@ Public NotInheritable Class ModalDialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         _timer.Stop()
         _timer.Dispose()
+        If _failure IsNot Nothing Then Throw New InvalidOperationException("A dialog's answer failed: " & _failure.Message, _failure)
     End Sub
 End Class
 
