@@ -112,10 +112,11 @@ Public Class StartAndLicenceTests
     End Sub
 
     ' The dialog tells that no key was found; a trial key is refused with the program's message and the key dialog
-    ' stays open; Exit closes with Abort, on which ValidateLicense ends the program.
+    ' stays open, and is disposed once closed; Exit closes with Abort, on which ValidateLicense ends the program.
     <Fact>
     Public Sub TrialKeyIsRefusedAndExitAborts()
         Dim shownText As String = Nothing
+        Dim keyDialog As Form = Nothing
         Using d As New ModalDialogs(
             New Action(Of Form)(Sub(f)
                       shownText = DirectCast(GetField(f, "RichTextBox1"), RichTextBox).Text
@@ -123,6 +124,7 @@ Public Class StartAndLicenceTests
                       ModalDialogs.Click(f, "Exit")
                   End Sub),
             New Action(Of Form)(Sub(f)
+                      keyDialog = f
                       DirectCast(GetField(f, "MaskedTextBoxLicenseKey"), Control).Text = "ABCDE-FGHIJ-KLMNO-PQRST-UVWXY-ZABCD-EFGHI-JKLMN-OPQRST"
                       ModalDialogs.Click(f, "OK")
                       ModalDialogs.Click(f, "Cancel")
@@ -132,13 +134,15 @@ Public Class StartAndLicenceTests
             Assert.Equal({"Validating License...", "Enter Trial Key", "Trial License Key provided is not valid.  Please verify that you entered the correct Trial License Key value."}, d.Shown)
         End Using
         Assert.StartsWith("No license key was found on this computer.", shownText)
+        Assert.True(keyDialog.IsDisposed)
     End Sub
 
     ' The registration form checks its fields in order, then the licence service refuses and its message is shown;
-    ' the form stays open for another try, and nothing is saved once it is cancelled.
+    ' the form stays open for another try, and nothing is saved once it is cancelled (and the form disposed).
     <Fact>
     Public Sub TrialRequestChecksTheFieldsAndShowsTheServiceRefusal()
         Dim services As SoapServices = Nothing
+        Dim requestDialog As Form = Nothing
         Dim baseUrl As String = StartServices(TempFolder(), services)
         Dim folder As String = UseTempApplicationData()
         If IO.File.Exists(IO.Path.Combine(folder, "RegInfo.xml")) Then IO.File.Delete(IO.Path.Combine(folder, "RegInfo.xml"))
@@ -150,6 +154,7 @@ Public Class StartAndLicenceTests
                           ModalDialogs.Click(f, "Exit")
                       End Sub),
                 New Action(Of Form)(Sub(f)
+                          requestDialog = f
                           Dim info As Object = GetField(f, "UserControlRegistrationInformation1")
                           ModalDialogs.Click(f, "OK")
                           DirectCast(GetField(info, "TextBoxCompanyName"), TextBox).Text = "Shop Ltd"
@@ -168,6 +173,7 @@ Public Class StartAndLicenceTests
                               "This license server issues no license: the request is refused."}, d.Shown)
             End Using
             Assert.False(IO.File.Exists(IO.Path.Combine(folder, "RegInfo.xml")))
+            Assert.True(requestDialog.IsDisposed)
         Finally
             services.Stop()
         End Try
@@ -175,10 +181,11 @@ Public Class StartAndLicenceTests
 
     ' No key passes the licence-key page (Next stays off). Behind it (the wizard moved on as that page does when a
     ' key validates), the customer page checks its fields, the licence service refuses the activation, its message
-    ' is shown and the wizard steps back to the customer page; Cancel asks first.
+    ' is shown and the wizard steps back to the customer page; Cancel asks first, and the wizard is disposed.
     <Fact>
     Public Sub PermanentKeyWizardIsRefusedAtActivationAndStepsBack()
         Dim services As SoapServices = Nothing
+        Dim wizardDialog As Form = Nothing
         Dim baseUrl As String = StartServices(TempFolder(), services)
         Dim nextOnKeyPage As Boolean = True, backOnCustomerPage As Boolean = False
         Try
@@ -189,6 +196,7 @@ Public Class StartAndLicenceTests
                           ModalDialogs.Click(f, "Exit")
                       End Sub),
                 New Action(Of Form)(Sub(f)
+                          wizardDialog = f
                           Dim wizard As FennoTor.Foundation.UI.Forms.UserControls.Wizard = DirectCast(GetField(f, "Wizard1"), FennoTor.Foundation.UI.Forms.UserControls.Wizard)
                           Dim info As Object = GetField(f, "UserControlRegistrationInfo1")
                           ModalDialogs.Click(f, "Next >")
@@ -211,6 +219,7 @@ Public Class StartAndLicenceTests
             End Using
             Assert.False(nextOnKeyPage)
             Assert.True(backOnCustomerPage)
+            Assert.True(wizardDialog.IsDisposed)
             Assert.True(String.IsNullOrEmpty(FennoTor.Foundation.LicenseManager.LicenseHelper.GetLicenseKey()))
         Finally
             services.Stop()

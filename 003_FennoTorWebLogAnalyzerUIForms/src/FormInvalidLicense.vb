@@ -39,6 +39,7 @@ Public Class FormInvalidLicense
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
+        form.Dispose()
     End Sub
 
     Private Sub ButtonActivateTrial_Click(sender As System.Object, e As System.EventArgs) Handles ButtonActivateTrial.Click
@@ -54,6 +55,7 @@ Public Class FormInvalidLicense
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
+        form.Dispose()
     End Sub
 
     Private Sub SetUpControlsBasedOnLicenseStatus()
@@ -83,6 +85,7 @@ Public Class FormInvalidLicense
             _currentUserRegistrationInformation = form.UserRegistrationInformation
             PreferencesHelper.SaveUserRegistrationInfo(_currentUserRegistrationInformation)
         End If
+        form.Dispose()
     End Sub
 
     Private Sub ButtonSetNewTrialKey_Click(sender As System.Object, e As System.EventArgs) Handles ButtonSetNewTrialKey.Click
