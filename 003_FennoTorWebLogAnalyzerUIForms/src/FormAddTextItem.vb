@@ -15,7 +15,7 @@ Public Class FormAddTextItem
         If TextBoxTextItem.Text.Trim.Equals(String.Empty) Then
             MsgBox("Please enter a value.")
         Else
-            Me.Close()
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
     '-----------------------------------------------------------------------------
