@@ -31,11 +31,11 @@ Public Class UserControlFileExtensions
     End Sub
 
     Private Sub ButtonMoveFileTypeUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMoveFileTypeUp.Click
-
+        MoveCurrentFileType(-1)
     End Sub
 
     Private Sub ButtonMoveFileTypeDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMoveFileTypeDown.Click
-
+        MoveCurrentFileType(1)
     End Sub
 
     Public Function IsDataValid(ByRef ErrorMessage As String) As Boolean
@@ -220,6 +220,27 @@ Public Class UserControlFileExtensions
             Next
 
         End If
+
+    End Sub
+
+    Private Sub MoveCurrentFileType(ByVal Offset As Integer)
+
+        ' The row order is the order in which patterns are matched. The current row swaps its
+        ' values with its neighbour and stays selected; nothing moves past the top or bottom.
+        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
+        Dim NewIndex As Integer = DataGridView1.CurrentRow.Index + Offset
+        If NewIndex < 0 OrElse NewIndex >= DataGridView1.Rows.Count Then Exit Sub
+
+        Dim Row As DataGridViewRow = DataGridView1.CurrentRow
+        Dim Neighbour As DataGridViewRow = DataGridView1.Rows(NewIndex)
+        For Each Cell As DataGridViewCell In Row.Cells
+            Dim Value As Object = Cell.Value
+            Cell.Value = Neighbour.Cells(Cell.ColumnIndex).Value
+            Neighbour.Cells(Cell.ColumnIndex).Value = Value
+        Next
+
+        DataGridView1.CurrentCell = Neighbour.Cells(DataGridView1.CurrentCell.ColumnIndex)
+        Neighbour.Selected = True
 
     End Sub
 
