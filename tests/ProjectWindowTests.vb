@@ -182,7 +182,8 @@ Public Class ProjectWindowTests
         Assert.True(Project(_main).ReportDefinitions.Equals(Preferences(_main).ReportDefinitions))
     End Sub
 
-    ' J8-J15: every tab's change lands in the project and the title is marked changed; Remove and Clear All ask first.
+    ' J8-J15: every tab's change lands in the project and the title is marked changed; Remove and Clear All ask first;
+    ' a file type moves up and down in its list.
     <Fact>
     Public Sub ProjectOptionsKeepTheChangesOfEachTabAndMarkTheTitle()
         Dim second As String = IO.Path.Combine(_dir, "ex0908.log"), third As String = IO.Path.Combine(_dir, "ex0909.zip")
@@ -212,6 +213,12 @@ Public Class ProjectWindowTests
                                             Dim row As DataGridViewRow = Ctl(Of DataGridView)(types, "DataGridView1").Rows.Cast(Of DataGridViewRow).Last()
                                             row.Cells("FilePattern").Value = "*.php"
                                             row.Cells("FileType").Value = "Web Page"
+                                            Dim grid As DataGridView = Ctl(Of DataGridView)(types, "DataGridView1")
+                                            grid.CurrentCell = row.Cells(0)
+                                            For Each move As String In {"ButtonMoveFileTypeDown", "ButtonMoveFileTypeUp", "ButtonMoveFileTypeUp", "ButtonMoveFileTypeDown"}
+                                                Press(types, move)
+                                            Next
+                                            seen.Add(grid.CurrentRow.Index.ToString())
                                             Ctl(Of TextBox)(f, "TextBoxDomain").Text = "www.example.org"
                                             Ctl(Of CheckBox)(f, "CheckBoxPreserveCase").Checked = True
                                             Ctl(Of CheckBox)(f, "CheckBoxFilterData").Checked = True
@@ -222,7 +229,7 @@ Public Class ProjectWindowTests
 
         Assert.Equal({"Project Editor", "Select Log File(s)", "Delete Selected Log Files?", "Select Log File Name", "Clear all log files?"}, d.Shown)
         Assert.EndsWith(") " & Global.System.TimeZoneInfo.Local.Id, seen(0))
-        Assert.Equal("2", seen(1))
+        Assert.Equal({"2", "7"}, seen.Skip(1))
         Assert.Equal("FennoTor Log Detective - Untitled * ", _main.Text)
         Dim p As Project = Project(_main)
         Assert.Equal({third}, p.LogFileNames.Cast(Of String))
@@ -231,8 +238,10 @@ Public Class ProjectWindowTests
         Assert.Equal(30, p.SessionIdentification.SessionTimeOutMinutes)
         Assert.Equal(ComparisonDataItem.Client_IP_Address, p.VisitorId.ValueField)
         Assert.Equal("NewTransaction1", p.TransactionDefinitions.Definitions.Single().TransactionName)
-        Assert.Equal(FileTypeEnum.Web_Page, p.FileTypeDefinitions.Last().FileType)
-        Assert.Equal("*.php", p.FileTypeDefinitions.Last().FilePattern)
+        ' The new row was moved down at the bottom (no change), up twice and down once.
+        Assert.Equal(9, p.FileTypeDefinitions.Length)
+        Assert.Equal(FileTypeEnum.Web_Page, p.FileTypeDefinitions(7).FileType)
+        Assert.Equal("*.php", p.FileTypeDefinitions(7).FilePattern)
         Assert.Equal("www.example.org", p.SiteInformation.Domain)
         Assert.True(p.SiteInformation.PreserveCase AndAlso p.EnableFilter)
         Assert.False(p.Filter.ExcludeItemsThatMatchFilter)
@@ -286,8 +295,9 @@ Public Class ProjectWindowTests
         Assert.Equal(ComparisonDataItem.[Default], Project(_main).VisitorId.ValueField)
     End Sub
 
-    ' J16: conditions are added, edited, grouped with OR, their group switched to AND over any request, ungrouped and
-    ' removed (after asking), in the transaction tab; the menu offers what fits the nodes under the pointer.
+    ' J16: conditions (an IP address among them) are added, edited, grouped with OR, their group switched to AND over
+    ' any request, ungrouped and removed (after asking), in the transaction tab; the menu offers what fits the nodes
+    ' under the pointer.
     <Fact>
     Public Sub CriteriaBuilderAddsEditsGroupsUngroupsAndRemovesConditions()
         Dim steps As New List(Of String)
@@ -318,19 +328,19 @@ Public Class ProjectWindowTests
                                             steps.Add(Tree(criteria))
                                             Finish(f)
                                         End Sub), Condition("Object Name", "Equals", "a.gif"), Condition("Object Name", "Equals", "b.gif"),
-                                  Condition("HTTP Request Status", "Equals", "404"), Condition("Object Name", "Contains", ".png"), "Yes")
+                                  Condition("Client IP Address", "Equals", "10.1.2.3"), Condition("Object Name", "Contains", ".png"), "Yes")
         ProjectOptions(d)
 
-        Assert.Equal({"AND (Single Request Matches) |   Object Name Contains "".png"" |   Object Name Equals ""b.gif"" |   HTTP Request Status Equals ""404""",
+        Assert.Equal({"AND (Single Request Matches) |   Object Name Contains "".png"" |   Object Name Equals ""b.gif"" |   Client IP Address Equals ""10.1.2.3""",
                       "AND,OR,Add Criteria,Delete Criteria",
-                      "AND (Single Request Matches) |   HTTP Request Status Equals ""404"" |   OR (Single Request Matches) |     Object Name Contains "".png"" |     Object Name Equals ""b.gif""",
+                      "AND (Single Request Matches) |   Client IP Address Equals ""10.1.2.3"" |   OR (Single Request Matches) |     Object Name Contains "".png"" |     Object Name Equals ""b.gif""",
                       "AND,OR,AND (Any Request),OR (Any Request),Add Criteria",
                       "AND,OR,AND (Any Request),OR (Any Request),Add Criteria,Ungroup",
-                      "AND (Any Request Matches) |   HTTP Request Status Equals ""404"" |   Object Name Equals ""b.gif"""}, steps)
+                      "AND (Any Request Matches) |   Client IP Address Equals ""10.1.2.3"" |   Object Name Equals ""b.gif"""}, steps)
         Assert.Equal("Are you sure you want to remove the condition specification: " & Environment.NewLine & "Object Name Contains "".png""", d.Shown.Last())
         Dim entry As ConditionSet = Project(_main).TransactionDefinitions.Definitions.Single().EntryPageCriteriaDefinition
         Assert.Equal(ConditionGroupOperator.AND_Any_Request, entry.Operator)
-        Assert.Equal({"404", "b.gif"}, entry.Specification.Select(Function(s) s.ComparisonValues(0)))
+        Assert.Equal({"10.1.2.3", "b.gif"}, entry.Specification.Select(Function(s) s.ComparisonValues(0)))
         Assert.Empty(entry.SubConditionSet)
     End Sub
 
@@ -480,14 +490,17 @@ Public Class ProjectWindowTests
         End Try
     End Sub
 
-    ' J12: a transaction is renamed only to a name that is given and not taken; it keeps its place in the list.
+    ' J12: a transaction is renamed only to a name that is given (an empty one keeps the prompt open) and not taken;
+    ' it keeps its place in the list.
     <Fact>
     Public Sub TransactionsAreRenamedToFreeNamesOnly()
         Dim names As String() = Nothing
+        Dim results As New List(Of String)
         Dim rename As Func(Of String(), Action(Of Form)) = Function(typed) New Action(Of Form)(Sub(f)
                                                                                     For Each name As String In typed
                                                                                         Ctl(Of TextBox)(f, "TextBoxTextItem").Text = name
                                                                                         Press(f, "ButtonOK")
+                                                                                        results.Add(f.DialogResult.ToString())
                                                                                     Next
                                                                                 End Sub)
         Dim d As New ModalDialogs(New Action(Of Form)(Sub(f)
@@ -503,6 +516,7 @@ Public Class ProjectWindowTests
 
         Assert.Equal({"Project Editor", "Rename Transaction", "Please enter a value.", "Transaction Name already exists.", "Rename Transaction"}, d.Shown)
         Assert.Equal({"NewTransaction1", "Checkout"}, names)
+        Assert.Equal({"None", "OK", "OK"}, results)
     End Sub
 
 End Class

@@ -51,7 +51,7 @@ Public Class Enumerations
     Text = 1
     DateOnly = 2
     Date_And_Time = 3
-    IntType = 4
+    IntType = Text
     NoType = Undefined
     StringItem = Text
     StringType = Text

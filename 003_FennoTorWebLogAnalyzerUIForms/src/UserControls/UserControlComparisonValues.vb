@@ -26,7 +26,7 @@ Public Class UserControlComparisonValues
 
             Case ComparisonDataItem.Client_IP_Address, ComparisonDataItem.Server_IP_Address
 
-                ' IP addresses are edited as integers, not strings.
+                ' IP addresses are edited in the text box; the search compares them as text.
                 ItemType = ComparisonItemTypeEnum.IntType
 
             Case ComparisonDataItem.Hit_Date, ComparisonDataItem.Hit_Date_And_Time
