@@ -112,6 +112,19 @@ Public Class AnalysisTests
         Assert.Equal("Summarizing data... 100", _progress.Last())
     End Sub
 
+    ' A visitor back after the session time-out (60 minutes) with the same session id starts a new transaction.
+    <Fact>
+    Public Sub AVisitorBackAfterTheTimeOutStartsANewTransaction()
+        _project.LogFileNames.Clear()
+        WriteLog("ex090703.log",
+            Hit("2009-07-03 10:00:00", "/default.aspx", IE, "aaa", "-", 200, 5000, 300, 100),
+            Hit("2009-07-03 10:05:00", "/products.aspx", IE, "aaa", Site & "default.aspx", 200, 8000, 400, 300),
+            Hit("2009-07-03 11:38:00", "/default.aspx", IE, "aaa", "-", 200, 5000, 300, 100),
+            Hit("2009-07-03 11:40:00", "/products.aspx", IE, "aaa", Site & "default.aspx", 200, 8000, 400, 300))
+
+        Assert.Equal({"Unknown Transaction|2|1|00:03:30"}, Rows(GeneralDataSet(), "TopTransactions", "TransactionName", "NumberOfTransactions", "NumberOfVisitors", "AvgTransactionDurationFormatted"))
+    End Sub
+
     <Fact>
     Public Sub PerformanceAnalysisFillsItsTablesFromTimeTakenAndBytes()
         Dim ds As DataSet = PerformanceDataSet()

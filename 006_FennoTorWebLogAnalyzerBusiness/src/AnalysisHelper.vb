@@ -131,12 +131,6 @@ Public Class AnalysisHelper
             If recordIncludedInAnalysis Then
                 AnalyzeRecord(hitRecord, analysisSet, Proj)
 
-                ' Only web page hits are given to the transaction search. Images and other
-                ' files never take part in a transaction.
-                If LogHelperNew.IsWebPage(hitRecord, Proj.FileTypeDefinitions) Then
-                    LogSearcher.FindHitCollection(Proj, transactionCollection, hitRecord, Enumerations.LogSearchType.AllHits, Nothing, RecentSessionHits, TransactionCollectionSets)
-                End If
-
                 'If new session has started, update the transaction, visitor and visit 
                 'counts based on hits saved in RecentSessionHits array
 
@@ -164,6 +158,12 @@ Public Class AnalysisHelper
                     RecentSessionHits.Clear()
                 End If
 
+                ' Only web page hits are given to the transaction search. Images and other
+                ' files never take part in a transaction. The hit is placed after the sweep, so a
+                ' hit after the time-out does not join the session that has just ended.
+                If LogHelperNew.IsWebPage(hitRecord, Proj.FileTypeDefinitions) Then
+                    LogSearcher.FindHitCollection(Proj, transactionCollection, hitRecord, Enumerations.LogSearchType.AllHits, Nothing, RecentSessionHits, TransactionCollectionSets)
+                End If
             End If
 
             ' Progress is measured as record sizes read against the total log size. Example:
