@@ -8,7 +8,8 @@ Imports FennoTor.WebLogAnalyzer.Types.Exceptions.LogFileExceptions
 Imports FennoTor.WebLogAnalyzer.WebLogParser
 
 ' Log reading as the analysis and search helpers drive it: New Parser(files, server zone, file types),
-' then GetNextRecord until Nothing. Logs are written by each test into a folder of its own.
+' then GetNextRecord until Nothing. Logs are written by each test into a folder of its own; the blank lines in
+' them are passed over.
 Public Class ParserTests
     Implements IDisposable
 
@@ -42,7 +43,9 @@ Public Class ParserTests
         Dim log As String = WriteLog("ex090701.log", "#Software: IIS", "#Date: 2009-07-01 10:00:00",
             "#Fields: date time s-ip cs-method cs-uri-stem cs-uri-query c-ip cs(User-Agent) cs(Cookie) cs(Referer) sc-status sc-bytes cs-bytes time-taken s-computername",
             "2009-07-01 10:00:00 10.0.0.1 GET /default.aspx - 192.168.1.5 Mozilla/4.0+(compatible;+MSIE+7.0;+Windows+NT+5.1) ASP.NET_SessionId=abc http://www.example.com/ 200 5120 300 150 WEB1",
-            "2009-07-01 10:01:00 10.0.0.1 POST /logo.gif id=7 192.168.1.6 Mozilla/5.0+(Windows;+U;+Windows+NT+5.1;+en-US;+rv:1.8.1)+Gecko/20061208+Firefox/2.0.0 a=1;+b=2 - 302 400 900 220 WEB1")
+            "",
+            "2009-07-01 10:01:00 10.0.0.1 POST /logo.gif id=7 192.168.1.6 Mozilla/5.0+(Windows;+U;+Windows+NT+5.1;+en-US;+rv:1.8.1)+Gecko/20061208+Firefox/2.0.0 a=1;+b=2 - 302 400 900 220 WEB1",
+            "")
 
         Dim entries As List(Of WebLogEntry) = ReadAll("America/New_York", log)
 
@@ -72,6 +75,7 @@ Public Class ParserTests
     Public Sub MicrosoftIisCommaLogIsReadByColumnPosition()
         Dim log As String = WriteLog("in010320.log",
             "192.168.114.201, -, 03/20/01, 7:55:20, W3SVC2, SALES1, 172.21.13.45, 4502, 163, 3223, 200, 0, GET, /DeptLogo.gif, -,",
+            " ",
             "192.168.110.54, user1, 03/20/01, 8:00:01, W3SVC2, SALES1, 172.21.13.45, 20, 300, 100, 404, 2, POST, /Default.aspx, id=3,")
 
         Dim entries As List(Of WebLogEntry) = ReadAll("", log)
@@ -89,6 +93,7 @@ Public Class ParserTests
     Public Sub NcsaCommonLogIsReadWithBracketedDateAndQuotedRequest()
         Dim log As String = WriteLog("access.log",
             "127.0.0.1 - frank [10/Oct/2000:13:55:36 -0700] ""GET /apache_pb.gif HTTP/1.0"" 200 2326",
+            "",
             "127.0.0.2 - - [11/Oct/2000:00:00:10 -0700] ""POST /index.aspx?a=1 HTTP/1.1"" 500 12")
 
         Dim entries As List(Of WebLogEntry) = ReadAll("", log)

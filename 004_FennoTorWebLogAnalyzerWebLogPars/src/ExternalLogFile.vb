@@ -213,9 +213,9 @@ Public Class ExternalLogFile
 
     ''' <summary>
     ''' Lines read before a format is detected are consumed without being parsed. Directive
-    ''' lines feed the parser and reading goes on, and the first other line becomes
-    ''' CurrentEntry. For example, a 40-character directive followed by a 120-character entry
-    ''' leaves BytesReadIn at 160.
+    ''' lines feed the parser and reading goes on, blank lines are passed over, and the first
+    ''' other line becomes CurrentEntry. For example, a 40-character directive followed by a
+    ''' 120-character entry leaves BytesReadIn at 160.
     ''' </summary>
     Public Sub AdvanceToNextRecordAutoDetect()
 
@@ -269,7 +269,7 @@ Public Class ExternalLogFile
                 If _parser.IsDirective(_currentRecord) Then
                     _parser.HandleDirective(_currentRecord)
 
-                Else
+                ElseIf _currentRecord.Trim.Length > 0 Then
                     _currentEntry = _parser.Parse(_currentRecord)
                     SetAdditionalAttributes(_currentEntry)
 
