@@ -227,11 +227,11 @@ Public Class UserControlFileExtensions
 
         ' The row order is the order in which patterns are matched. The current row swaps its
         ' values with its neighbour and stays selected; nothing moves past the top or bottom.
-        If DataGridView1.CurrentRow Is Nothing Then Exit Sub
-        Dim NewIndex As Integer = DataGridView1.CurrentRow.Index + Offset
+        Dim Row As DataGridViewRow = DataGridView1.CurrentRow
+        If Row Is Nothing Then Exit Sub
+        Dim NewIndex As Integer = Row.Index + Offset
         If NewIndex < 0 OrElse NewIndex >= DataGridView1.Rows.Count Then Exit Sub
 
-        Dim Row As DataGridViewRow = DataGridView1.CurrentRow
         Dim Neighbour As DataGridViewRow = DataGridView1.Rows(NewIndex)
         For Each Cell As DataGridViewCell In Row.Cells
             Dim Value As Object = Cell.Value
