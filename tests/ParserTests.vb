@@ -117,12 +117,13 @@ Public Class ParserTests
         Assert.Equal({"/b1.aspx", "/a1.aspx", "/b2.aspx", "/a2.aspx", "/b3.aspx"}, stems)
     End Sub
 
+    ' A line that ends in LF alone stays a line of its own, also before one that ends in CR LF.
     <Fact>
     Public Sub ZippedLogIsReadFromTheArchive()
         Dim zipPath As String = IO.Path.Combine(_dir, "logs.zip")
         Using archive As New IO.Compression.ZipArchive(IO.File.Create(zipPath), IO.Compression.ZipArchiveMode.Create)
             Using w As New IO.StreamWriter(archive.CreateEntry("ex090701.log").Open())
-                w.Write("#Fields: date time c-ip cs-uri-stem" & vbCrLf & "2009-07-01 10:00:00 1.2.3.4 /a.aspx" & vbCrLf & "2009-07-01 10:00:01 1.2.3.4 /b.gif" & vbCrLf)
+                w.Write("#Fields: date time c-ip cs-uri-stem" & vbLf & "2009-07-01 10:00:00 1.2.3.4 /a.aspx" & vbCrLf & "2009-07-01 10:00:01 1.2.3.4 /b.gif" & vbCrLf)
             End Using
         End Using
 

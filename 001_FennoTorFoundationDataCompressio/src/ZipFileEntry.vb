@@ -106,6 +106,10 @@ Public Class ZipFileEntry
             _zipInputStream.Close()
             _zipInputStream = Nothing
         End If
+
+        If (_zipFile IsNot Nothing) Then
+            _zipFile.Close()
+        End If
     End Sub
 
 
@@ -158,9 +162,9 @@ Public Class ZipFileEntry
     Private Function GetNextLineFromBuffer() As String
         Dim index As Integer
         Dim newLine As String = Nothing
-        Dim crlf As String = vbCrLf
+        Dim crlf As String = vbLf
 
-        ' Example: buffer "ab" & vbCrLf & "cd" gives index 2. The substring "ab" & vbCrLf
+        ' Example: buffer "ab" & vbCrLf & "cd" gives index 3. The substring "ab" & vbCrLf
         ' (length 4) is removed, "ab" is returned, and "cd" stays buffered.
         index = _currentReadBuffer.ToString.IndexOf(crlf)
 
