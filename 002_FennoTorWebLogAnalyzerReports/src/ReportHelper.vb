@@ -30,9 +30,9 @@ Public Module ReportHelper
         oReportReader.Dispose()
 
         'Create a stream of the report
-        bytes = System.Text.Encoding.ASCII.GetBytes(returnXML)
+        bytes = System.Text.Encoding.UTF8.GetBytes(returnXML)
         ' The reader decoded the resource as UTF-8 unless it has a byte order mark, and the
-        ' ASCII step turns each non-ASCII character into '?'.
+        ' text is encoded back as UTF-8 so non-ASCII characters are kept.
         mReturnStream = New MemoryStream()
         mReturnStream.Write(bytes, 0, bytes.Length)
 
