@@ -61,8 +61,9 @@ Public Class FormHelpAbout
 #Region " System Information Methods"
 
     Private Sub ButtonSystemInformation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSystemInformation.Click
-        Dim frm As New FormSystemInformation
-        frm.ShowDialog(Me)
+        Using frm As New FormSystemInformation
+            frm.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub ShowLocalInformation()
