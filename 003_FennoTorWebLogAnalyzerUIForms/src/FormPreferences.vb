@@ -36,7 +36,7 @@ Public Class FormPreferences
         If _currentPreferences IsNot Nothing Then
             CheckBoxOpenLastProjectOnStartup.Checked = _currentPreferences.AutomatiallyOpenLastUsedFile
             CheckBoxDoNotCheckForUpdates.Checked = _currentPreferences.DoNotCheckForUpdates
-            CheckBoxAlertOnlyIfNewerUpdateFound.Checked = _currentPreferences.DoNotNotifyUntilNewVersionAvailable
+            CheckBoxAlertOnlyIfNewerUpdateFound.Checked = _currentPreferences.DoNotNotifyUntilNewVersionAvailable AndAlso Not _currentPreferences.DoNotCheckForUpdates
             CheckBoxDoNotShowConvertMessage.Checked = _currentPreferences.DoNotShowMessageWhenProjectConverted
             UserControlSelectReportOptions1.ReportDefinitions = _currentPreferences.ReportDefinitions
         End If
