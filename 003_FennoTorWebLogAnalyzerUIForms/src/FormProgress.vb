@@ -129,7 +129,7 @@ Public Class FormProgress
 
             ' Rounding the total can leave it just below the elapsed time, so the remaining time
             ' is clamped to zero.
-            If (estimatedTimeRemaining.TotalSeconds < 0) Then
+            If (estimatedTimeRemaining <> TimeSpan.MinValue) AndAlso (estimatedTimeRemaining.TotalSeconds < 0) Then
                 estimatedTimeRemaining = New TimeSpan(0)
             End If
 
@@ -154,5 +154,9 @@ Public Class FormProgress
             FormControlEvents.CancelCurrentAction()
         End If
 
+    End Sub
+
+    Private Sub FormProgress_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler ProgressEvents.ProgressReported, AddressOf Me.HandleProgressReported
     End Sub
 End Class
