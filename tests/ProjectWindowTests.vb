@@ -344,6 +344,24 @@ Public Class ProjectWindowTests
         Assert.Empty(entry.SubConditionSet)
     End Sub
 
+    ' J11: a blank time-out is the none that the project holds, so OK leaves the project unchanged; a time-out of more
+    ' minutes than a whole number holds is stored as none.
+    <Fact>
+    Public Sub SessionTimeOutOfNoneOrTooManyMinutesIsStoredAsNone()
+        Dim p As Project = EditedProject()
+        p.SessionIdentification.SessionTimeOutMinutes = -1
+        ProjectOptions(New ModalDialogs(New Action(Of Form)(AddressOf Finish)))
+        Assert.False(p.DirtyFlag)
+
+        p.SessionIdentification.SessionTimeOutMinutes = 30
+        ProjectOptions(New ModalDialogs(New Action(Of Form)(Sub(f)
+                                                  Ctl(Of TextBox)(f, "TextBoxSessionTimeOutMins").Text = "99999999999"
+                                                  Finish(f)
+                                              End Sub)))
+        Assert.Equal(-1, p.SessionIdentification.SessionTimeOutMinutes)
+        Assert.True(p.DirtyFlag)
+    End Sub
+
     ' J15: a filter condition is kept and marks the project changed on OK, and Cancel drops it; the filter offers no
     ' any-request groups. A list value must be given, and once.
     <Fact>

@@ -180,7 +180,7 @@ Public Class FormProjectEditor
         For Each i In Me.ListBoxSelectedLogFiles.SelectedIndices
             Dim DefaultDirectory As String = System.IO.Path.GetDirectoryName(CStr(Me.ListBoxSelectedLogFiles.Items(i)))
             Dim NewFileName As String = Nothing
-            Dim Success As Boolean = Modules.StandardDialogs.GetSingleFilePathFromDialog("Select Log File Name", Me, FileAccessType.ForRead, DefaultDirectory, "*.wla", "Log Files (*.log)|*.log|Zip Archives (*.zip)|*.zip|All Files (*.*)|*.*", NewFileName)
+            Dim Success As Boolean = Modules.StandardDialogs.GetSingleFilePathFromDialog("Select Log File Name", Me, FileAccessType.ForRead, DefaultDirectory, "*.log", "Log Files (*.log)|*.log|Zip Archives (*.zip)|*.zip|All Files (*.*)|*.*", NewFileName)
             If Success Then
                 Me.ListBoxSelectedLogFiles.Items.Item(i) = NewFileName
                 Me._lastselectedlogfilepath = Types.Events.FormControlEvents.SelectFile(NewFileName, FileType.Log)
@@ -358,6 +358,9 @@ Public Class FormProjectEditor
     End Sub
     Private Sub SaveFilterInformation()
         Me._currentProject.EnableFilter = Me.CheckBoxFilterData.Checked
+        If Me._currentProject.Filter Is Nothing Then
+            Me._currentProject.Filter = New FennoTor.WebLogAnalyzer.Types.FilterDefinition
+        End If
         Me._currentProject.Filter.ExcludeItemsThatMatchFilter = Me.RadioButtonExcludeFilter.Checked
         Me._currentProject.Filter.FilterConditionset = Me.UserControlEditSearchCriteriaFilter.SearchCriteria
 
@@ -376,9 +379,9 @@ Public Class FormProjectEditor
         Me._currentProject.SessionIdentification.SessionFieldId = Me.UserControlFieldValueSelectorSessionId.SelectedValue
         ' Non-numeric text and values of 0 or below are stored as -1, which
         ' PopulateIdentificationMethodsToForm shows again as a blank box. CInt rounds halves to
-        ' even, so "2.5" becomes 2. A number outside the Integer range passes IsNumeric but makes
-        ' CInt throw.
-        If IsNumeric(Me.TextBoxSessionTimeOutMins.Text) AndAlso CInt(Me.TextBoxSessionTimeOutMins.Text) > 0 Then
+        ' even, so "2.5" becomes 2. A number above the Integer range is stored as -1 as well.
+        If IsNumeric(Me.TextBoxSessionTimeOutMins.Text) AndAlso CDbl(Me.TextBoxSessionTimeOutMins.Text) > 0 AndAlso _
+                CDbl(Me.TextBoxSessionTimeOutMins.Text) <= Integer.MaxValue AndAlso CInt(Me.TextBoxSessionTimeOutMins.Text) > 0 Then
             Me._currentProject.SessionIdentification.SessionTimeOutMinutes = CInt(Me.TextBoxSessionTimeOutMins.Text)
         Else
             Me._currentProject.SessionIdentification.SessionTimeOutMinutes = -1
@@ -405,10 +408,9 @@ Public Class FormProjectEditor
 
         If Not ProjectInformationUpdated Then
             Dim SesssionTimeOutMins As Integer = 0
-            ' TryParse leaves 0 when the text is blank or not a whole number. An empty box
-            ' therefore compares as 0, while a project whose timeout was saved as "none" holds -1,
-            ' so the two differ here.
-            Integer.TryParse(TextBoxSessionTimeOutMins.Text, SesssionTimeOutMins)
+            ' TryParse leaves 0 when the text is blank or not a whole number. Such text and values
+            ' of 0 or below compare as -1, the value a project holds when saved as "none".
+            If Not Integer.TryParse(TextBoxSessionTimeOutMins.Text, SesssionTimeOutMins) OrElse SesssionTimeOutMins <= 0 Then SesssionTimeOutMins = -1
             If Not UserControlFieldValueSelectorSessionId.SelectedValue.Equals(_currentProject.SessionIdentification.SessionFieldId) _
                     OrElse SesssionTimeOutMins <> _currentProject.SessionIdentification.SessionTimeOutMinutes Then
                 ProjectInformationUpdated = True
@@ -431,7 +433,7 @@ Public Class FormProjectEditor
             ' The domain is trimmed and compared ignoring case. Editing only the letter case of
             ' the domain is not a change by itself, although SaveSiteInformation would store the
             ' new casing if another change triggers a save.
-            ProjectInformationUpdated = If(String.Compare(Me.TextBoxDomain.Text.Trim, _currentProject.SiteInformation.Domain, True) = 0 AndAlso _
+            ProjectInformationUpdated = _currentProject.SiteInformation Is Nothing OrElse If(String.Compare(Me.TextBoxDomain.Text.Trim, _currentProject.SiteInformation.Domain, True) = 0 AndAlso _
                 Me.CheckBoxPreserveCase.Checked = _currentProject.SiteInformation.PreserveCase, False, True)
         End If
         If Not ProjectInformationUpdated Then
@@ -440,7 +442,7 @@ Public Class FormProjectEditor
         End If
         If Not ProjectInformationUpdated Then
 
-            ProjectInformationUpdated = If(_currentProject.EnableFilter = CheckBoxFilterData.Checked AndAlso _currentProject.Filter.ExcludeItemsThatMatchFilter = Me.RadioButtonExcludeFilter.Checked AndAlso _
+            ProjectInformationUpdated = If(_currentProject.EnableFilter = CheckBoxFilterData.Checked AndAlso _currentProject.Filter IsNot Nothing AndAlso _currentProject.Filter.ExcludeItemsThatMatchFilter = Me.RadioButtonExcludeFilter.Checked AndAlso _
                 _currentProject.Filter.FilterConditionset.Equals(UserControlEditSearchCriteriaFilter.SearchCriteria), False, True)
         End If
 
