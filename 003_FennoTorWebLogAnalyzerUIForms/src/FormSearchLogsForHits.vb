@@ -54,6 +54,8 @@ Public Class FormSearchLogsForHits
 
             End Select
 
+            Call SaveSearchFor()
+
 
         End Set
     End Property
