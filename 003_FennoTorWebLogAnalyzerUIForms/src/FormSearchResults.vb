@@ -69,9 +69,11 @@ Public Class FormSearchResults
                 ' Cancelling here leaves the chosen file untouched, because nothing has been
                 ' written yet.
                 If SelectExportLevelForm.DialogResult = DialogResult.Cancel Then
+                    SelectExportLevelForm.Dispose()
                     Exit Sub
                 End If
                 ExportLevel = SelectExportLevelForm.SelectedExportLevel
+                SelectExportLevelForm.Dispose()
             End If
 
             If ExportLevel = Enumerations.SearchResultsExportLevel.SelectedGroupOnly Then
