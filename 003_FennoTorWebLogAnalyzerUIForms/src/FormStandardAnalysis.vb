@@ -17,8 +17,8 @@ Public Class FormStandardAnalysis
 
     End Sub
     Private Sub FormStandardAnalysis_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.ReportViewer1.RefreshReport()
         BindReports()
+        Me.ReportViewer1.RefreshReport()
 
 
     End Sub
