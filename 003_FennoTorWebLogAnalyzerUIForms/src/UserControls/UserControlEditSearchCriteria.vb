@@ -187,6 +187,9 @@ Public Class UserControlEditSearchCriteria
 
 				ButtonRemoveSearchCriteria.Enabled = True
 				ButtonEdit.Enabled = True
+			Else
+				ButtonRemoveSearchCriteria.Enabled = False
+				ButtonEdit.Enabled = False
 			End If
 		End If
 	End Sub
