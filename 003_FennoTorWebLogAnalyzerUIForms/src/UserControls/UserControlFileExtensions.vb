@@ -59,7 +59,7 @@ Public Class UserControlFileExtensions
             Else
 
                 'Allow proper characters in file pattern.
-                Dim ValidCharRegex As New Regex("[a-zA-Z0-9\.\*]")
+                Dim ValidCharRegex As New Regex("^[a-zA-Z0-9\.\*]+$")
 
                 If Not ValidCharRegex.IsMatch(FilePattern.Trim) Then
                     AddMessage(Sb, String.Format("Row {0}: File Pattern contains invalid characters.", FilePatternRowIndex))
