@@ -295,6 +295,18 @@ Public Class ProjectWindowTests
         Assert.Equal(ComparisonDataItem.[Default], Project(_main).VisitorId.ValueField)
     End Sub
 
+    ' J16: a date-and-time condition keeps the afternoon hour that its picker shows.
+    <Fact>
+    Public Sub DateAndTimeConditionKeepsTheAfternoonHour()
+        Dim p As Project = EditedProject()
+        p.EnableFilter = True
+        ProjectOptions(New ModalDialogs(New Action(Of Form)(Sub(f)
+                                                  Press(Ctl(Of Object)(f, "UserControlEditSearchCriteriaFilter"), "ButtonAddSearchCriteria")
+                                                  Finish(f)
+                                              End Sub), Condition("Hit Date And Time", "Is Greater Than", "March 1, 2024 2:30 PM")))
+        Assert.Equal(New Date(2024, 3, 1, 14, 30, 0), CDate(p.Filter.FilterConditionset.Specification.Single().ComparisonValues(0)))
+    End Sub
+
     ' J16: conditions (an IP address among them) are added, edited, grouped with OR, their group switched to AND over
     ' any request, ungrouped and removed (after asking), in the transaction tab; the menu offers what fits the nodes
     ' under the pointer.

@@ -67,8 +67,8 @@ Public Class UserControlSingleItemEntry
 
             Case Types.Enumerations.ComparisonItemTypeEnum.DateTime
 
-                ' hh is the 12-hour hour, no AM/PM marker is written, and seconds are dropped.
-                value = _dateTimePicker.Value.ToString("MMMM d, yyyy hh:mm")
+                ' HH is the 24-hour hour, and seconds are dropped.
+                value = _dateTimePicker.Value.ToString("MMMM d, yyyy HH:mm")
 
             Case Types.Enumerations.ComparisonItemTypeEnum.Text
                 value = Me.MaskedTextBoxValue.Text
