@@ -166,8 +166,8 @@ Public Class UserControlViewSearchCriteria
 
     ''' <summary>
     ''' Moves the selected group's specifications into its parent, appended after the parent's own,
-    ''' and removes the group from the parent's subsets. The menu shows Ungroup only on group nodes
-    ''' below the root, so selectedNode.Parent exists.
+    ''' and its subgroups into the parent's subsets, from which the group is removed. The menu shows
+    ''' Ungroup only on group nodes below the root, so selectedNode.Parent exists.
     ''' </summary>
     Private Sub UngroupSelectedItem()
         Dim selectedNode As TreeNode = TreeViewSearchCriteria.SelectedNode
@@ -181,7 +181,9 @@ Public Class UserControlViewSearchCriteria
         End If
 
         For Each n As TreeNode In TreeViewSearchCriteria.SelectedNode.Nodes
-            newSpecList.Add(CType(n.Tag, FennoTor.WebLogAnalyzer.Types.ConditionSpecification))
+            If n.Tag.GetType() Is GetType(FennoTor.WebLogAnalyzer.Types.ConditionSpecification) Then
+                newSpecList.Add(CType(n.Tag, FennoTor.WebLogAnalyzer.Types.ConditionSpecification))
+            End If
         Next
 
         Dim newSubCondSetList As New ArrayList
@@ -192,6 +194,11 @@ Public Class UserControlViewSearchCriteria
                 newSubCondSetList.Add(cset)
             End If
         Next
+
+        Dim selectedCset As FennoTor.WebLogAnalyzer.Types.ConditionSet = CType(selectedNode.Tag, FennoTor.WebLogAnalyzer.Types.ConditionSet)
+        If Not selectedCset.SubConditionSet Is Nothing Then
+            newSubCondSetList.AddRange(selectedCset.SubConditionSet)
+        End If
 
         currentCsetNode.SubConditionSet = DirectCast(newSubCondSetList.ToArray(GetType(FennoTor.WebLogAnalyzer.Types.ConditionSet)), FennoTor.WebLogAnalyzer.Types.ConditionSet())
 
