@@ -97,7 +97,7 @@ Public Class AnalysisTests
         Assert.Equal({"/style.css|1"}, Rows(ds, "TopOtherFilesRequested", "URI", "Hits"))
         Assert.Equal({"Firefox/3.5|1|50", "Internet Explorer 7|1|50"}, Rows(ds, "TopBrowsers", "BrowserNameVersion", "Visitors", "PercentOfTotal").OrderBy(Function(s) s))
         Assert.Equal({"Windows Vista|1", "Windows XP|1"}, Rows(ds, "TopOperatingSystems", "OperatingSystem", "Visitors").OrderBy(Function(s) s))
-        Assert.Equal({"2009-07-01|7|4|2", "2009-07-02|3|2|1"}, Rows(ds, "DailyActivity", "ActivityDate", "Hits", "PageViews", "Visitors"))
+        Assert.Equal({"2009-07-01|7|4|2|1", "2009-07-02|3|2|1|2"}, Rows(ds, "DailyActivity", "ActivityDate", "Hits", "PageViews", "Visitors", "Sequence"))
         Assert.Equal(24, ds.Tables("HourlyActivity").Rows.Count)
         Assert.Equal({"9|3|2|1", "10|4|2|1", "11|3|2|1"}, Rows(ds, "HourlyActivity", "HourOfDay", "Hits", "PageViews", "Visitors").Skip(9).Take(3))
         Assert.Equal({"Wednesday|7|4|2", "Thursday|3|2|1"}, Rows(ds, "DayOfWeekActivity", "DayOfWeek", "Hits", "PageViews", "Visitors").Skip(3).Take(2))

@@ -68,6 +68,7 @@ Public Class AnalysisHelper
         ' The flag is shared by all calls, so it is cleared before each analysis. Otherwise a
         ' cancel from an earlier run would stop this one at once.
         _actionCanceled = False
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
 
         transactionCollection = New Hashtable
@@ -708,6 +709,7 @@ Public Class AnalysisHelper
 
         Dim s As GeneralStatisticsDataSet = New GeneralStatisticsDataSet
 
+        RemoveHandler WebLogAnalyzer.Types.Events.FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler WebLogAnalyzer.Types.Events.FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
 
         ProgressEvents.ReportProgress("Summarizing data...", 0)
@@ -1094,9 +1096,15 @@ Public Class AnalysisHelper
             Dim rd As ReportDefinition
 
 
-            ' Grouping depends on the Url:ASC order, because a domain row is closed only when
+            ' Grouping depends on the sort by domain below, because a domain row is closed only when
             ' the domain changes from one item to the next. Referral URLs of the same domain
             ' must therefore be next to each other.
+            Dim domainKeys(referralUrls.GetUpperBound(0)) As String
+            For keyNdx As Integer = 0 To referralUrls.GetUpperBound(0)
+                domainKeys(keyNdx) = DataUtil.GetSafeString(GetDomainFromUrl(DirectCast(referralUrls(keyNdx), ReferralUrl).Url)).ToLower
+            Next
+            Array.Sort(domainKeys, referralUrls)
+
             For Each referralUrlItem As ReferralUrl In referralUrls
 
                 domain = DataUtil.GetSafeString(GetDomainFromUrl(referralUrlItem.Url)).ToLower
@@ -1466,6 +1474,7 @@ Public Class AnalysisHelper
                     lastDate = .Date.Date
                 ElseIf Not lastDate = .Date.Date Then
                     s.Tables("DailyActivity").Rows.Add(GetArray(lastDate.Date, hitCount, pageViews, uniqueVisitorsToday.Count, projectBandwidth, rank))
+                    rank += 1
 
                     hitCount = 0
                     pageViews = 0
@@ -1487,7 +1496,7 @@ Public Class AnalysisHelper
 
         Next
         ' The last day never triggers a date change, so it is written after the loop.
-        s.Tables("DailyActivity").Rows.Add(GetArray(lastDate, hitCount, pageViews, uniqueVisitorsToday.Count, projectBandwidth, rank))
+        If lastDate <> Date.MinValue Then s.Tables("DailyActivity").Rows.Add(GetArray(lastDate, hitCount, pageViews, uniqueVisitorsToday.Count, projectBandwidth, rank))
 
 
     End Sub

@@ -59,6 +59,7 @@ Public Class LogSearcher
         TotalBytesRead = 0
         lastFileSeekPosition = 0
         prevPctComplete = 0
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
 
         lastEntryDateTime = DateTime.MinValue
