@@ -45,6 +45,7 @@ Public Class LogHelperNew
         ' The flag is Shared, so it is cleared at the start of each run. A cancel from an earlier
         ' run would otherwise stop this one at once.
         _actionCanceled = False
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
 
         ProgressEvents.ReportProgress("Importing/Analyzing Log Files...", 0)
@@ -642,6 +643,7 @@ Public Class LogHelperNew
         Dim actualProgress As Integer = 0
         Dim s As New GeneralStatisticsDataSet
 
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
 
         ProgressEvents.ReportProgress("Summarizing data...", 0)
@@ -1067,7 +1069,7 @@ Public Class LogHelperNew
 
         drDateHourRows = CType(AnalysisDataSet.DateHour.Select("", "Date ASC"), DataSetLogFileAnalysis.DateHourRow())
 
-        If drDateHourRows IsNot Nothing Then
+        If (drDateHourRows IsNot Nothing) AndAlso (drDateHourRows.GetLength(0) > 0) Then
             For Each drDateHour In drDateHourRows
                 ' DateTime.MinValue marks that no date has been seen yet. Rows are sorted by Date,
                 ' so a change of date closes the previous day.
@@ -1077,6 +1079,7 @@ Public Class LogHelperNew
                     If lastDate <> drDateHour._Date.Date Then
                         'let's add this new date to the table
                         s.Tables("DailyActivity").Rows.Add(GetArray(lastDate.Date, lastDayHits, lastDayPageHits, visitorIdsForDay.Count, lastDayBytes, currentRank))
+                        currentRank += 1
                         'reset daily values
                         lastDayHits = 0
                         lastDayPageHits = 0
