@@ -293,8 +293,8 @@ Public Class LogSearchReport
             End If
 
             If Not Column Is Nothing Then
-                If Column.Contains(",") Then
-                    ReportString.Append("""" & Column & """")
+                If Column.Contains(",") OrElse Column.Contains("""") OrElse Column.Contains(vbCr) OrElse Column.Contains(vbLf) Then
+                    ReportString.Append("""" & Column.Replace("""", """""") & """")
                 Else
                     ReportString.Append(Column)
                 End If
@@ -319,8 +319,8 @@ Public Class LogSearchReport
                 ' Cells that were never set are Nothing and produce an empty field between
                 ' commas.
                 If Not Value Is Nothing Then
-                    If Value.Contains(",") Then
-                        ReportString.Append("""" & Value & """")
+                    If Value.Contains(",") OrElse Value.Contains("""") OrElse Value.Contains(vbCr) OrElse Value.Contains(vbLf) Then
+                        ReportString.Append("""" & Value.Replace("""", """""") & """")
                     Else
                         ReportString.Append(Value)
                     End If
