@@ -66,7 +66,8 @@ Public Class PerformanceAnalysisHelper
         ' The flag is Shared, so it is reset at the start of each import. A cancel from any
         ' source ends the next loop pass with ActionCanceledException.
         _actionCanceled = False
-        ' Each call adds another subscription to the same event.
+        ' Any earlier subscription is removed first, so only one stays on the event.
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         ProgressEvents.ReportProgress("Importing/Analyzing Log Files...", 0)
 
@@ -212,6 +213,7 @@ Public Class PerformanceAnalysisHelper
         Dim Returner As New PerformanceAnalysisDataSet
         Dim lastProgress As Integer = 0
 
+        RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         ProgressEvents.ReportProgress("Summarizing data...", 0)
 
