@@ -98,7 +98,7 @@ Namespace Analysis.EntityItems
 					Return TransactionName
 				Case "NumberOfHits"
 					Return NumberOfHits
-				Case "NumberOfVisitsors"
+				Case "NumberOfVisitors"
 					Return NumberOfVisitors
 				Case "NumberOfPageViews"
 					Return NumberOfPageViews
