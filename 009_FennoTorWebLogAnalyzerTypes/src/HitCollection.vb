@@ -106,9 +106,11 @@ Public Class HitCollection
     If Not Hit Is Nothing AndAlso Me.Hits.Contains(Hit) Then
       Dim ipExists As Boolean = False
       Me.Hits.Remove(Hit)
+      If Hit.ClientIPAddress Is Nothing Then Exit Sub
       Dim sourceHit As WebLogEntry
       For Each sourceHit In Me.Hits
-        If String.Compare(sourceHit.ClientIPAddress.Address, Hit.ClientIPAddress.Address) = 0 Then
+        If Not sourceHit.ClientIPAddress Is Nothing AndAlso _
+        String.Compare(sourceHit.ClientIPAddress.Address, Hit.ClientIPAddress.Address) = 0 Then
           ipExists = True
           Exit Sub
         End If
