@@ -16,6 +16,7 @@ Public Class MostRecentlyUsedFileList
     Set(ByVal Value As Integer)
       _maxFiles = Value
       If _maxFiles >= 0 Then ReDim Preserve _fileList(_maxFiles)
+      If _maxFiles >= 0 AndAlso _nFiles > _maxFiles Then _nFiles = _maxFiles
     End Set
   End Property
 
