@@ -228,7 +228,7 @@ Public Class ReportDefinitionSet
         Next
 
         For Each DefYou In MyYou.ReportDefinitions
-            DefMe = MyYou.FindReportDefinitionByReportId(DefYou.ReportId)
+            DefMe = Me.FindReportDefinitionByReportId(DefYou.ReportId)
             If DefMe Is Nothing OrElse Not DefYou.Equals(DefMe) Then Return False
         Next
 
