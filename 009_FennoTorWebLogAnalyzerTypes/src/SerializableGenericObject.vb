@@ -17,9 +17,10 @@ Public MustInherit Class SerializableGenericObject
 
         ' False overwrites any existing file. Encoding.Default is the system code page and matches
         ' what Load reads with, so keep the two encodings the same.
-        Dim sw As New StreamWriter(fileName, False, System.Text.Encoding.Default)
-        sw.Write(Serialize())
-        sw.Close()
+        Dim xmlText As String = Serialize()
+        Using sw As New StreamWriter(fileName, False, System.Text.Encoding.Default)
+            sw.Write(xmlText)
+        End Using
     End Sub
 
     'Serialize this object
