@@ -61,7 +61,7 @@ Public Class GenericStatistic
                 ' Population variance, mean of squares minus square of mean. For values 2 and 4:
                 ' 20 / 2 - 3 * 3 = 1, giving a standard deviation of 1. It divides by count, not
                 ' count minus 1.
-                Return _sumSquares / _count - Average * Average
+                Return Math.Max(0.0, _sumSquares / _count - Average * Average)
             End If
             Return 0.0
         End Get
