@@ -247,7 +247,11 @@ Public Class TransactionDefinitionSet
 
         ' Without Replace, a definition whose name is already present is ignored and no error
         ' is raised.
-        If GetDefinitionByName(Def.TransactionName) IsNot Nothing AndAlso Replace = False Then
+        Dim ExistingIndex As Integer = -1
+        If GetDefinitionByName(Def.TransactionName, ExistingIndex) IsNot Nothing Then
+            If Replace Then
+                _definitions(ExistingIndex) = Def
+            End If
             Exit Sub
         End If
 
