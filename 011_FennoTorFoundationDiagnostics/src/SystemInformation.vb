@@ -72,11 +72,13 @@ Public Class SystemInformation
     Private Shared Sub GetOperatingSystemAndRamInformation()
         Dim propertyValue As String = Nothing
         Dim querySelect As New Management.WqlObjectQuery("SELECT * from Win32_OperatingSystem")
-        Dim query As New Management.ManagementObjectSearcher(querySelect)
+        Using query As New Management.ManagementObjectSearcher(querySelect)
+        Using results As Management.ManagementObjectCollection = query.Get
 
         ' Each returned instance overwrites the fields, so the last one wins. With no
         ' instances, both fields stay Nothing.
-        For Each operatingSystemItem As Management.ManagementObject In query.Get
+        For Each operatingSystemItem As Management.ManagementObject In results
+            Using operatingSystemItem
             Dim operatingSystemText As New Text.StringBuilder
             Dim gotItem As Boolean
 
@@ -120,7 +122,10 @@ Public Class SystemInformation
             Else
                 _ramInstalled = "Not Available"
             End If
+            End Using
         Next
+        End Using
+        End Using
     End Sub
 
     Private Shared Sub GetCPUName()
@@ -128,13 +133,14 @@ Public Class SystemInformation
             _cpuName = "Not Available"
         Else
             Dim queryProcessorSelect As New Management.WqlObjectQuery("SELECT * from Win32_Processor")
-            Dim queryProcessor As New Management.ManagementObjectSearcher(queryProcessorSelect)
+            Using queryProcessor As New Management.ManagementObjectSearcher(queryProcessorSelect), processors As Management.ManagementObjectCollection = queryProcessor.Get
 
             ' Only the first processor's Name is kept.
-            For Each processorItem As Management.ManagementObject In queryProcessor.Get
+            For Each processorItem As Management.ManagementObject In processors
                 _cpuName = processorItem.Item("Name").ToString()
                 Exit For
             Next
+            End Using
         End If
     End Sub
 
@@ -175,7 +181,7 @@ Public Class SystemInformation
 
     Private Shared Sub GetHDSerial()
         ' Reads the serial number of the formatted C: volume, not of a physical disk.
-        Dim volumeObject As New Management.ManagementObject("Win32_LogicalDisk.DeviceID=""C:""")
+        Using volumeObject As New Management.ManagementObject("Win32_LogicalDisk.DeviceID=""C:""")
 
         If volumeObject IsNot Nothing Then
             Dim volumeSerialNumberProp As Management.PropertyData
@@ -185,6 +191,7 @@ Public Class SystemInformation
                 _hdSerialNumber = volumeSerialNumberProp.Value.ToString()
             End If
         End If
+        End Using
     End Sub
 
     Private Shared _initialized As Boolean = False

@@ -5,6 +5,7 @@
 Namespace System.Management
 
     Public Class ManagementObject
+        Implements IDisposable
 
         Private ReadOnly _properties As PropertyDataCollection
 
@@ -33,6 +34,12 @@ Namespace System.Management
             End Get
         End Property
 
+        ''' <summary>
+        ''' Holds nothing to release; callers dispose it as they would a WMI object.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+
     End Class
 
     Public Class ManagementClass
@@ -52,7 +59,7 @@ Namespace System.Management
     End Class
 
     Public Class ManagementObjectCollection
-        Implements IEnumerable
+        Implements IEnumerable, IDisposable
 
         Private ReadOnly _objects As New List(Of ManagementObject)
 
@@ -71,6 +78,12 @@ Namespace System.Management
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return _objects.GetEnumerator()
         End Function
+
+        ''' <summary>
+        ''' Holds nothing to release; callers dispose it as they would a WMI object.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
     End Class
 

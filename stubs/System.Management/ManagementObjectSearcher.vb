@@ -29,6 +29,7 @@ Namespace System.Management
     End Class
 
     Public Class ManagementObjectSearcher
+        Implements IDisposable
 
         Private ReadOnly _query As ObjectQuery
 
@@ -40,6 +41,12 @@ Namespace System.Management
             Dim match As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(_query.QueryString, "\bfrom\s+(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
             Return New ManagementObjectCollection(LocalMachine.Instances(match.Groups(1).Value))
         End Function
+
+        ''' <summary>
+        ''' Holds nothing to release; callers dispose it as they would a WMI object.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
 
     End Class
 
