@@ -3,7 +3,7 @@ Imports FennoTor.Foundation.Text
 Imports FennoTor.Foundation.ExceptionManagement.Windows
 Imports ServerZone = FennoTor.Foundation.Types.TimeZoneInfo
 
-' The Foundation classes that log reading (J35-J39), the project editor (J8/J9) and the error report (J44) rest on.
+' The Foundation classes that log reading, the project editor and the error report rest on.
 Public Class FoundationTests
 
     <Fact>

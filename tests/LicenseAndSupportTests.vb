@@ -5,9 +5,9 @@ Imports FennoTor.WebLogAnalyzer.ServiceAgents
 Imports FennoTor.WebLogAnalyzer.Business
 Imports FennoTor.Support.Services.Web
 
-' Licence and support jobs: update check (J41), error report (J44), trial request and activation (J4, J5) through
+' Licence and support jobs: update check, error report, trial request and activation through
 ' the helpers the program calls (UpdateHelper, SupportHelper, ActivationHelper) and their service agents against
-' the stand-in services on a free loopback port, and the licence checks at start (J2).
+' the stand-in services on a free loopback port, and the licence checks at start.
 Public Class LicenseAndSupportTests
 
     <Fact>

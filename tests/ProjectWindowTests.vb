@@ -110,7 +110,7 @@ Public Class ProjectWindowTests
         d.Dispose()
     End Sub
 
-    ' J7: the wizard refuses OK without a choice, then builds the ASP.NET template, which the editor shows; the
+    ' The wizard refuses OK without a choice, then builds the ASP.NET template, which the editor shows; the
     ' changed project in the window is offered for saving before the new one replaces it.
     <Fact>
     Public Sub NewProjectFromATemplateOpensTheEditorFilledIn()
@@ -140,7 +140,7 @@ Public Class ProjectWindowTests
         Assert.Equal(FileTypeEnum.Web_Page, made.FileTypeDefinitions.Single(Function(t) t.FilePattern = "*.aspx").FileType)
     End Sub
 
-    ' J7, import and blank: a file that is no project is refused with the wizard's message and the wizard stays; a project
+    ' Import and blank: a file that is no project is refused with the wizard's message and the wizard stays; a project
     ' file is taken as an untitled copy; a blank project takes the report options of the preferences.
     <Fact>
     Public Sub ImportAndBlankProjects()
@@ -182,7 +182,7 @@ Public Class ProjectWindowTests
         Assert.True(Project(_main).ReportDefinitions.Equals(Preferences(_main).ReportDefinitions))
     End Sub
 
-    ' J8-J15: every tab's change lands in the project and the title is marked changed; Remove and Clear All ask first;
+    ' Every tab's change lands in the project and the title is marked changed; Remove and Clear All ask first;
     ' a file type moves up and down in its list.
     <Fact>
     Public Sub ProjectOptionsKeepTheChangesOfEachTabAndMarkTheTitle()
@@ -247,7 +247,7 @@ Public Class ProjectWindowTests
         Assert.False(p.Filter.ExcludeItemsThatMatchFilter)
     End Sub
 
-    ' J13: blank, typeless and repeated file patterns are refused together, on the File Types tab; Cancel keeps the
+    ' Blank, typeless and repeated file patterns are refused together, on the File Types tab; Cancel keeps the
     ' project as it was.
     <Fact>
     Public Sub FileTypesRefuseBlankTypelessAndRepeatedPatterns()
@@ -273,7 +273,7 @@ Public Class ProjectWindowTests
         Assert.False(Project(_main).DirtyFlag)
     End Sub
 
-    ' J11: the session field, its cookie name and the visitor field are required, in this order.
+    ' The session field, its cookie name and the visitor field are required, in this order.
     <Fact>
     Public Sub SessionAndVisitorFieldsAreRequired()
         SetField(_main, "_currentProject", New Project)
@@ -295,7 +295,7 @@ Public Class ProjectWindowTests
         Assert.Equal(ComparisonDataItem.[Default], Project(_main).VisitorId.ValueField)
     End Sub
 
-    ' J16: a date-and-time condition keeps the afternoon hour that its picker shows.
+    ' A date-and-time condition keeps the afternoon hour that its picker shows.
     <Fact>
     Public Sub DateAndTimeConditionKeepsTheAfternoonHour()
         Dim p As Project = EditedProject()
@@ -307,7 +307,7 @@ Public Class ProjectWindowTests
         Assert.Equal(New Date(2024, 3, 1, 14, 30, 0), CDate(p.Filter.FilterConditionset.Specification.Single().ComparisonValues(0)))
     End Sub
 
-    ' J16: conditions (an IP address among them) are added, edited, grouped with OR, their group switched to AND over
+    ' Conditions (an IP address among them) are added, edited, grouped with OR, their group switched to AND over
     ' any request, ungrouped and removed (after asking), in the transaction tab; the menu offers what fits the nodes
     ' under the pointer.
     <Fact>
@@ -356,7 +356,7 @@ Public Class ProjectWindowTests
         Assert.Empty(entry.SubConditionSet)
     End Sub
 
-    ' J11: a blank time-out is the none that the project holds, so OK leaves the project unchanged; a time-out of more
+    ' A blank time-out is the none that the project holds, so OK leaves the project unchanged; a time-out of more
     ' minutes than a whole number holds is stored as none.
     <Fact>
     Public Sub SessionTimeOutOfNoneOrTooManyMinutesIsStoredAsNone()
@@ -374,7 +374,7 @@ Public Class ProjectWindowTests
         Assert.True(p.DirtyFlag)
     End Sub
 
-    ' J15: a filter condition is kept and marks the project changed on OK, and Cancel drops it; the filter offers no
+    ' A filter condition is kept and marks the project changed on OK, and Cancel drops it; the filter offers no
     ' any-request groups. A list value must be given, and once.
     <Fact>
     Public Sub FilterConditionsAreKeptOnOkOnly()
@@ -416,7 +416,7 @@ Public Class ProjectWindowTests
         Assert.Equal("FennoTor Log Detective - Untitled * ", _main.Text)
     End Sub
 
-    ' J17-J19: Save As (a cancelled dialog saves nothing and lists nothing), Save, Open over a changed project (the
+    ' Save As (a cancelled dialog saves nothing and lists nothing), Save, Open over a changed project (the
     ' save prompt first), and the recently-used list, newest first, that opens its project.
     <Fact>
     Public Sub ProjectsAreSavedOpenedAndListedAsRecentlyUsed()
@@ -459,7 +459,7 @@ Public Class ProjectWindowTests
         Assert.Empty(Project(_main).LogFileNames)
     End Sub
 
-    ' J17, J20: a file that is no project is refused and the project stays; Cancel at the save prompt keeps the
+    ' A file that is no project is refused and the project stays; Cancel at the save prompt keeps the
     ' changed project open, both on opening another and on closing the window.
     <Fact>
     Public Sub InvalidFilesAndCancelAtTheSavePromptKeepTheProject()
@@ -482,7 +482,7 @@ Public Class ProjectWindowTests
         Assert.Empty(Preferences(_main).MostRecentlyUsedFiles.FileList.Where(Function(f) f IsNot Nothing))
     End Sub
 
-    ' J21, J22: View › Preferences keeps its options (no update check turns the newer-alert off), Cancel keeps
+    ' View › Preferences keeps its options (no update check turns the newer-alert off), Cancel keeps
     ' none, and closing the window saves them.
     <Fact>
     Public Sub PreferencesAreKeptAndSavedOnExit()
@@ -520,7 +520,7 @@ Public Class ProjectWindowTests
         End Try
     End Sub
 
-    ' J12: a transaction is renamed only to a name that is given (an empty one keeps the prompt open) and not taken;
+    ' A transaction is renamed only to a name that is given (an empty one keeps the prompt open) and not taken;
     ' it keeps its place in the list.
     <Fact>
     Public Sub TransactionsAreRenamedToFreeNamesOnly()

@@ -77,7 +77,7 @@ Public Module StartAndHelpSupport
 
 End Module
 
-' J1–J6: the program starts into the licence check, and the licence dialog's trial key, trial request, permanent key
+' The program starts into the licence check, and the licence dialog's trial key, trial request, permanent key
 ' wizard, Buy Now and Exit, as FormMain.ValidateLicense shows FormInvalidLicense (no key: LicenseStatus.Invalid).
 <Collection("StartAndHelp")>
 Public Class StartAndLicenceTests
