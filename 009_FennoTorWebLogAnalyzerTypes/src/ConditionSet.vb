@@ -28,19 +28,19 @@ Public Class ConditionSet
 	''' </summary>
 	Public Sub AddSearchCriteriaItem(ByVal Item As ConditionSpecification)
 
-		Dim optLen As Integer = 1
+		Dim newIndex As Integer
 
-		' optLen becomes the index of the new slot. With 3 conditions, ReDim to upper bound 3
+		' newIndex is the index of the new slot. With 3 conditions, ReDim to upper bound 3
 		' gives 4 slots and Item goes in slot 3.
 		If (Specification Is Nothing) OrElse (Specification.GetLength(0) = 0) Then
-			optLen = 0
+			newIndex = 0
 		Else
-			optLen = Specification.GetLength(0)
+			newIndex = Specification.GetLength(0)
 		End If
 
-		ReDim Preserve Specification(optLen)
+		ReDim Preserve Specification(newIndex)
 
-		Specification(optLen) = Item
+		Specification(newIndex) = Item
 
 	End Sub
 
@@ -103,8 +103,6 @@ Public Class ConditionSet
 	''' </summary>
 	Public Overrides Function Equals(ByVal TestObj As Object) As Boolean
 
-		Dim DummyValue As Boolean = False
-
 		If (TestObj Is Nothing) OrElse (TestObj.GetType IsNot GetType(ConditionSet)) Then
 			Return False
 		Else
@@ -163,7 +161,7 @@ Public Class ConditionSet
 				Next
 			End If
 
-			Return Not (DummyValue)
+			Return True
 
 		End If
 
@@ -226,8 +224,6 @@ Public Class ConditionSpecification
 	''' compared as sets, ignoring order and repeats.
 	''' </summary>
 	Public Overrides Function Equals(ByVal TestObj As Object) As Boolean
-
-		Dim DummyValue As Boolean = False
 
 		If (TestObj Is Nothing) OrElse (TestObj.GetType IsNot GetType(ConditionSpecification)) Then
 			Return False

@@ -104,18 +104,16 @@ Public Class HitCollection
   ''' </summary>
   Sub RemoveHit(ByVal Hit As WebLogEntry)
     If Not Hit Is Nothing AndAlso Me.Hits.Contains(Hit) Then
-      Dim ipExists As Boolean = False
       Me.Hits.Remove(Hit)
       If Hit.ClientIPAddress Is Nothing Then Exit Sub
       Dim sourceHit As WebLogEntry
       For Each sourceHit In Me.Hits
         If Not sourceHit.ClientIPAddress Is Nothing AndAlso _
         String.Compare(sourceHit.ClientIPAddress.Address, Hit.ClientIPAddress.Address) = 0 Then
-          ipExists = True
           Exit Sub
         End If
       Next
-      If Not ipExists AndAlso Me.UniqueIpAddresses.Contains(Hit.ClientIPAddress.Address) Then _
+      If Me.UniqueIpAddresses.Contains(Hit.ClientIPAddress.Address) Then _
       Me.UniqueIpAddresses.Remove(Hit.ClientIPAddress.Address)
     End If
 

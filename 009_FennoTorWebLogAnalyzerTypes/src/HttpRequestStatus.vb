@@ -5,7 +5,7 @@
 Public Class HttpRequestStatus
 
   Private _statusValue As Enumerations.HttpRequestStatus
-  Private Shared _thisType As Type = GetType(Enumerations.HttpRequestStatus)
+  Private Shared _statusEnumType As Type = GetType(Enumerations.HttpRequestStatus)
   ''' <summary>
   ''' Shared cache keyed by the raw input; Integer 404 and String "404" are separate keys and
   ''' cached separately.
@@ -44,7 +44,7 @@ Public Class HttpRequestStatus
 
     ' Undefined only when built from an out-of-range enumeration value: 418 shows
     ' "Other/Undefined (418)"; the other constructors give "UNDEFINED (999)".
-    If System.Enum.IsDefined(_thisType, _statusValue) Then strStatusString = System.Enum.GetName(_thisType, _statusValue)
+    If System.Enum.IsDefined(_statusEnumType, _statusValue) Then strStatusString = System.Enum.GetName(_statusEnumType, _statusValue)
     Return String.Format("{0} ({1})", strStatusString, CInt(_statusValue))
   End Function
 #End Region
@@ -65,9 +65,9 @@ Public Class HttpRequestStatus
     If objStatusValue Is Nothing Then
       ' GetName returns Nothing for a number with no member, which is how unknown codes are
       ' detected.
-      Dim strStatusValue As String = System.Enum.GetName(_thisType, StatusValue)
+      Dim strStatusValue As String = System.Enum.GetName(_statusEnumType, StatusValue)
       If Not strStatusValue Is Nothing Then
-        objStatusValue = CType(System.Enum.Parse(_thisType, strStatusValue), Enumerations.HttpRequestStatus)
+        objStatusValue = System.Enum.Parse(_statusEnumType, strStatusValue)
       Else
         objStatusValue = Enumerations.HttpRequestStatus.UNDEFINED
       End If
@@ -87,9 +87,9 @@ Public Class HttpRequestStatus
       If Not Integer.TryParse(StatusValue, intStatusValue) Then
         objStatusValue = Enumerations.HttpRequestStatus.UNDEFINED
       Else
-        Dim strStatusValue As String = System.Enum.GetName(_thisType, intStatusValue)
+        Dim strStatusValue As String = System.Enum.GetName(_statusEnumType, intStatusValue)
         If Not strStatusValue Is Nothing Then
-          objStatusValue = CType(System.Enum.Parse(_thisType, strStatusValue), Enumerations.HttpRequestStatus)
+          objStatusValue = System.Enum.Parse(_statusEnumType, strStatusValue)
         Else
           objStatusValue = Enumerations.HttpRequestStatus.UNDEFINED
         End If

@@ -30,12 +30,12 @@ Public Class MostRecentlyUsedFileList
   End Property
 
   Public Sub Add(ByVal FileName As String)
-    Dim res As Integer = 999
+    Dim existingIndex As Integer = 999
 
-    ' res stays 999 when the name is not yet listed; matching ignores case.
+    ' existingIndex stays 999 when the name is not yet listed; matching ignores case.
     For i As Integer = 0 To _maxFiles
       If Not (_fileList(i) Is Nothing) AndAlso String.Compare(_fileList(i), FileName, True) = 0 Then
-        res = i
+        existingIndex = i
         Exit For
       End If
     Next i
@@ -43,14 +43,14 @@ Public Class MostRecentlyUsedFileList
     ' Shifts the entries before the name's old position (all of them for a new name) one slot
     ' later, so the name moves to the front.
     For j As Integer = _maxFiles - 1 To 1 Step -1
-      If j <= res AndAlso _
+      If j <= existingIndex AndAlso _
         Not (_fileList(j - 1) Is Nothing) AndAlso Not _fileList(j - 1).Equals(String.Empty) Then
         FileList(j) = FileList(j - 1)
       End If
     Next j
 
     _fileList(0) = FileName
-    If _nFiles < _maxFiles AndAlso res = 999 Then _nFiles += 1
+    If _nFiles < _maxFiles AndAlso existingIndex = 999 Then _nFiles += 1
 
   End Sub
 

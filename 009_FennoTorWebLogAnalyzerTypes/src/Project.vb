@@ -330,7 +330,6 @@ Public Class Project
         If Value Is Nothing Then Exit Sub
 
         If Not Value.EntryPages Is Nothing AndAlso Value.EntryPages.Count > 0 Then
-            Dim NumberofCriteria As Integer = 1
             Dim TransId As New ConditionSet
             ' ArrayList.ToArray with a type throws InvalidCastException if any entry page is not a
             ' String.

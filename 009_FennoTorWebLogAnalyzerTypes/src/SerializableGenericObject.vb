@@ -55,8 +55,7 @@ Public MustInherit Class SerializableGenericObject
         Catch ex As Exception
             ' The original exception stays available as InnerException, and its full text is also
             ' copied into the message.
-            Dim NewException As New Exception("Error deserializing from file: " & strFilename & " (" & ex.Message & ")" & vbCrLf & vbCrLf & ex.ToString, ex)
-            Throw NewException
+            Throw New Exception("Error deserializing from file: " & strFilename & " (" & ex.Message & ")" & vbCrLf & vbCrLf & ex.ToString, ex)
         Finally
             If Not InputStream Is Nothing Then InputStream.Close()
         End Try
@@ -73,8 +72,7 @@ Public MustInherit Class SerializableGenericObject
         Catch ex As Exception
             ' The message embeds the entire input string, so very large XML produces a very large
             ' message.
-            Dim NewException As New Exception("Error deserializing string: " & SerializedString & " (" & ex.Message & ")" & vbCrLf & vbCrLf & ex.ToString, ex)
-            Throw NewException
+            Throw New Exception("Error deserializing string: " & SerializedString & " (" & ex.Message & ")" & vbCrLf & vbCrLf & ex.ToString, ex)
         End Try
 
     End Function

@@ -240,9 +240,7 @@ Public Class TransactionDefinitionSet
 
     Public Sub Add(ByVal Def As TransactionDefinition, ByVal Replace As Boolean)
         If Def Is Nothing Then
-            Dim msg As String
-            msg = "Transaction definition may not be Nothing."
-            Throw New ApplicationException(msg)
+            Throw New ApplicationException("Transaction definition may not be Nothing.")
         End If
 
         ' Without Replace, a definition whose name is already present is ignored and no error
@@ -266,22 +264,22 @@ Public Class TransactionDefinitionSet
     Public Sub Remove(ByVal TransactionName As String)
         Dim FoundIndex As Integer = -1
         Dim Def As TransactionDefinition
-        Dim CurrentIndex1 As Integer, CurrentIndex2 As Integer
+        Dim writeIndex As Integer, readIndex As Integer
 
         ' Only the first definition with this name is removed. An unknown name changes
         ' nothing.
         Def = GetDefinitionByName(TransactionName, FoundIndex)
 
         If Def IsNot Nothing Then
-            CurrentIndex1 = 0
+            writeIndex = 0
 
             ' Shifts every other entry down over the found one. Example: removing B from [A,
             ' B, C] gives [A, C, C], which the resize below cuts to [A, C].
-            For CurrentIndex2 = 0 To Me.Count - 1
+            For readIndex = 0 To Me.Count - 1
 
-                If CurrentIndex2 <> FoundIndex Then
-                    _definitions(CurrentIndex1) = _definitions(CurrentIndex2)
-                    CurrentIndex1 += 1
+                If readIndex <> FoundIndex Then
+                    _definitions(writeIndex) = _definitions(readIndex)
+                    writeIndex += 1
                 End If
 
             Next

@@ -21,15 +21,15 @@ Public Class TransactionIdentification
            If T1.EntryPages Is Nothing AndAlso T2.EntryPages Is Nothing Then Return True
            If T1.EntryPages Is Nothing AndAlso Not T2.EntryPages Is Nothing OrElse Not T1.EntryPages Is Nothing AndAlso T2.EntryPages Is Nothing Then Return False
 
-           Dim I As String
+           Dim page As String
            ' Both loops are needed: together they compare the lists as sets, ignoring order and
            ' duplicates.
-           For Each I In T1.EntryPages
-               If Not T2.EntryPages.Contains(I) Then Return False
+           For Each page In T1.EntryPages
+               If Not T2.EntryPages.Contains(page) Then Return False
            Next
 
-           For Each I In T2.EntryPages
-               If Not T1.EntryPages.Contains(I) Then Return False
+           For Each page In T2.EntryPages
+               If Not T1.EntryPages.Contains(page) Then Return False
            Next
 
            ' Case-insensitive; two Nothing names count as equal.

@@ -173,12 +173,12 @@ Public Class WebLogEntry
 
 	Private Sub SetUriQueryValues(ByVal Values As String)
 		If Values Is Nothing Then Exit Sub
-		Dim Result As String()
+		Dim nameValue As String()
 		For Each S As String In Values.Split("&"c)
-			Result = S.Split("="c)
+			nameValue = S.Split("="c)
 			' Only exact name=value pairs are kept: "a=1" is stored, "a" and "a=1=2" are
 			' dropped. A repeated name keeps its last value; nothing is URL-decoded.
-			If Not Result Is Nothing AndAlso Result.GetLength(0) = 2 Then _uriQueryValues(Result(0)) = Result(1)
+			If Not nameValue Is Nothing AndAlso nameValue.GetLength(0) = 2 Then _uriQueryValues(nameValue(0)) = nameValue(1)
 		Next
 	End Sub
 
@@ -190,9 +190,9 @@ Public Class WebLogEntry
 		GetObjectName = Uri
 		If Uri Is Nothing OrElse Uri.IndexOf("/") <= -1 Then Exit Function
 		Uri = Uri.Trim
-		Dim I As Int32 = Uri.LastIndexOf("/"c)
-		If I < Uri.Length - 1 Then
-			Return Uri.Substring(I + 1)
+		Dim lastSlash As Int32 = Uri.LastIndexOf("/"c)
+		If lastSlash < Uri.Length - 1 Then
+			Return Uri.Substring(lastSlash + 1)
 		Else
 			Return String.Empty
 		End If

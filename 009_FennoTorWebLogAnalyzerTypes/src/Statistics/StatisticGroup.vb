@@ -368,10 +368,10 @@ Namespace Statistics
             ByVal StatisticName As String _
             )
             Dim key As StatisticKey
-            Dim statistic As String
+            Dim keyName As String
 
-            For Each statistic In _statisticGroupTable.Keys
-                key = CType(_statisticGroupTable.Item(statistic), StatisticKey)
+            For Each keyName In _statisticGroupTable.Keys
+                key = CType(_statisticGroupTable.Item(keyName), StatisticKey)
                 If key IsNot Nothing Then
                     ' This writes into each key's own statistics, never into the table being
                     ' enumerated. Adding to that table here would make the For Each throw.

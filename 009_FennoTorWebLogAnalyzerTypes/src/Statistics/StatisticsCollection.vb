@@ -21,8 +21,7 @@ Namespace Statistics
             ByVal StatisticName As String, _
             ByVal MaxValuesToReturn As Integer) As ArrayList
 
-            Dim AllValuesLargerThanMin As New ArrayList
-            Dim AllKeys As New Hashtable
+            Dim topKeys As New ArrayList
 
             Dim Group As StatisticGroup
             Group = GetStatisticGroup(StatisticGroupName)
@@ -38,7 +37,7 @@ Namespace Statistics
 
                     CurrentIndex = 0
 
-                    For Each KeyToCheck In AllValuesLargerThanMin
+                    For Each KeyToCheck In topKeys
                         ' A key whose count equals one already listed goes after it. Keys in a
                         ' group are unique and the current key is not yet in the list, so the
                         ' KeyValue test never matches.
@@ -51,24 +50,24 @@ Namespace Statistics
                     Next
 
                     If FoundIndex = True AndAlso KeyToCheck IsNot Nothing Then
-                        AllValuesLargerThanMin.Insert(index:=CurrentIndex, value:=CurrentStatisticKey)
+                        topKeys.Insert(index:=CurrentIndex, value:=CurrentStatisticKey)
                         ' Inserting can push the list one past the limit, so the lowest entry at
                         ' the end is dropped.
-                        If AllValuesLargerThanMin.Count > MaxValuesToReturn Then
-                            AllValuesLargerThanMin.RemoveAt(index:=AllValuesLargerThanMin.Count - 1)
+                        If topKeys.Count > MaxValuesToReturn Then
+                            topKeys.RemoveAt(index:=topKeys.Count - 1)
                         End If
                     Else
                         ' CurrentIndex equals the list length here, so a smaller key is appended
                         ' only while there is room.
                         If CurrentIndex < MaxValuesToReturn Then
-                            AllValuesLargerThanMin.Add(CurrentStatisticKey)
+                            topKeys.Add(CurrentStatisticKey)
                         End If
                     End If
                 Next
 
             End If
 
-            Return AllValuesLargerThanMin
+            Return topKeys
 
         End Function
 
@@ -159,11 +158,6 @@ Namespace Statistics
             Group = GetStatisticGroup(StatisticGroupName)
 
             If Group IsNot Nothing Then
-
-                For Each IndividualKey As String In Group.GetAllKeys.Keys
-                    Dim TempKeyVal As StatisticKey
-                    TempKeyVal = CType(Group.GetAllKeys.Item(IndividualKey), StatisticKey)
-                Next
 
                 For Each IndividualKey As String In Group.GetAllKeys.Keys
 
