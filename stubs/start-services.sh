@@ -5,7 +5,7 @@
 # It writes the service's pid to $TMPDIR/fennotor-services.pid; stop it with: kill "$(cat /tmp/fennotor-services.pid)"
 set -euo pipefail
 here="$(cd "$(dirname "$0")" && pwd)"
-config="$here/../003_FennoTorWebLogAnalyzerUIForms/src/App.config"
+config="$here/../FennoTor.WebLogAnalyzer.UI.Forms/App.config"
 exe="$here/FennoTor.Support.Services.Web/bin/${CONFIGURATION:-Debug}/FennoTor.Support.Services.Web.exe"
 reports="${1:-${TMPDIR:-/tmp}/fennotor-error-reports}"
 pidfile="${TMPDIR:-/tmp}/fennotor-services.pid"

@@ -10,7 +10,7 @@
 Public Class SoapServices
 
     Private Const SoapNs As String = "http://schemas.xmlsoap.org/soap/envelope/"
-    ' Namespaces of the proxies (012 LicenseManager/Reference.vb, o4d4dvs7.wsdl.vb, SupportManager/46slj2pz.wsdl.vb).
+    ' Namespaces of the proxies (012 LicenseManager/Reference.vb, LicenseManager/Messages.vb, SupportManager/Reference.vb).
     Private Const LicenseMethodNs As String = "http://logtools.example/2009/07"
     Private Const LicenseTypeNs As String = "http://vendor.example/2009/07"
     Private Const SupportNs As String = "http://vendor.example/webservices"
