@@ -103,16 +103,16 @@ Public Class SystemInformation
 
             gotItem = PropertyIsAvailable(operatingSystemItem.Item("TotalVisibleMemorySize"), propertyValue)
             If gotItem Then
-                Dim memoryInKb As Integer
+                Dim memoryIsNumeric As Boolean
 
-                ' memoryInKb acts as a flag: 1 means the value is numeric and gets formatted.
+                ' A numeric value is formatted; any other is shown as it is.
                 If propertyValue Is Nothing OrElse Not IsNumeric(propertyValue) Then
-                    memoryInKb = 0
+                    memoryIsNumeric = False
                 Else
-                    memoryInKb = 1
+                    memoryIsNumeric = True
                 End If
 
-                If memoryInKb Then
+                If memoryIsNumeric Then
                     ' For example, "8388608" becomes "8,388,608 KB", with the group separator
                     ' taken from the current culture.
                     _ramInstalled = String.Format("{0:N0} KB", Int32.Parse(propertyValue))
@@ -155,7 +155,7 @@ Public Class SystemInformation
 
                 Return True
             End If
-        Catch processorValueException As Exception
+        Catch ex As Exception
         End Try
 
         PropertyValue = String.Empty

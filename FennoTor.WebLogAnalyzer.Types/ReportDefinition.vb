@@ -116,8 +116,7 @@ Public Class ReportDefinitionSet
 
         ' Add any missing reports
         For Each def As ReportDefinition In DefaultDefinitions.ReportDefinitions
-            Dim ExistingDef As ReportDefinition = FindReportDefinitionByReportId(def.ReportId)
-            If ExistingDef Is Nothing Then
+            If FindReportDefinitionByReportId(def.ReportId) Is Nothing Then
                 AddReportDefinition(def, True)
                 Changed = True
             End If
@@ -127,8 +126,7 @@ Public Class ReportDefinitionSet
         For Each def As ReportDefinition In ReportDefinitions
             ' For Each reads ReportDefinitions once. A removal assigns a new array, and this loop
             ' keeps walking the original one.
-            Dim ExistingDef As ReportDefinition = DefaultDefinitions.FindReportDefinitionByReportId(def.ReportId)
-            If ExistingDef Is Nothing Then
+            If DefaultDefinitions.FindReportDefinitionByReportId(def.ReportId) Is Nothing Then
                 RemoveReportDefinitionByReportId(def.ReportId)
                 Changed = True
             End If

@@ -27,8 +27,7 @@ Namespace Analysis
         ''' A child whose key is already in its group replaces the stored one.
         ''' </summary>
         Public Sub AddAssociation(ByVal Child As DataEntityItem, ByVal ReplaceIfExists As Boolean)
-            Dim aei As AssociatedEntityItems = GetAssociatedEntityItems(Child.DataEntityItemType, True)
-            aei.AddAssociatedItem(Child)
+            GetAssociatedEntityItems(Child.DataEntityItemType, True).AddAssociatedItem(Child)
         End Sub
 
 
@@ -37,8 +36,7 @@ Namespace Analysis
         ''' Nothing.
         ''' </summary>
         Public Function GetAssociatedDataItems(ByVal KeyName As String) As DataEntityItem()
-            Dim aei As AssociatedEntityItems = GetAssociatedEntityItems(KeyName, True)
-            Return aei.GetAllAssociatedItems
+            Return GetAssociatedEntityItems(KeyName, True).GetAllAssociatedItems
         End Function
 
     End Class

@@ -19,7 +19,6 @@ Public Class SupportManagerServiceAgent
 
     Public Sub SendExceptionReport(ByVal ProductName As String, ByVal ApplicationVersion As String, ByVal LicenseKey As String, ByVal ErrorDetails As String)
         Dim Request As New SupportManager.ReportApplicationExceptionRequest
-        Dim Response As SupportManager.ReportApplicationExceptionResponse
         Request.ErrorDetail = ErrorDetails
         Request.ApplicationVersion = ApplicationVersion
         Request.CommunicationKey = ServiceAgentUtil.GetCommunicationKey
@@ -27,7 +26,7 @@ Public Class SupportManagerServiceAgent
         Request.ProductName = ProductName
 
         Try
-            Response = Manager.ReportApplicationException(Request)
+            Manager.ReportApplicationException(Request)
         Catch ex As Exception
             MsgBox("Unable to send error report." & Environment.NewLine & ex.Message, MsgBoxStyle.Information)
         End Try
