@@ -162,20 +162,14 @@ Public Class ZipFileEntry
     Private Function GetNextLineFromBuffer() As String
         Dim index As Integer
         Dim newLine As String = Nothing
-        Dim crlf As String = vbLf
+        Dim lineFeed As String = vbLf
 
         ' Example: buffer "ab" & vbCrLf & "cd" gives index 3. The substring "ab" & vbCrLf
         ' (length 4) is removed, "ab" is returned, and "cd" stays buffered.
-        index = _currentReadBuffer.ToString.IndexOf(crlf)
-
-        'Make sure the order of New Line delimiters goes from longest to shortest to avoid partial matches
-        If (index < 0) Then
-            crlf = vbLf
-            index = _currentReadBuffer.ToString.IndexOf(crlf)
-        End If
+        index = _currentReadBuffer.ToString.IndexOf(lineFeed)
 
         If (index > -1) Then
-            newLine = _currentReadBuffer.ToString.Substring(0, index + crlf.Length)
+            newLine = _currentReadBuffer.ToString.Substring(0, index + lineFeed.Length)
 
             _currentReadBuffer.Remove(0, newLine.Length)
         End If

@@ -50,7 +50,7 @@ Public Class AnalysisHelper
     Public Shared Function AnalyzeProject(ByVal Proj As Project) As AnalysisEntitySet
 
         Dim hitRecord As WebLogEntry
-        Dim recordCount As ULong = 0
+        Dim bytesRead As ULong = 0
         Dim recSize As Integer = 0
 
         Dim lastPercentComplete As Integer = 0
@@ -107,7 +107,7 @@ Public Class AnalysisHelper
             If hitRecord Is Nothing Then
                 Exit While
             End If
-            recordCount += recSize
+            bytesRead += recSize
 
             ' This takes the date of the first record read, even if the filter later excludes
             ' that record.
@@ -169,7 +169,7 @@ Public Class AnalysisHelper
 
             ' Progress is measured as record sizes read against the total log size. Example:
             ' 250 of 1000 gives 25.
-            Dim percentComplete As Integer = CInt(recordCount / totalLogFileSize * 100)
+            Dim percentComplete As Integer = CInt(bytesRead / totalLogFileSize * 100)
             Dim lastProgressInterval As TimeSpan = Date.Now.Subtract(lastProgressUpdate)
 
             ' An update is sent when the percentage goes up, or after more than 2 seconds
@@ -219,23 +219,23 @@ Public Class AnalysisHelper
         End If
 
         Dim transactionHit As HitCollection
-        Dim rowExists As DataEntityItem
+        Dim existingRow As DataEntityItem
         Dim visitorRow As Visitor
         ' Each HitCollection counts as one transaction of its CollectionDescription. Repeats
         ' of the same description add to one row.
         For Each transactionHit In NewlyFoundTransactions
-            rowExists = TransactionSet.FindItemByKeyValue(transactionHit.CollectionDescription)
+            existingRow = TransactionSet.FindItemByKeyValue(transactionHit.CollectionDescription)
 
             tranRow = Nothing
 
-            If rowExists Is Nothing Then
+            If existingRow Is Nothing Then
                 tranRow = New Transaction
 
                 tranRow.TransactionName = transactionHit.CollectionDescription
                 TransactionSet.AddDataItem(tranRow)
 
             Else
-                tranRow = rowExists
+                tranRow = existingRow
             End If
 
             With tranRow
@@ -375,7 +375,7 @@ Public Class AnalysisHelper
         Dim operatingSystemRow As EntityItems.OperatingSystem
         Dim unsuccessfulHitRow As EntityItems.HttpStatusUrlIndex
         Dim statusRow As EntityItems.HttpStatus
-        Dim sessionId As String = SearchHelper.GetVisitorID(rec, Prj)
+        Dim visitorId As String = SearchHelper.GetVisitorID(rec, Prj)
         Dim referralUrlRow As EntityItems.ReferralUrl
 
         urlRow = GetUrlRecord(AnalysisDataSet.URLs, rec.UriStem, True)
@@ -410,7 +410,7 @@ Public Class AnalysisHelper
         ipAddressRow = GetIpAddressRow(AnalysisDataSet.IPAddresses, rec.ClientIPAddress.Address, True)
         ipAddressRow.NumberOfHits += 1
 
-        visitorRow = GetVisitorRow(AnalysisDataSet.Visitors, sessionId, True)
+        visitorRow = GetVisitorRow(AnalysisDataSet.Visitors, visitorId, True)
         visitorRow.NumberOfHits += 1
 
         'Here we will determine the session time out setting from the Prj object
@@ -1110,12 +1110,11 @@ Public Class AnalysisHelper
                 domain = DataUtil.GetSafeString(GetDomainFromUrl(referralUrlItem.Url)).ToLower
 
                 If Not currDomain Is Nothing AndAlso Not currDomain.Equals(domain) Then
-                    Dim visitorCount As Integer = visitorList.Count
                     domainRow = New EntityItems.ReferralDomain
 
                     domainRow.Domain = currDomain
                     domainRow.NumberOfHits = totalHits
-                    domainRow.NumberOfVisitors = CULng(visitorCount)
+                    domainRow.NumberOfVisitors = CULng(visitorList.Count)
 
                     AnalysisDataSet.ReferralDomains.AddDataItem(domainRow)
 
@@ -1139,12 +1138,10 @@ Public Class AnalysisHelper
             ' The last domain group is never closed inside the loop, so it is written here.
             ' This line is only reached when there is at least one referral URL, so currDomain
             ' is set.
-            Dim visitorCount2 As Integer = visitorList.Count
-
             domainRow = New EntityItems.ReferralDomain
             domainRow.Domain = currDomain
             domainRow.NumberOfHits = totalHits
-            domainRow.NumberOfVisitors = CULng(visitorCount2)
+            domainRow.NumberOfVisitors = CULng(visitorList.Count)
 
             AnalysisDataSet.ReferralDomains.AddDataItem(domainRow)
 
@@ -1727,7 +1724,7 @@ Public Class AnalysisHelper
         s.Tables("Statistics").Rows.Add(GetArray("Hits", "Total Hits", totalHits.ToString("n0")))
         s.Tables("Statistics").Rows.Add(GetArray("Hits", "Average Hits Per Day", GetSafeRatio(totalHits, daysServed).ToString("n3")))
 
-        s.Tables("Statistics").Rows.Add(GetArray("Page Views", "Total Page Views", CInt(totalPageViews).ToString("n0")))
+        s.Tables("Statistics").Rows.Add(GetArray("Page Views", "Total Page Views", totalPageViews.ToString("n0")))
         s.Tables("Statistics").Rows.Add(GetArray("Page Views", "Average Page Views Per Day", GetSafeRatio(CDbl(totalPageViews), daysServed).ToString("n3")))
         s.Tables("Statistics").Rows.Add(GetArray("Page Views", "Average Page Views Per Visitor", GetSafeRatio(CDbl(totalPageViews), totalVisitors).ToString("n3")))
 
@@ -1839,11 +1836,11 @@ Public Class AnalysisHelper
         ' The comparisons are strict, so exactly 1024 shows as "1,024" and 1536 shows as
         ' "1.500 KB". Units use powers of 1024.
         If n > gb Then
-            Return CDbl(n / gb).ToString("n3") & " GB"
+            Return (n / gb).ToString("n3") & " GB"
         ElseIf n > mb Then
-            Return CDbl(n / mb).ToString("n3") & " MB"
+            Return (n / mb).ToString("n3") & " MB"
         ElseIf n > kb Then
-            Return CDbl(n / kb).ToString("n3") & " KB"
+            Return (n / kb).ToString("n3") & " KB"
         End If
         Return n.ToString("n0")
     End Function

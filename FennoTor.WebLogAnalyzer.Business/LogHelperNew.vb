@@ -929,7 +929,7 @@ Public Class LogHelperNew
         If (drBrowserRows IsNot Nothing) Then
 
             For Each drBrowser In drBrowserRows
-                visitorsByRank += CType(drBrowser.GetBrowser_VisitorRows.GetLength(0), Integer)
+                visitorsByRank += drBrowser.GetBrowser_VisitorRows.GetLength(0)
             Next
 
 
@@ -966,7 +966,7 @@ Public Class LogHelperNew
                             ' PopulateTopResourceTypes reads SelectedOptions.ThresholdValue. The
                             ' share is taken against all visitors, not only those with a named
                             ' browser.
-                            If (totalVisitors > 0) AndAlso ((CType(visitors / totalVisitors, Double) * 100) >= srcDefinition.ThresholdValue) Then
+                            If (totalVisitors > 0) AndAlso (((visitors / totalVisitors) * 100) >= srcDefinition.ThresholdValue) Then
                                 removed = True
                             Else
                                 removed = False
@@ -1135,7 +1135,7 @@ Public Class LogHelperNew
         If (drOperatingSystemRows IsNot Nothing) Then
 
             For Each drOperatingSystem In drOperatingSystemRows
-                visitorsByRank += CType(drOperatingSystem.GetOperatingSystem_VisitorRows.GetLength(0), Integer)
+                visitorsByRank += drOperatingSystem.GetOperatingSystem_VisitorRows.GetLength(0)
             Next
 
 
@@ -1164,7 +1164,7 @@ Public Class LogHelperNew
 
                         Case ThresholdType.Minimum_Percent_Of_Total
 
-                            If (totalVisitors > 0) AndAlso ((CType(visitors / totalVisitors, Double) * 100) >= srcDefinition.ThresholdValue) Then
+                            If (totalVisitors > 0) AndAlso (((visitors / totalVisitors) * 100) >= srcDefinition.ThresholdValue) Then
                                 removed = True
                             Else
                                 removed = False
@@ -1278,8 +1278,8 @@ Public Class LogHelperNew
             If (runningStatusId <> drStatus.StatusId) AndAlso (runningStatusId <> -1) Then
                 'new status id, add row
                 s.StatusCodes.AddStatusCodesRow(runningStatusId, _
-                    CType(GeneralHelper.GetEnumDescriptionFromValue(GetType(FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), _
-                    CType(runningStatusId, FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), "Undefined"), String), _
+                    GeneralHelper.GetEnumDescriptionFromValue(GetType(FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), _
+                    CType(runningStatusId, FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), "Undefined"), _
                     totalHits)
                 totalHits = 0
             End If
@@ -1290,7 +1290,7 @@ Public Class LogHelperNew
         ' The last run is flushed only when it has hits, so an empty URL_Status table adds no row.
         If totalHits > 0 Then
             'need to add last status row
-            s.StatusCodes.AddStatusCodesRow(runningStatusId, CType(GeneralHelper.GetEnumDescriptionFromValue(GetType(FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), CType(runningStatusId, FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), "Undefined"), String), totalHits)
+            s.StatusCodes.AddStatusCodesRow(runningStatusId, GeneralHelper.GetEnumDescriptionFromValue(GetType(FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), CType(runningStatusId, FennoTor.WebLogAnalyzer.Types.Enumerations.HttpRequestStatus), "Undefined"), totalHits)
         End If
     End Sub
 
@@ -1306,7 +1306,7 @@ Public Class LogHelperNew
         For Each drErrorHit In errorRows
 
             numberOfRecords += 1
-            s.UnsuccessfulHits.AddUnsuccessfulHitsRow(drErrorHit.URLRow.UriStem, drErrorHit.StatusId, CType(drErrorHit.NumberOfHits, UInt32), CType(GeneralHelper.GetEnumDescriptionFromValue(GetType(Types.Enumerations.HttpRequestStatus), CType(drErrorHit.StatusId, Types.Enumerations.HttpRequestStatus), "Undefined"), String))
+            s.UnsuccessfulHits.AddUnsuccessfulHitsRow(drErrorHit.URLRow.UriStem, drErrorHit.StatusId, CType(drErrorHit.NumberOfHits, UInt32), GeneralHelper.GetEnumDescriptionFromValue(GetType(Types.Enumerations.HttpRequestStatus), CType(drErrorHit.StatusId, Types.Enumerations.HttpRequestStatus), "Undefined"))
             ' The row is added before the limit check, so at least one row is listed whenever any
             ' error rows exist, even if ShowTopNWebPages is zero or less.
             If numberOfRecords >= Prj.ReportOptions.ShowTopNWebPages Then
@@ -1324,8 +1324,8 @@ Public Class LogHelperNew
         Dim totalHits As Integer = GetTotalHits(AnalysisDataSet)
         ' The "Outbound Response" figures use SC_Bytes and the "Inbound Request" figures use
         ' CS_Bytes.
-        Dim bytesRequested As UInt64 = GetTotalServerToClientBytes(CType(AnalysisDataSet.URL.Select(), DataSetLogFileAnalysis.URLRow()))
-        Dim bytesTransferred As UInt64 = GetTotalClientToServerBytes(CType(AnalysisDataSet.URL.Select(), DataSetLogFileAnalysis.URLRow()))
+        Dim responseBytes As UInt64 = GetTotalServerToClientBytes(CType(AnalysisDataSet.URL.Select(), DataSetLogFileAnalysis.URLRow()))
+        Dim requestBytes As UInt64 = GetTotalClientToServerBytes(CType(AnalysisDataSet.URL.Select(), DataSetLogFileAnalysis.URLRow()))
         Dim uniqueIpAddresses As Integer = AnalysisDataSet.IPAddress.Rows.Count
 
         For Each visitor As DataSetLogFileAnalysis.VisitorRow In AnalysisDataSet.Visitor.Rows
@@ -1348,15 +1348,15 @@ Public Class LogHelperNew
         s.Tables("Statistics").Rows.Add(GetArray("Visitors", "Unique IP Addresses", uniqueIpAddresses.ToString("n0")))
 
 
-        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Total Inbound Request Bytes", FormatLargeInteger(bytesTransferred)))
-        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Hit", FormatLargeInteger(GetSafeRatio(bytesTransferred, totalHits))))
-        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Visitor", FormatLargeInteger(GetSafeRatio(bytesTransferred, totalVisitors))))
-        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Day", FormatLargeInteger(GetSafeRatio(bytesTransferred, days))))
+        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Total Inbound Request Bytes", FormatLargeInteger(requestBytes)))
+        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Hit", FormatLargeInteger(GetSafeRatio(requestBytes, totalHits))))
+        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Visitor", FormatLargeInteger(GetSafeRatio(requestBytes, totalVisitors))))
+        s.Tables("Statistics").Rows.Add(GetArray("Request Bandwidth", "Average Inbound Request Bytes Per Day", FormatLargeInteger(GetSafeRatio(requestBytes, days))))
 
-        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Total Outbound Response Bytes", FormatLargeInteger(bytesRequested)))
-        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Hit", FormatLargeInteger(GetSafeRatio(bytesRequested, totalHits))))
-        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Visitor", FormatLargeInteger(GetSafeRatio(bytesRequested, totalVisitors))))
-        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Day", FormatLargeInteger(GetSafeRatio(bytesRequested, days))))
+        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Total Outbound Response Bytes", FormatLargeInteger(responseBytes)))
+        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Hit", FormatLargeInteger(GetSafeRatio(responseBytes, totalHits))))
+        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Visitor", FormatLargeInteger(GetSafeRatio(responseBytes, totalVisitors))))
+        s.Tables("Statistics").Rows.Add(GetArray("Response Bandwidth", "Average Outbound Response Bytes Per Day", FormatLargeInteger(GetSafeRatio(responseBytes, days))))
 
     End Sub
 

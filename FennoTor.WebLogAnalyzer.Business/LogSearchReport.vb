@@ -283,12 +283,12 @@ Public Class LogSearchReport
 
         Dim ReportString As New StringBuilder
         Dim Column As String
-        ' NotFirstColumn starts True and is cleared after each value, so a comma goes before
+        ' IsFirstColumn starts True and is cleared after each value, so a comma goes before
         ' every value except the first.
-        Dim NotFirstColumn As Boolean = True
+        Dim IsFirstColumn As Boolean = True
 
         For Each Column In _columns
-            If Not NotFirstColumn Then
+            If Not IsFirstColumn Then
                 ReportString.Append(",")
             End If
 
@@ -300,7 +300,7 @@ Public Class LogSearchReport
                 End If
             End If
 
-            NotFirstColumn = False
+            IsFirstColumn = False
 
         Next
 
@@ -311,9 +311,9 @@ Public Class LogSearchReport
         ' A row shorter than the header produces fewer fields on its line. The missing
         ' trailing columns are not padded.
         For Each Row In _rows
-            NotFirstColumn = True
+            IsFirstColumn = True
             For Each Value In Row
-                If Not NotFirstColumn Then
+                If Not IsFirstColumn Then
                     ReportString.Append(",")
                 End If
                 ' Cells that were never set are Nothing and produce an empty field between
@@ -325,7 +325,7 @@ Public Class LogSearchReport
                         ReportString.Append(Value)
                     End If
                 End If
-                NotFirstColumn = False
+                IsFirstColumn = False
             Next
             ReportString.Append(vbCrLf)
         Next

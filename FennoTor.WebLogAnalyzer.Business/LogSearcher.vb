@@ -48,7 +48,7 @@ Public Class LogSearcher
         Dim entry As WebLogEntry
         Dim LogFileName As String
         Dim lastEntryDateTime As DateTime
-        Dim lastFileSeekPosition As Integer
+        Dim recordBytesRead As Integer
         Dim TotalLogFileSize As UInt64
         Dim TotalBytesRead As UInt64
         Dim prevPctComplete As Double
@@ -57,7 +57,7 @@ Public Class LogSearcher
         ' stop this one.
         _actionCanceled = False
         TotalBytesRead = 0
-        lastFileSeekPosition = 0
+        recordBytesRead = 0
         prevPctComplete = 0
         RemoveHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
         AddHandler FormControlEvents.ActionCancelled, AddressOf CancelActionHandler
@@ -86,10 +86,10 @@ Public Class LogSearcher
         ' event.
         While Not _actionCanceled
             'Get the next record
-            entry = prsr.GetNextRecord(lastFileSeekPosition)
+            entry = prsr.GetNextRecord(recordBytesRead)
 
             'Update total bytes to reflect new location in log file stream
-            TotalBytesRead = TotalBytesRead + CType(lastFileSeekPosition, UInt64)
+            TotalBytesRead = TotalBytesRead + CType(recordBytesRead, UInt64)
 
             'The parser returns nothing at the end of the file
             If entry Is Nothing Then Exit While
@@ -124,7 +124,7 @@ Public Class LogSearcher
                 If (Not IncludeOnlyWebPages) OrElse LogHelperNew.IsWebPage(entry, Proj.FileTypeDefinitions) Then
                     ' The return value is not needed here. FindHitCollection records the hit
                     ' in OpenHits or in aryIncompleteHits.
-                    Dim currentProcessingHit As HitCollection = FindHitCollection(Proj, OpenHits, entry, CollectionType, SearchCriteria, aryReturn, aryIncompleteHits)
+                    FindHitCollection(Proj, OpenHits, entry, CollectionType, SearchCriteria, aryReturn, aryIncompleteHits)
                 End If
             End If
 
@@ -306,9 +306,9 @@ Public Class LogSearcher
 
         For Each Entry As WebLogEntry In Collection.Hits
             'Exit when: log file is sorted and the entry's date is earlier than the hit being evaluated:
-            If CType(Entry, WebLogEntry).EntryDate < Hit.EntryDate And CType(Collection, HitCollection).CollectionType <> -1 Then Exit For
+            If CType(Entry, WebLogEntry).EntryDate < Hit.EntryDate And CType(Collection, HitCollection).CollectionType <> LogSearchType.Undefined Then Exit For
             If Not Entry.ClientIPAddress Is Nothing AndAlso Entry.ClientIPAddress.Equals(Hit.ClientIPAddress) Then
-                If BestMatch Is Nothing OrElse CType(Collection, HitCollection).CollectionType = -1 OrElse BestMatch.EntryDate.Subtract(Hit.EntryDate) > CType(Entry, WebLogEntry).EntryDate.Subtract(Hit.EntryDate) Then
+                If BestMatch Is Nothing OrElse CType(Collection, HitCollection).CollectionType = LogSearchType.Undefined OrElse BestMatch.EntryDate.Subtract(Hit.EntryDate) > CType(Entry, WebLogEntry).EntryDate.Subtract(Hit.EntryDate) Then
                     'If we get to this point, we have found the best match (the closest logical entry around the hit collection):
                     BestMatch = Entry
                     ReturnValue = True
@@ -364,14 +364,14 @@ Public Class LogSearcher
             If Not TransactionDefinitions Is Nothing AndAlso Not TransactionDefinitions.Definitions Is Nothing Then
                 For Each Transaction As TransactionDefinition In TransactionDefinitions.Definitions
                     If SingleHitMatchesConditionSet(CurrentEntry, Transaction.EntryPageCriteriaDefinition) Then
-                        Dim scDestinationStatus As Enumerations.HttpRequestStatus = GetPreviousPageStatus(SessionCollection, CurrentIndex, FileTypeDefinitions)
+                        Dim previousPageStatus As Enumerations.HttpRequestStatus = GetPreviousPageStatus(SessionCollection, CurrentIndex, FileTypeDefinitions)
                         ' A definition with no AdditionalCriteriaDefinition never starts a
                         ' transaction. Any status other than MovedPermanently or Found lets it
                         ' start, including the fallback value GetPreviousPageStatus returns
                         ' when no earlier web page exists.
                         If Not Transaction.AdditionalCriteriaDefinition Is Nothing AndAlso HitCollectionMatchesCriteria(SessionCollection, Transaction.AdditionalCriteriaDefinition, CurrentIndex) _
-                            AndAlso scDestinationStatus <> Enumerations.HttpRequestStatus.Redirect_Moved _
-                            AndAlso scDestinationStatus <> Enumerations.HttpRequestStatus.Redirect_Found Then
+                            AndAlso previousPageStatus <> Enumerations.HttpRequestStatus.Redirect_Moved _
+                            AndAlso previousPageStatus <> Enumerations.HttpRequestStatus.Redirect_Found Then
                             successfulTransAssignment = True
                             CurrentHit = MoveRemainingHitsToNewTransaction(SessionCollection, CurrentIndex, Transaction.TransactionName)
                             ReturnValue.Add(CurrentHit)
@@ -398,7 +398,7 @@ Public Class LogSearcher
     Private Shared Function GetPreviousPageStatus(ByVal SessionCollection As HitCollection, ByVal CurrentIndex As Integer, ByVal FileTypeDefinitions As FileTypeDefinition()) As Enumerations.HttpRequestStatus
         Dim CurrentEntry As WebLogEntry
 
-        If SessionCollection Is Nothing OrElse SessionCollection.Hits Is Nothing OrElse SessionCollection.Hits.Count <= CurrentIndex Then Return CType(999, Enumerations.HttpRequestStatus)
+        If SessionCollection Is Nothing OrElse SessionCollection.Hits Is Nothing OrElse SessionCollection.Hits.Count <= CurrentIndex Then Return Enumerations.HttpRequestStatus.UNDEFINED
         CurrentIndex = CurrentIndex - 1 ' Want the page previous to the Transaction Ending Page
         While CurrentIndex >= 0
             CurrentEntry = DirectCast(SessionCollection.Hits(CurrentIndex), WebLogEntry)
@@ -407,7 +407,7 @@ Public Class LogSearcher
             End If
             CurrentIndex = CurrentIndex - 1
         End While
-        Return CType(999, Enumerations.HttpRequestStatus)
+        Return Enumerations.HttpRequestStatus.UNDEFINED
 
     End Function
 
@@ -447,13 +447,13 @@ Public Class LogSearcher
 
         Dim ReturnValue As New ArrayList
         lastIndex = 0
-        PreviousStatus = CType(999, Enumerations.HttpRequestStatus)
+        PreviousStatus = Enumerations.HttpRequestStatus.UNDEFINED
 
         For CurrentIndex As Integer = 0 To SessionCollection.Hits.Count - 1
             Dim CurrentEntry As WebLogEntry = DirectCast(SessionCollection.Hits(CurrentIndex), WebLogEntry)
             Dim matchFound As Boolean = False
             Dim newTransactionName As String = Nothing
-            If Not PreviousStatus = 302 AndAlso Not TransactionDefinitions Is Nothing AndAlso Not TransactionDefinitions.Definitions Is Nothing Then
+            If Not PreviousStatus = Enumerations.HttpRequestStatus.Redirect_Found AndAlso Not TransactionDefinitions Is Nothing AndAlso Not TransactionDefinitions.Definitions Is Nothing Then
                 For Each Transaction As TransactionDefinition In TransactionDefinitions.Definitions
                     If SingleHitMatchesConditionSet(CurrentEntry, Transaction.EntryPageCriteriaDefinition) Then
                         If Not Transaction.AdditionalCriteriaDefinition Is Nothing AndAlso HitCollectionMatchesCriteria(SessionCollection, Transaction.AdditionalCriteriaDefinition, lastIndex) Then
@@ -725,10 +725,10 @@ Public Class LogSearcher
                     Case ComparisonItemTypeEnum.DateTimeItem
                         'Keep the time part so both date and time search values are supported
                         Dim tv As DateTime = DateTime.MinValue
-                        If DateTime.TryParse(CStr(v), tv) Then HitValues.Add(tv)
+                        If DateTime.TryParse(v, tv) Then HitValues.Add(tv)
                     Case ComparisonItemTypeEnum.DateItem
                         Dim tv As DateTime = DateTime.MinValue
-                        If DateTime.TryParse(CStr(v), tv) Then HitValues.Add(tv.Date)
+                        If DateTime.TryParse(v, tv) Then HitValues.Add(tv.Date)
                     Case ComparisonItemTypeEnum.StringItem
                         HitValues.Add(v)
                 End Select

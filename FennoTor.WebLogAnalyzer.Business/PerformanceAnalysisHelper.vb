@@ -57,7 +57,7 @@ Public Class PerformanceAnalysisHelper
         Dim logFileValidityMessage As String = String.Empty
         Dim lastStatusUpdateReported As DateTime
         Dim bytesProcessed As UInt64 = 0
-        Dim recCount As Integer = 0
+        Dim recordBytes As Integer = 0
         Dim totalLogFileSize As UInt64
         Dim useRecord As Boolean
         Dim recordMatchesFilter As Boolean
@@ -102,10 +102,10 @@ Public Class PerformanceAnalysisHelper
 
             ' get the next record (by ref methods are NOT CLS compliant so I've
             ' used the old fashion "ByVal" methode of saying that we want to
-            ' change the contents of "recCount" by passing it explicitly
+            ' change the contents of "recordBytes" by passing it explicitly
             ' this makes it clear that it's being changed and this method is
             ' NOT utilizable by any CLS language (pardon me while I vomit!)
-            Rec = Parser.GetNextRecord(recCount)
+            Rec = Parser.GetNextRecord(recordBytes)
 
             ' if we have a null object, it means we are at the end of the file
             If Rec Is Nothing Then
@@ -114,7 +114,7 @@ Public Class PerformanceAnalysisHelper
 
 
             ' update the total number of bytes processed
-            bytesProcessed = bytesProcessed + CType(recCount, UInt64)
+            bytesProcessed = bytesProcessed + CType(recordBytes, UInt64)
 
             ' determine whether or not we are going to use this record
             ' or skip it entirely
@@ -807,28 +807,28 @@ Public Class PerformanceAnalysisHelper
             Dim urlNumberOfVisitors As Integer = 0
             Dim urlAverageBytesPerHit As Integer = 0
             Dim urlAverageServerToClientBytes As Integer = 0
-            Dim urlClientToServerBytes As Integer = 0
-            Dim urlAverageTimeTakenSec As Integer = 0
+            Dim urlAverageClientToServerBytes As Integer = 0
+            Dim urlAverageTimeTakenMs As Integer = 0
             Dim cumulativeHitCount As Integer = 0
             Dim totalHitsForResourceType As Integer = 0
-            Dim weblogEntry As EntityItems.URL
+            Dim urlItem As EntityItems.URL
             Dim rowData() As Object
 
             ' an array list to store keep track of those that have a resource type of 
             ' web page
-            Dim webPageRecords As New ArrayList
+            Dim matchingUrls As New ArrayList
 
             ' loop through each entry in the table and establish which ones
             ' are web pages
 
-            For Each weblogEntry In AnalysisDataSet.URLs.GetAllDataItems(SortSpecification)
+            For Each urlItem In AnalysisDataSet.URLs.GetAllDataItems(SortSpecification)
 
                 ' Matching ignores case.
-                If String.Compare(weblogEntry.ResourceType, ResourceType, True) = 0 Then
+                If String.Compare(urlItem.ResourceType, ResourceType, True) = 0 Then
 
                     ' we have a match, add this to our array list of hits
-                    totalHitsForResourceType = totalHitsForResourceType + CType(weblogEntry.NumberOfHits, Integer)
-                    Call webPageRecords.Add(weblogEntry)
+                    totalHitsForResourceType = totalHitsForResourceType + CType(urlItem.NumberOfHits, Integer)
+                    Call matchingUrls.Add(urlItem)
 
                 End If
 
@@ -838,14 +838,14 @@ Public Class PerformanceAnalysisHelper
             ' grouped this by page, so each item in the list should represent a unique
             ' page aggregating all matching hits for that page)
 
-            For Each weblogEntry In webPageRecords
+            For Each urlItem In matchingUrls
 
-                urlHits = CType(weblogEntry.NumberOfHits, Integer)
-                cumulativeHitCount = cumulativeHitCount + CType(weblogEntry.NumberOfHits, Integer)
-                urlBandwidth = CType(weblogEntry.ServerToClientBytes + weblogEntry.ClientToServerBytes, Long)
+                urlHits = CType(urlItem.NumberOfHits, Integer)
+                cumulativeHitCount = cumulativeHitCount + CType(urlItem.NumberOfHits, Integer)
+                urlBandwidth = CType(urlItem.ServerToClientBytes + urlItem.ClientToServerBytes, Long)
                 ' The new Visitor is created only to read its DataEntityItemType. The result
                 ' counts distinct visitors associated with this URL.
-                urlNumberOfVisitors = weblogEntry.Associations.GetAssociatedDataItems(New Visitor().DataEntityItemType).GetLength(0)
+                urlNumberOfVisitors = urlItem.Associations.GetAssociatedDataItems(New Visitor().DataEntityItemType).GetLength(0)
 
                 ' the number visitors field will (at least) tell us the number of times this
                 ' resource has been requested (this is loosely equivalent to the number of "hits")
@@ -857,17 +857,17 @@ Public Class PerformanceAnalysisHelper
 
                     ' do we really need the average time taken? in the report?
                     ' determine the average time taken for this bit of content
-                    urlAverageTimeTakenSec = CType(weblogEntry.TimeTaken.Average, Integer)
+                    urlAverageTimeTakenMs = CType(urlItem.TimeTaken.Average, Integer)
 
                     ' set the average server to client bytes and else
-                    urlClientToServerBytes = CType(weblogEntry.ClientToServerBytes / urlHits, Integer)
-                    urlAverageServerToClientBytes = CType(weblogEntry.ServerToClientBytes / urlHits, Integer)
+                    urlAverageClientToServerBytes = CType(urlItem.ClientToServerBytes / urlHits, Integer)
+                    urlAverageServerToClientBytes = CType(urlItem.ServerToClientBytes / urlHits, Integer)
 
                 End If
 
 
                 ' insert the row
-                rowData = GeneralHelper.GetArray(weblogEntry.UriStem, urlHits, urlNumberOfVisitors, urlClientToServerBytes, urlAverageServerToClientBytes, urlAverageTimeTakenSec, rank)
+                rowData = GeneralHelper.GetArray(urlItem.UriStem, urlHits, urlNumberOfVisitors, urlAverageClientToServerBytes, urlAverageServerToClientBytes, urlAverageTimeTakenMs, rank)
 
                 ' determine if we are including this item completely, or only partially (based on threshold)
                 Select Case resourceTypeReportDef.SelectedOptions.TypeOfThreshold

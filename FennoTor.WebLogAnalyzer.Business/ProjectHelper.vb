@@ -63,7 +63,7 @@ Public Module ProjectHelper
     Private Function UpdateProjectFromPriorVersion(ByRef LoadedProject As Project) As Boolean
 
         ' True when any migration step changed the project and it should be saved.
-        Dim BytesConvested As Boolean = False
+        Dim ProjectConverted As Boolean = False
         If LoadedProject Is Nothing Then 'exit if no project object
             Return False
         End If
@@ -83,7 +83,7 @@ Public Module ProjectHelper
                 LoadedProject.VisitorId.ValueField = Enumerations.ComparisonDataItem.Cookie
                 LoadedProject.VisitorId.KeyValue = LoadedProject.VisitorIdentification.KeyValue
                 LoadedProject.VisitorIdentification = Nothing
-                BytesConvested = True
+                ProjectConverted = True
             End If
         End If
         'after conversion, the project is basiocally in the V8 format and there is no
@@ -102,7 +102,7 @@ Public Module ProjectHelper
                 LoadedProject.SessionIdentification.SessionFieldId.KeyValue = LoadedProject.SessionIdentification.AdditionalDetail
                 LoadedProject.SessionIdentification.SessionIdField = SessionIdentification.SessionIdentificationFieldType.Invalid
                 LoadedProject.SessionIdentification.AdditionalDetail = Nothing
-                BytesConvested = True
+                ProjectConverted = True
             End If
         End If
 
@@ -115,20 +115,20 @@ Public Module ProjectHelper
             ' Runs only when a TransactionId exists and no transaction definitions are present
             ' yet. Existing definitions take precedence and the old id is left untouched.
             ConvertTransactionDefinitions(LoadedProject)
-            BytesConvested = True
+            ProjectConverted = True
         End If
 
         'v-04: Project schema V2 did not have a filter
         If LoadedProject.Filter Is Nothing Then
             ' A new filter excludes matches but is disabled, so nothing is filtered until the
-            ' user enables it. This step does not set BytesConvested, so a missing filter
+            ' user enables it. This step does not set ProjectConverted, so a missing filter
             ' alone does not mark the project dirty.
             LoadedProject.Filter = New FilterDefinition
             LoadedProject.Filter.ExcludeItemsThatMatchFilter = True
             LoadedProject.EnableFilter = False
         End If
 
-        Return BytesConvested
+        Return ProjectConverted
 
     End Function
 

@@ -161,23 +161,23 @@ Public Class ExternalLogFile
             End If
 
         Catch ex As Exception
-            Dim availableActions As LogFileEvents.AvailableActions
+            Dim selectedAction As LogFileEvents.AvailableActions
             Dim handled As Boolean = False
 
             ' inform users of this error
-            Call LogFileEvents.RaiseLogFileAccessErrorEvent(ex.Message, LogFileEvents.AvailableActions.Retry Or LogFileEvents.AvailableActions.Cancel, availableActions, handled)
+            Call LogFileEvents.RaiseLogFileAccessErrorEvent(ex.Message, LogFileEvents.AvailableActions.Retry Or LogFileEvents.AvailableActions.Cancel, selectedAction, handled)
 
             ' A handled error with Retry, or with any action other than Cancel, makes Open
             ' return False, so IsValid stays False.
             If handled Then
 
                 ' check if we are supposed to retry
-                If availableActions = LogFileEvents.AvailableActions.Retry Then
+                If selectedAction = LogFileEvents.AvailableActions.Retry Then
 
                     _file = Nothing
 
                     ' check if we are supposed to abort
-                ElseIf availableActions = LogFileEvents.AvailableActions.Cancel Then
+                ElseIf selectedAction = LogFileEvents.AvailableActions.Cancel Then
                     Throw New ActionCanceledException
 
                 End If

@@ -76,27 +76,27 @@ Namespace Rules
         Private Sub ParseRequestAndProtocolInformation(ByVal CurrentValue As String, ByVal Entry As WebLogEntry)
             Dim Method As String = String.Empty
             Dim URL As String = String.Empty
-            Dim vbPos As Integer
+            Dim queryStartIndex As Integer
             Dim Protocol As String = String.Empty
             Dim qsPart As String = String.Empty
             Dim UriStem As String = String.Empty
 
             If CurrentValue Is Nothing OrElse CurrentValue.Trim.Equals(String.Empty) = True Then Exit Sub
             CurrentValue = CurrentValue.Trim
-            Dim insa() As String = CurrentValue.Split(New Char() {" "c})
-            If insa.GetLength(0) >= 3 Then
-                Method = insa(0)
-                URL = insa(1)
-                Protocol = insa(2)
+            Dim requestParts() As String = CurrentValue.Split(New Char() {" "c})
+            If requestParts.GetLength(0) >= 3 Then
+                Method = requestParts(0)
+                URL = requestParts(1)
+                Protocol = requestParts(2)
             Else
                 Exit Sub
             End If
 
             ' Splits at the first "?" only, and the "?" itself is kept in neither part.
-            vbPos = URL.IndexOf("?")
-            If vbPos > -1 Then
-                qsPart = URL.Substring(vbPos + 1)
-                URL = URL.Substring(0, vbPos)
+            queryStartIndex = URL.IndexOf("?")
+            If queryStartIndex > -1 Then
+                qsPart = URL.Substring(queryStartIndex + 1)
+                URL = URL.Substring(0, queryStartIndex)
             End If
 
             UriStem = URL
@@ -123,7 +123,7 @@ Namespace Rules
             End If
 
 
-            Dim vbDate, csDate, crcDate, spcDate As Integer
+            Dim firstSlashIndex, firstColonIndex, lastSlashIndex, firstSpaceIndex As Integer
             Dim day, month, year As String
             Dim dayValue, yearValue As Integer
             Dim TimeValue As DateTime
@@ -134,30 +134,30 @@ Namespace Rules
             ' timezone is separated from the time by a space. So, basically,
             ' the format is:
             ' (dd)/(month)/(YYYY):(HH):(MM):(SS)[ ](TZ)
-            vbDate = DateTimeString.IndexOf("/")
-            crcDate = DateTimeString.LastIndexOf("/")
-            csDate = DateTimeString.IndexOf(":")
-            spcDate = DateTimeString.IndexOf(" ")
+            firstSlashIndex = DateTimeString.IndexOf("/")
+            lastSlashIndex = DateTimeString.LastIndexOf("/")
+            firstColonIndex = DateTimeString.IndexOf(":")
+            firstSpaceIndex = DateTimeString.IndexOf(" ")
 
-            ' the first forward slash (index = vbDate) must precede the last
-            ' forward slash (index = crcDate) and the last one must lie past the
+            ' the first forward slash (index = firstSlashIndex) must precede the last
+            ' forward slash (index = lastSlashIndex) and the last one must lie past the
             ' start of the string in order for a parsing attempt to be made
-            If vbDate < crcDate AndAlso crcDate > 0 Then
+            If firstSlashIndex < lastSlashIndex AndAlso lastSlashIndex > 0 Then
 
-                day = DateTimeString.Substring(0, vbDate)
+                day = DateTimeString.Substring(0, firstSlashIndex)
                 Int32.TryParse(day, dayValue)
 
-                month = DateTimeString.Substring(vbDate + 1, crcDate - vbDate - 1)
+                month = DateTimeString.Substring(firstSlashIndex + 1, lastSlashIndex - firstSlashIndex - 1)
 
                 ' Needs a colon after the last slash and a space after the first colon. If either
                 ' is missing, Substring throws ArgumentOutOfRangeException.
-                year = DateTimeString.Substring(crcDate + 1, csDate - crcDate - 1)
+                year = DateTimeString.Substring(lastSlashIndex + 1, firstColonIndex - lastSlashIndex - 1)
                 Int32.TryParse(year, yearValue)
 
-                timeString = DateTimeString.Substring(csDate + 1, spcDate - csDate - 1)
+                timeString = DateTimeString.Substring(firstColonIndex + 1, firstSpaceIndex - firstColonIndex - 1)
                 DateTime.TryParse(timeString, TimeValue)
 
-                TZ = DateTimeString.Substring(spcDate + 1)
+                TZ = DateTimeString.Substring(firstSpaceIndex + 1)
 
                 ' An unparsed day or year stays 0, and an unknown month gives 0 or -1. In those
                 ' cases this constructor throws ArgumentOutOfRangeException.

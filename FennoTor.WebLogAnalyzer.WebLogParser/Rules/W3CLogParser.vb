@@ -136,7 +136,7 @@ Namespace Rules
             Dim logentry As WebLogEntry
             Dim entryvalues() As String
             Dim sfieldvalue As String
-            Dim icurpos As Integer
+            Dim fieldIndex As Integer
             Dim chsep() As Char
             Dim litem As Integer
             Dim uaLogField As LogFileField
@@ -165,19 +165,19 @@ Namespace Rules
             ' overrides it.
             logentry.EntryDate = _currentDate.Date
 
-            For icurpos = 0 To (_logFileFields.GetLength(0) - 1)
+            For fieldIndex = 0 To (_logFileFields.GetLength(0) - 1)
                 ' A line with fewer values than declared fields throws instead of returning a
                 ' partial entry.
-                If entryvalues.GetLength(0) - 1 < icurpos Then
-                    Throw New System.Exception("Parse() Exception: Value not found for parameter number " + icurpos.ToString)
+                If entryvalues.GetLength(0) - 1 < fieldIndex Then
+                    Throw New System.Exception("Parse() Exception: Value not found for parameter number " + fieldIndex.ToString)
                 End If
 
                 ' Retrieve current parameter value
-                sfieldvalue = CStr(entryvalues(icurpos)).Trim
+                sfieldvalue = entryvalues(fieldIndex).Trim
 
                 ' Only process non-empty parameter values
                 If Not sfieldvalue Is Nothing AndAlso Not sfieldvalue.Equals("-") AndAlso Not sfieldvalue.Equals(String.Empty) Then
-                    Select Case _logFileFields(icurpos)
+                    Select Case _logFileFields(fieldIndex)
                         Case LogFileField.EntryTime
                             ' The time is added to whatever EntryDate holds at this point, so the
                             ' date column must come before the time column. Otherwise the date
@@ -267,7 +267,7 @@ Namespace Rules
         Private Function ParseCookies(ByVal CookiesString As String) As Hashtable
             Dim cookies As New Hashtable
             Dim cookiestokens() As String
-            Dim ieq As Integer
+            Dim equalsIndex As Integer
             Dim cookielabel As String
             Dim cookievalue As String
 
@@ -275,22 +275,22 @@ Namespace Rules
                 cookiestokens = CookiesString.Split(New Char() {";"c})
 
                 For Each cookietoken As String In cookiestokens
-                    ieq = cookietoken.IndexOf("=")
+                    equalsIndex = cookietoken.IndexOf("=")
 
                     ' Tokens without '=' are skipped. Only the first '=' splits the pair, so the
                     ' value may itself contain '='.
-                    If ieq > -1 Then
-                        Dim hystart As Integer = 0
+                    If equalsIndex > -1 Then
+                        Dim nameStart As Integer = 0
 
                         ' Spaces in the log are written as '+', so each pair after the first
                         ' follows a "+" left over from "; ". Example: "a=1;+b=2" gives {a: "1", b:
                         ' "2"}.
                         If cookietoken.StartsWith("+") Then
-                            hystart = 1
+                            nameStart = 1
                         End If
 
-                        cookielabel = cookietoken.Substring(hystart, ieq - hystart)
-                        cookievalue = cookietoken.Substring(ieq + 1)
+                        cookielabel = cookietoken.Substring(nameStart, equalsIndex - nameStart)
+                        cookievalue = cookietoken.Substring(equalsIndex + 1)
 
                         ' A repeated cookie name keeps the last value.
                         cookies(cookielabel) = cookievalue
@@ -306,7 +306,7 @@ Namespace Rules
             Dim chsep() As Char
             Dim agentinf As String
             Dim commentinfo As String
-            Dim platformip As String
+            Dim platformInfo As String
             Dim platformmajorver As String
             Dim platformver As String
 
@@ -324,9 +324,9 @@ Namespace Rules
             commentinfo = String.Empty
             platformver = String.Empty
             platformmajorver = String.Empty
-            platformip = String.Empty
+            platformInfo = String.Empty
 
-            GetInfoFromUserAgentString(UserAgent, agentinf, platformip)
+            GetInfoFromUserAgentString(UserAgent, agentinf, platformInfo)
 
             ' The Hashtable lookup is exact and case-sensitive. "MSIE 6.0" gives "Internet
             ' Explorer 6", while an unlisted "MSIE 6.1" stays as extracted.
@@ -338,10 +338,10 @@ Namespace Rules
 
             ' Example: "Windows NT 5.1" gives "Windows XP". Unlisted platforms keep their raw
             ' text.
-            OperatingSystem = FindTokenInHashTable(platformip, _operatingSystemMappingTable)
+            OperatingSystem = FindTokenInHashTable(platformInfo, _operatingSystemMappingTable)
 
             If OperatingSystem Is Nothing Then
-                OperatingSystem = platformip
+                OperatingSystem = platformInfo
             End If
 
             If Not commentinfo.Equals(String.Empty) Then
