@@ -444,7 +444,7 @@ Public Class FormMain
         _currentProject = New Project
 
         ' Load User Preferences
-        InitializeUserPrferences()
+        InitializeUserPreferences()
 
         ' Initialize the MRU list
         InitializeMRUList()
@@ -490,7 +490,7 @@ Public Class FormMain
     ''' On a load error the defaults replace the stored preferences and are saved at once.
     ''' Registration info keeps its earlier value, which is Nothing at startup.
     ''' </summary>
-    Private Sub InitializeUserPrferences()
+    Private Sub InitializeUserPreferences()
 
         Try
 
@@ -910,7 +910,7 @@ Public Class FormMain
                     _currentPreferences.LastSearchIncludeOnlyWebPages = formSearch.CheckBoxIncludeOnlyWebPages.Checked
                 Else
                     _currentPreferences.LastSearchCeriteria = Nothing
-                    _currentPreferences.LastSearchType = -1
+                    _currentPreferences.LastSearchType = LogSearchType.NotSet
                     _currentPreferences.LastSearchIncludeOnlyWebPages = True
                 End If
 
@@ -1020,8 +1020,8 @@ Public Class FormMain
             _progressBar.ShowTime = True
             _progressBar.Show(Me)
 
-            Dim loalAnalysis As Types.Analysis.AnalysisEntitySet = AnalysisHelper.AnalyzeProject(_currentProject)
-            dataset = AnalysisHelper.PopulateOverallAnalysisDataset(loalAnalysis, _currentProject)
+            Dim localAnalysis As Types.Analysis.AnalysisEntitySet = AnalysisHelper.AnalyzeProject(_currentProject)
+            dataset = AnalysisHelper.PopulateOverallAnalysisDataset(localAnalysis, _currentProject)
         Finally
 
             If _progressBar IsNot Nothing Then
@@ -1267,7 +1267,7 @@ Public Class FormMain
         _helpProvider = New HelpProvider
 
         ' Set the help namespace to the file path
-        _helpProvider.HelpNamespace = System.IO.Path.Combine(Application.StartupPath.ToString, "Help\" & HELP_FILE)
+        _helpProvider.HelpNamespace = System.IO.Path.Combine(Application.StartupPath, "Help\" & HELP_FILE)
 
         ' Set up the default form help options
         _helpProvider.SetShowHelp(Me, True)
@@ -1330,8 +1330,8 @@ Public Class FormMain
         'Message shown if there is an update
         Dim stUpdateAvailableMessage As String = Nothing
 
-        'URL of the update
-        Dim stUpdateDownloadURL As String = Nothing
+        'Newest version available
+        Dim newestVersionAvailable As String = Nothing
 
         'Get the product version
         stApplicationVersion = Application.ProductVersion
@@ -1344,7 +1344,7 @@ Public Class FormMain
 
             'Check for updates
             If updateHlpr.CheckForUpdates("FennoTor Log Detective", stApplicationVersion, stLicenseKey, _
-             stUpdateAvailableMessage, stUpdateDownloadURL) = True Then
+             stUpdateAvailableMessage, newestVersionAvailable) = True Then
 
                 'If the user does not want to be notified until a new version is found, 
                 'don't notify the user unless the new version no longer matches the last
@@ -1355,7 +1355,7 @@ Public Class FormMain
                  ForceCheckForUpdates = False Then
 
                     Dim previousVersion As New Version(_currentPreferences.LastNewVersionFound)
-                    Dim newVersion As New Version(stUpdateDownloadURL)
+                    Dim newVersion As New Version(newestVersionAvailable)
 
                     If previousVersion = newVersion Then
                         'Don't show the update, we already knew about it.
@@ -1365,7 +1365,7 @@ Public Class FormMain
                 End If
 
                 'Store this version as the last version found
-                _currentPreferences.LastNewVersionFound = stUpdateDownloadURL
+                _currentPreferences.LastNewVersionFound = newestVersionAvailable
 
                 'Create the form
                 Dim formUpdate As New FormShowUpdateMessage

@@ -94,7 +94,7 @@ Public Class FormProjectEditor
     ''' The menu mirrors CheckButtonEnabledStatus. Edit is offered for exactly one selected file,
     ''' Delete for one or more, and Clear All whenever the list has entries.
     ''' </summary>
-    Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStripLogFiles.Opening
+    Private Sub ContextMenuStripLogFiles_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStripLogFiles.Opening
         Select Case ListBoxSelectedLogFiles.SelectedIndices.Count
             Case 0
                 Me.ToolStripMenuItemEditLogFile.Visible = False
@@ -407,12 +407,12 @@ Public Class FormProjectEditor
         End If
 
         If Not ProjectInformationUpdated Then
-            Dim SesssionTimeOutMins As Integer = 0
+            Dim sessionTimeOutMins As Integer = 0
             ' TryParse leaves 0 when the text is blank or not a whole number. Such text and values
             ' of 0 or below compare as -1, the value a project holds when saved as "none".
-            If Not Integer.TryParse(TextBoxSessionTimeOutMins.Text, SesssionTimeOutMins) OrElse SesssionTimeOutMins <= 0 Then SesssionTimeOutMins = -1
+            If Not Integer.TryParse(TextBoxSessionTimeOutMins.Text, sessionTimeOutMins) OrElse sessionTimeOutMins <= 0 Then sessionTimeOutMins = -1
             If Not UserControlFieldValueSelectorSessionId.SelectedValue.Equals(_currentProject.SessionIdentification.SessionFieldId) _
-                    OrElse SesssionTimeOutMins <> _currentProject.SessionIdentification.SessionTimeOutMinutes Then
+                    OrElse sessionTimeOutMins <> _currentProject.SessionIdentification.SessionTimeOutMinutes Then
                 ProjectInformationUpdated = True
             End If
         End If
@@ -424,7 +424,7 @@ Public Class FormProjectEditor
 
 
         If Not ProjectInformationUpdated Then
-            ProjectInformationUpdated = FileTypeDefinitionsHavechanged(Me._currentProject.FileTypeDefinitions, Me.UserControlFileExtensions1.FileTypedefinitions)
+            ProjectInformationUpdated = FileTypeDefinitionsHaveChanged(Me._currentProject.FileTypeDefinitions, Me.UserControlFileExtensions1.FileTypedefinitions)
         End If
         If Not ProjectInformationUpdated Then
             ProjectInformationUpdated = Not UserControlFieldIdentificationVisitorIdentification.SelectedValue.Equals(_currentProject.VisitorId)
@@ -474,7 +474,7 @@ Public Class FormProjectEditor
         Next
     End Function
 
-    Private Function FileTypeDefinitionsHavechanged(ByVal Def1 As FileTypeDefinition(), ByVal Def2 As FileTypeDefinition()) As Boolean
+    Private Function FileTypeDefinitionsHaveChanged(ByVal Def1 As FileTypeDefinition(), ByVal Def2 As FileTypeDefinition()) As Boolean
         ' A Nothing array and an empty array are treated as equal. Only a difference between "has
         ' entries" and "has none" decides these first three branches.
         If (Def1 Is Nothing OrElse Def1.GetLength(0) = 0) AndAlso Not (Def2 Is Nothing OrElse Def2.GetLength(0) = 0) Then

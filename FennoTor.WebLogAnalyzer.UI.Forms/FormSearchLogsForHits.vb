@@ -86,7 +86,7 @@ Public Class FormSearchLogsForHits
         End Set
     End Property
 
-    Private Sub FormSearchLogsForHitsNew_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub FormSearchLogsForHits_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 

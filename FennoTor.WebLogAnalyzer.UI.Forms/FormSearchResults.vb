@@ -126,16 +126,11 @@ Public Class FormSearchResults
     Private Sub SetSearchResultsInTreeView()
 
 
-        Dim HitGroupIDX As Integer = 0
-        Dim HitIDX As Integer = 0
-
         TreeViewSearchResults.Nodes.Clear()
 
         ' Each element must be a HitCollection, or the cast in the loop throws. _searchResults
         ' must not be Nothing, since For Each over Nothing throws.
         For Each HitGroup As HitCollection In _searchResults
-
-            HitIDX = 0
 
             'Create a group node for each hit group.
             Dim MasterNode As New TreeNode(GetMainNodeDescription(HitGroup))
@@ -147,14 +142,10 @@ Public Class FormSearchResults
                                               Hit.UriStem)
 
                 MasterNode.Nodes.Add(ChildNode)
-
-                HitIDX += 1
             Next
 
             'Add the group to the tree view
             TreeViewSearchResults.Nodes.Add(MasterNode)
-
-            HitGroupIDX += 1
         Next
 
     End Sub
@@ -204,16 +195,16 @@ Public Class FormSearchResults
 
         'Group box containing search results
         GroupBoxSearchResults.Location = New Point(MARGIN_TO_EDGE, MARGIN_TO_EDGE)
-        ' The literal 40 is twice MARGIN_TO_EDGE. Me.Width includes the window border, so a
-        ' 1126-wide form gives 1126/2 - 40 = 523 for each box.
-        GroupBoxSearchResults.Width = CInt((Me.Width / 2) - 40)
+        ' Me.Width includes the window border, so a 1126-wide form gives 1126/2 - 40 = 523 for
+        ' each box.
+        GroupBoxSearchResults.Width = CInt((Me.Width / 2) - 2 * MARGIN_TO_EDGE)
         ' Leaves MARGIN_TO_EDGE above and below within the client area.
-        GroupBoxSearchResults.Height = Me.DisplayRectangle.Height - 40
+        GroupBoxSearchResults.Height = Me.DisplayRectangle.Height - 2 * MARGIN_TO_EDGE
 
         'Group box containing detail
-        GroupBoxCurrentItemDetail.Location = New Point(CInt(20 + (Me.Width / 2)), MARGIN_TO_EDGE)
-        GroupBoxCurrentItemDetail.Width = CInt((Me.Width / 2) - 40)
-        GroupBoxCurrentItemDetail.Height = Me.DisplayRectangle.Height - 40
+        GroupBoxCurrentItemDetail.Location = New Point(CInt(MARGIN_TO_EDGE + (Me.Width / 2)), MARGIN_TO_EDGE)
+        GroupBoxCurrentItemDetail.Width = CInt((Me.Width / 2) - 2 * MARGIN_TO_EDGE)
+        GroupBoxCurrentItemDetail.Height = Me.DisplayRectangle.Height - 2 * MARGIN_TO_EDGE
 
     End Sub
 

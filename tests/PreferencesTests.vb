@@ -5,7 +5,7 @@ Imports FennoTor.WebLogAnalyzer.Business
 Imports FennoTor.WebLogAnalyzer.Types
 Imports FennoTor.WebLogAnalyzer.Types.Enumerations
 
-' Preferences and registration info as FormMain loads them at start (InitializeUserPrferences) and saves them on
+' Preferences and registration info as FormMain loads them at start (InitializeUserPreferences) and saves them on
 ' close, in the program's folder under the application data folder, which these tests point at a temporary folder.
 Public Class PreferencesTests
     Implements IDisposable

@@ -20,7 +20,7 @@ Public Class UserControlBetweenItemsEntry
     ''' </summary>
     Public Property Value() As String()
         Get
-            Return GetTextValuesFromListBox()
+            Return GetTextValues()
         End Get
         Set(ByVal value As String())
             InitializeControlValues(value)
@@ -98,7 +98,7 @@ Public Class UserControlBetweenItemsEntry
     End Sub
 
 
-    Private Function GetTextValuesFromListBox() As String()
+    Private Function GetTextValues() As String()
 
         Dim toReturn As New ArrayList()
 

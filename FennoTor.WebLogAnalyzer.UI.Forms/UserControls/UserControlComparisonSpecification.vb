@@ -39,7 +39,7 @@ Public Class UserControlComparisonSpecification
         Results.ComparisonValues = UserControlComparisonValues1.GetValues()
         ' ConditionType is -1 when no condition is selected, and ComparisonValues is Nothing when
         ' there is no values editor.
-        Results.ConditionType = Me.GetCurentComparisonCondition()
+        Results.ConditionType = Me.GetCurrentComparisonCondition()
 
         Return Results
 
@@ -48,15 +48,15 @@ Public Class UserControlComparisonSpecification
     Private Sub ValidateComparisonTypes()
 
         ' Read before the list is cleared, since clearing drops the selection.
-        Dim CurCondition As ComparisonCondition = GetCurentComparisonCondition()
+        Dim CurCondition As ComparisonCondition = GetCurrentComparisonCondition()
         Dim ConditionDescriptions() As String
         Dim DataItem As ComparisonDataItem
         Dim ConditionDescription As String
         DataItem = UserControlFieldValueSelector1.SelectedValue.ValueField
 
         ComboBoxCondition.Items.Clear()
-        ' -1 is the value GetCurentComparisonCondition returns for no condition.
-        ConditionDescriptions = GeneralHelper.GetEnumerationNames(GetType(ComparisonCondition), New Integer() {-1})
+        ' -1 is the value GetCurrentComparisonCondition returns for no condition.
+        ConditionDescriptions = GeneralHelper.GetEnumerationNames(GetType(ComparisonCondition), New Integer() {ComparisonCondition.Undefined})
 
         If ConditionDescriptions IsNot Nothing Then
             ' Sort the items so that the list can be properly displayed
@@ -81,7 +81,7 @@ Public Class UserControlComparisonSpecification
     Private Sub ValidateComparisonValues()
 
         Dim CurValues() As String = UserControlComparisonValues1.GetValues()
-        UserControlComparisonValues1.InitializeControl(UserControlFieldValueSelector1.SelectedValue.ValueField, Me.GetCurentComparisonCondition(), CurValues)
+        UserControlComparisonValues1.InitializeControl(UserControlFieldValueSelector1.SelectedValue.ValueField, Me.GetCurrentComparisonCondition(), CurValues)
     End Sub
 
     Private Function IsConditionValidForSelectedDataItem(ByVal SelectedValuefield As ComparisonDataItem, ByVal ConditionDescription As String) As Boolean
@@ -157,10 +157,10 @@ Public Class UserControlComparisonSpecification
 
     End Function
 
-    Private Function GetCurentComparisonCondition() As ComparisonCondition
+    Private Function GetCurrentComparisonCondition() As ComparisonCondition
         ' -1 means no condition. It matches no case when the values editor is built, so no editor
         ' is shown.
-        Dim Results As ComparisonCondition = -1
+        Dim Results As ComparisonCondition = ComparisonCondition.Undefined
         Dim CurValue As String
 
         CurValue = DataUtil.GetSafeString(ComboBoxCondition.SelectedItem)

@@ -70,15 +70,13 @@ Public Class UserControlComparisonValues
 
     Public Function GetValues() As String()
         Dim Results() As String = Nothing
-        Dim CurValue As String
 
         If _valuesControl IsNot Nothing Then
             ' Exact type match, so a subclass of these editors would not be recognised.
             If _valuesControl.GetType() Is GetType(UserControlSingleItemEntry) Then
 
-                CurValue = DirectCast(_valuesControl, UserControlSingleItemEntry).Value
                 ReDim Results(0)
-                Results(0) = CurValue
+                Results(0) = DirectCast(_valuesControl, UserControlSingleItemEntry).Value
             ElseIf _valuesControl.GetType() Is GetType(UserControlListEntry) Then
 
                 Results = DirectCast(_valuesControl, UserControlListEntry).Value

@@ -59,7 +59,7 @@ Public Class UserControlFieldIdentification
 	''' <summary>
 	''' Enables or disables the key value field based on the selected item.
 	''' </summary>
-	Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, _
+	Private Sub ComboBoxFieldName_SelectedIndexChanged(ByVal sender As System.Object, _
 	ByVal e As System.EventArgs) Handles ComboBoxFieldName.SelectedIndexChanged
 
 		' The key box is cleared when the field needs no key, so KeyValue then returns an empty
@@ -78,7 +78,7 @@ Public Class UserControlFieldIdentification
 		Me.ComboBoxFieldName.Items.Clear()
 		Me.ComboBoxFieldName.Items.Add("None")
 
-		For Each enumName In GeneralHelper.GetEnumerationNames(GetType(Types.Enumerations.SearchDataItem), New Integer() {-1})
+		For Each enumName In GeneralHelper.GetEnumerationNames(GetType(Types.Enumerations.SearchDataItem), New Integer() {Types.Enumerations.SearchDataItem.UNDEFINED})
 			Me.ComboBoxFieldName.Items.Add(GeneralHelper.GetDisplayItemFromEnum(enumName))
 		Next
 

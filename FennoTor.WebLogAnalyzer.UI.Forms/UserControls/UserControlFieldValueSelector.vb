@@ -62,7 +62,7 @@ Public Class UserControlFieldValueSelector
         Dim Field As String
         ' When no field is selected, -1 is returned, and it reaches both SelectedValue and
         ' SelectedFieldNameChanged.
-        Dim ReturnField As Enumerations.ComparisonDataItem = CType(-1, Enumerations.ComparisonDataItem)
+        Dim ReturnField As Enumerations.ComparisonDataItem = Enumerations.ComparisonDataItem.Undefined
 
         Field = DataUtil.GetSafeString(ComboBoxFieldName.SelectedItem)
 

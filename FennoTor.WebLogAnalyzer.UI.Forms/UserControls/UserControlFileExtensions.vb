@@ -135,7 +135,7 @@ Public Class UserControlFileExtensions
 
                 ' The cell text comes from the same GetDisplayItemFromEnum conversion used for the
                 ' combo items, so it matches one of the items in the list.
-                row = New String() {Item.FilePattern, GetDisplayItemFromEnum(CType(Item.FileType, Types.Enumerations.FileTypeEnum).ToString())}
+                row = New String() {Item.FilePattern, GetDisplayItemFromEnum(Item.FileType.ToString())}
                 DataGridView1.Rows.Add(row)
 
             Next

@@ -4,7 +4,7 @@ Public Class UserControlInternetConnectionInfo
     Private _connectionSettings As Types.InternetConnectionInfo
 
     Private Sub CheckBoxUseProxyServer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxUseProxyServer.CheckedChanged
-        HandleUserProxyServerCheckedProperty()
+        HandleUseProxyServerCheckedProperty()
     End Sub
 
     Private Sub CheckBoxAutoConfigScript_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxAutoConfigScript.CheckedChanged
@@ -31,7 +31,7 @@ Public Class UserControlInternetConnectionInfo
     ''' <summary>
     ''' Disabling the bypass checkbox leaves its Checked value unchanged.
     ''' </summary>
-    Private Sub HandleUserProxyServerCheckedProperty()
+    Private Sub HandleUseProxyServerCheckedProperty()
 
         If CheckBoxUseProxyServer.Checked = True Then
             TextBoxProxyAddress.Enabled = True
@@ -74,7 +74,7 @@ Public Class UserControlInternetConnectionInfo
         ' actually changes; a checkbox set to its current value would otherwise leave the
         ' dependent fields' enabled state stale.
         HandleAutoConfigurationScriptCheckedProperty()
-        HandleUserProxyServerCheckedProperty()
+        HandleUseProxyServerCheckedProperty()
 
     End Sub
 

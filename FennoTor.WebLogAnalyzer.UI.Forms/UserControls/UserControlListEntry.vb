@@ -114,10 +114,9 @@ Public Class UserControlListEntry
 
         Select Case _comparisonItemType
             Case Types.Enumerations.ComparisonItemTypeEnum.Date, Types.Enumerations.ComparisonItemTypeEnum.DateTime
-                Dim TemporaryDateTime As DateTime = Me._dateTimePicker.Value
                 ' Drops the time of day even for DateTime, so two picks on the same day give the
                 ' same text and the second is rejected as a duplicate.
-                ItemToAdd = TemporaryDateTime.ToString("MMMM d, yyyy")
+                ItemToAdd = Me._dateTimePicker.Value.ToString("MMMM d, yyyy")
             Case Types.Enumerations.ComparisonItemTypeEnum.Text
                 ItemToAdd = Me.MaskedTextBoxValue.Text.Trim
         End Select

@@ -101,10 +101,9 @@ Public Class UserControlReportOptions
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this handles CellEndEdit. It runs when the user leaves an edited cell, not
-    ''' when code changes a value.
+    ''' It runs when the user leaves an edited cell, not when code changes a value.
     ''' </summary>
-    Private Sub DataGridView1_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
+    Private Sub DataGridView1_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
 
         'If user selected the type of threshold, set the value of the Ceiling.
         If e.ColumnIndex = 2 AndAlso e.RowIndex >= 0 Then

@@ -125,7 +125,7 @@ Public Class UserControlViewSearchCriteria
 
         If Not CurrentConditionSet.SubConditionSet Is Nothing Then
             For Each cset As FennoTor.WebLogAnalyzer.Types.ConditionSet In CurrentConditionSet.SubConditionSet
-                Dim SetNode As TreeNode = BuildTreeNodeFromConditionSet(currentNode, cset)
+                BuildTreeNodeFromConditionSet(currentNode, cset)
             Next
         End If
 
@@ -139,8 +139,7 @@ Public Class UserControlViewSearchCriteria
             ' Returns False and leaves the text unchanged when the operator is already NewOperator
             ' or the node is not a group.
             If cset.Operator <> NewOperator Then
-                Dim currentNode As FennoTor.WebLogAnalyzer.Types.ConditionSet = DirectCast(ClickedNode.Tag, FennoTor.WebLogAnalyzer.Types.ConditionSet)
-                currentNode.Operator = NewOperator
+                cset.Operator = NewOperator
                 ClickedNode.Text = FormatConditionSetOperator(NewOperator)
                 Return True
             End If

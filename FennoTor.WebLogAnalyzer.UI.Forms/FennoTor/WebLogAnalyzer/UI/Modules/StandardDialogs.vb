@@ -66,12 +66,12 @@ Public Module StandardDialogs
     ''' <param name="AllowMultiple">if set to <c>true</c> [allow multiple].</param>
     ''' <param name="projPath">The proj path.</param>
     Public Function GetFilePathFromDialog(ByVal Prompt As String, ByVal ParentForm As System.Windows.Forms.Form, ByVal accessType As FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType, ByVal DefaultFolderLocation As String, ByVal DefaultExtension As String, ByVal Filters As String, ByVal AllowMultiple As Boolean, ByRef projPath As String()) As Boolean
-        Dim OpenDialog As System.Windows.Forms.FileDialog = Nothing
+        Dim fileDialog As System.Windows.Forms.FileDialog = Nothing
         Select Case accessType
             Case FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Open
-                OpenDialog = New System.Windows.Forms.OpenFileDialog
+                fileDialog = New System.Windows.Forms.OpenFileDialog
             Case FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Save, FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Create
-                OpenDialog = New System.Windows.Forms.SaveFileDialog
+                fileDialog = New System.Windows.Forms.SaveFileDialog
             Case Else
                 ' Any other access type throws before a dialog is built.
                 Throw New Exception("GetFilePathFromDialog: Unknown Access Type (" & accessType.ToString & ")")
@@ -82,33 +82,33 @@ Public Module StandardDialogs
         If accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Open Then
             ' Multiselect exists only on OpenFileDialog, so AllowMultiple is ignored for save and
             ' create.
-            CType(OpenDialog, System.Windows.Forms.OpenFileDialog).Multiselect = AllowMultiple
+            CType(fileDialog, System.Windows.Forms.OpenFileDialog).Multiselect = AllowMultiple
         End If
 
-        OpenDialog.DefaultExt = DefaultExtension
+        fileDialog.DefaultExt = DefaultExtension
         ' A name typed without an extension gets DefaultExtension appended.
-        OpenDialog.AddExtension = True
+        fileDialog.AddExtension = True
 
-        If Not Prompt Is Nothing Then OpenDialog.Title = Prompt
-        If Not DefaultFolderLocation Is Nothing Then OpenDialog.InitialDirectory = DefaultFolderLocation
+        If Not Prompt Is Nothing Then fileDialog.Title = Prompt
+        If Not DefaultFolderLocation Is Nothing Then fileDialog.InitialDirectory = DefaultFolderLocation
         ' Only opening requires an existing file; save and create accept new names.
-        OpenDialog.CheckFileExists = (accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Open)
-        OpenDialog.Filter = Filters
+        fileDialog.CheckFileExists = (accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Open)
+        fileDialog.Filter = Filters
 
         ' The same dialog is shown again after a rejected file; the loop ends only by returning a
         ' path or by cancel.
         Do
             doAgain = False
-            If OpenDialog.ShowDialog(ParentForm) = Windows.Forms.DialogResult.OK Then
+            If fileDialog.ShowDialog(ParentForm) = Windows.Forms.DialogResult.OK Then
                 ' Checks run only when save or create picks a file that already exists; a new name
                 ' passes straight through.
-                If FileExists(OpenDialog.FileName) AndAlso (accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Create OrElse accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Save) Then
-                    Dim openFileInfo As New System.IO.FileInfo(OpenDialog.FileName)
+                If FileExists(fileDialog.FileName) AndAlso (accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Create OrElse accessType = FennoTor.WebLogAnalyzer.Types.Enumerations.FileAccessType.Save) Then
+                    Dim openFileInfo As New System.IO.FileInfo(fileDialog.FileName)
                     If Not doAgain AndAlso openFileInfo.IsReadOnly Then
                         MsgBox("File is read only.  Please select another file.")
                         doAgain = True
                     End If
-                    If Not doAgain AndAlso FileInUse(OpenDialog.FileName) Then
+                    If Not doAgain AndAlso FileInUse(fileDialog.FileName) Then
                         MsgBox("File is in use.  Please select another file.")
                         doAgain = True
                     End If
@@ -117,7 +117,7 @@ Public Module StandardDialogs
                 If Not doAgain Then
                     ' FileNames holds every selected path, a one-element array when a single file
                     ' is chosen.
-                    projPath = OpenDialog.FileNames
+                    projPath = fileDialog.FileNames
                     Return True
                 End If
             Else
