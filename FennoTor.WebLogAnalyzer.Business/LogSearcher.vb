@@ -278,9 +278,9 @@ Public Class LogSearcher
             ' the group keeps waiting (15 <= 20); at 10:25 it is promoted. The final sweep
             ' passes True and promotes every group.
             If Not CreateNewIfNotFound AndAlso CurrentLogTime.Subtract(entry.EntryDate).TotalMinutes <= SessionTimeOutMinutes Then Continue For
-            ' The group is stored under VisitorId, which is its client IP address, and
-            ' replaces any entry already held under that key.
-            InProgressHitCollections(UnmatchedHit.VisitorId) = UnmatchedHit
+            ' The group is stored under VisitorId, which is its client IP address and SessionId,
+            ' in upper case as sessions are removed, and replaces any entry already held under that key.
+            InProgressHitCollections(UnmatchedHit.VisitorId.ToUpper) = UnmatchedHit
             NewHitsToAdd.Add(UnmatchedHit)
         Next
 
@@ -685,7 +685,7 @@ Public Class LogSearcher
 
             If Not Criteria.SubConditionSet Is Nothing Then
                 For Each CurrentSubSet As ConditionSet In Criteria.SubConditionSet
-                    ConditionResult = HitCollectionMatchesCriteria(Collection, CurrentSubSet)
+                    ConditionResult = HitCollectionMatchesCriteria(Collection, CurrentSubSet, StartAtIndex)
 
                     Select Case Criteria.Operator
                         Case ConditionGroupOperator.Some_Pages
@@ -910,7 +910,7 @@ Public Class LogSearcher
             Case ComparisonDataItem.URI_Stem
                 ComparisonDataValue = Hit.UriStem
             Case ComparisonDataItem.Hit_Date
-                ComparisonDataValue = Hit.EntryDate
+                ComparisonDataValue = Hit.EntryDate.Date
             Case ComparisonDataItem.Hit_Date_And_Time
                 ComparisonDataValue = Hit.EntryDate
             Case ComparisonDataItem.Object_Name

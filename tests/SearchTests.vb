@@ -105,6 +105,21 @@ Public Class SearchTests
         Next
         Assert.Equal({"A|Unknown Transaction|default.aspx products.aspx", "A|Shopping|cart.aspx checkout.aspx thanks.aspx", "A|Unknown Transaction|checkout.aspx"},
                      Search(Group(ConditionGroupOperator.AND, Spec(ComparisonDataItem.Client_IP_Address, Nothing, ComparisonCondition.Equals, "10.0.0.1")), LogSearchType.Transactions, True))
+        ' Additional criteria, their groups included, are met only by the entry page and the pages after it.
+        _project.TransactionDefinitions.Definitions(0).AdditionalCriteriaDefinition = New ConditionSet With {.Operator = ConditionGroupOperator.AND_Any_Request,
+            .SubConditionSet = {Group(ConditionGroupOperator.AND, Spec(ComparisonDataItem.Object_Name, Nothing, ComparisonCondition.Equals, "products.aspx"))}}
+        Assert.Equal({"A|Unknown Transaction|default.aspx products.aspx cart.aspx checkout.aspx thanks.aspx", "A|Unknown Transaction|checkout.aspx"},
+                     Search(Group(ConditionGroupOperator.AND, Spec(ComparisonDataItem.Client_IP_Address, Nothing, ComparisonCondition.Equals, "10.0.0.1")), LogSearchType.Transactions, True))
+    End Sub
+
+    ' Requests without a session cookie make a visit of their own once their visitor has been away past the time-out;
+    ' it is found once, in whatever case the address is written.
+    <Fact>
+    Public Sub VisitWithoutASessionCookieIsFoundOnce()
+        _project.LogFileNames(0) = IO.Path.Combine(_dir, "ex240303.log")
+        IO.File.WriteAllLines(_project.LogFileNames(0), {"#Fields: date time cs-uri-stem c-ip cs(Cookie)", "2024-03-03 09:00:00 /default.aspx fe80::1 -",
+            "2024-03-03 11:00:00 /default.aspx 10.0.0.4 ASP.NET_SessionId=D", "2024-03-03 12:00:00 /cart.aspx 10.0.0.4 ASP.NET_SessionId=D"})
+        Assert.Equal({"fe80::1||default.aspx", "D||default.aspx cart.aspx"}, Search(New ConditionSet, LogSearchType.Sessions, True))
     End Sub
 
     ' The conditions and fields the criteria builder offers.
@@ -114,6 +129,7 @@ Public Class SearchTests
     <InlineData(ComparisonDataItem.Object_Name, Nothing, ComparisonCondition.Is_Greater_Than_Or_Equal, "products.aspx", "products.aspx thanks.aspx")>
     <InlineData(ComparisonDataItem.Hit_Date_And_Time, Nothing, ComparisonCondition.Between, "March 1, 2024 09:04|March 2, 2024 08:00", "checkout.aspx thanks.aspx catalog.pdf missing.aspx checkout.aspx default.aspx")>
     <InlineData(ComparisonDataItem.Hit_Date, Nothing, ComparisonCondition.Is_Greater_Than, "March 1, 2024", "default.aspx banner.jpg checkout.aspx")>
+    <InlineData(ComparisonDataItem.Hit_Date, Nothing, ComparisonCondition.Between, "March 2, 2024|March 2, 2024", "default.aspx banner.jpg checkout.aspx")>
     <InlineData(ComparisonDataItem.Server_Name, Nothing, ComparisonCondition.Equals, "web2", "default.aspx catalog.pdf missing.aspx")>
     <InlineData(ComparisonDataItem.Cookie, "ASP.NET_SessionId", ComparisonCondition.Is_Null, Nothing, "default.aspx")>
     <InlineData(ComparisonDataItem.URL_Parameter, "cat", ComparisonCondition.In_List, "4|5", "products.aspx")>

@@ -181,10 +181,7 @@ Namespace Statistics
             Dim item As StatisticKey
             item = CType(_statisticGroupTable.Item(Key), StatisticKey)
             If item IsNot Nothing Then
-                ' SubKeyValue must be numeric text, or this throws InvalidCastException. It
-                ' becomes a Double here and is turned back into a String for the lookup. A sub-key
-                ' stored as "07" is therefore not found, because 7 converts back as "7".
-                Return item.GetAverage(StatisticName, CType(SubKeyValue, Double))
+                Return item.GetAverage(StatisticName, SubKeyValue)
             Else
                 Return 0.0#
             End If

@@ -146,13 +146,11 @@ Namespace Statistics
 
         Public Function GetAverage( _
             ByVal StatisticName As String, _
-            ByVal SubKeyValue As Double _
+            ByVal SubKeyValue As String _
             ) As Double
 
             Dim SubKey As StatisticKey
-            ' Looks up the String form of the Double, so only sub-keys stored as exactly that text
-            ' are found.
-            SubKey = GetSubKey(CType(SubKeyValue, String), False)
+            SubKey = GetSubKey(SubKeyValue, False)
             If SubKey IsNot Nothing Then
                 Return SubKey.GetAverage(StatisticName)
             Else
